@@ -1,0 +1,54 @@
+Partial Class ControlSpettri
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents C1InputPanel1 As C1.Win.InputPanel.C1InputPanel
+    Friend WithEvents C1InputPanel2 As C1.Win.InputPanel.C1InputPanel
+    Friend WithEvents C1FlexGridPeak As C1.Win.FlexGrid.C1FlexGrid
+    Friend WithEvents C1CommandHolder1 As C1.Win.Command.C1CommandHolder
+    Friend WithEvents C1CommandAddPunti As C1.Win.Command.C1CommandControl
+    Friend WithEvents C1CommandDelPunti As C1.Win.Command.C1CommandControl
+    Friend WithEvents C1ToolBar1 As C1.Win.Command.C1ToolBar
+    Friend WithEvents C1CommandLink2 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1CommandLink3 As C1.Win.Command.C1CommandLink
+    Friend WithEvents InputLabel11 As C1.Win.InputPanel.InputLabel
+    Friend WithEvents InputTextBox1 As C1.Win.InputPanel.InputTextBox
+    Friend WithEvents C1CommandNuovaSelezione As C1.Win.Command.C1Command
+    Friend WithEvents C1CommandLink1 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1Command3 As C1.Win.Command.C1Command
+    Friend WithEvents C1CommandLink4 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1ContextMenu1 As C1.Win.Command.C1ContextMenu
+    Friend WithEvents C1CommandLink6 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1Command4 As C1.Win.Command.C1Command
+    Friend WithEvents C1CommandLink7 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1Command5 As C1.Win.Command.C1Command
+    Friend WithEvents C1CommandLink9 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1Command7 As C1.Win.Command.C1Command
+    Friend WithEvents C1CommandLink8 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1Command6 As C1.Win.Command.C1Command
+    Friend WithEvents C1CommandLink5 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1Command8 As C1.Win.Command.C1Command
+    Friend WithEvents C1CommandLink10 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1Command9 As C1.Win.Command.C1Command
+    Friend WithEvents C1Command1 As C1.Win.Command.C1Command
+    Friend WithEvents ButtonEsporta As C1.Win.Command.C1Command
+    Friend WithEvents C1CommandLink11 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1CommandLink12 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1CommandSpostaPunti_ As C1.Win.Command.C1Command
+    Friend WithEvents C1ToolBar2 As C1.Win.Command.C1ToolBar
+    Friend WithEvents C1CommandLink13 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1CommandControl1 As C1.Win.Command.C1CommandControl
+    Friend WithEvents C1CommandLink14 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1CommandLink17 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1CommandControl2 As C1.Win.Command.C1CommandControl
+    Friend WithEvents C1ComboModo As C1.Win.List.C1Combo
+    Friend WithEvents C1CommandLink16 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1CommandControl3 As C1.Win.Command.C1CommandControl
+    Friend WithEvents Label1 As Label
+    Friend WithEvents C1CommandLink18 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1CommandLink15 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1InputPanelModelloSintetico As C1.Win.InputPanel.C1InputPanel
+    Friend WithEvents InputGroupHeader3 As C1.Win.InputPanel.InputGroupHeader
+    Friend WithEvents InputLabel13 As C1.Win.InputPanel.InputLabel
+    Friend WithEvents InputTextNumeroModiVis As C1.Win.InputPanel.InputTextBox
+    Friend WithEvents InputButtonModelloSintetico As C1.Win.InputPanel.InputButton
+End Class

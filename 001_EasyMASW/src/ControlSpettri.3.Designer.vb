@@ -1,0 +1,56 @@
+Partial Class ControlSpettri
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents C1FlexGridModelloSintetico As C1.Win.FlexGrid.C1FlexGrid
+    Friend WithEvents C1InputPanel4 As C1.Win.InputPanel.C1InputPanel
+    Friend WithEvents InputGroupHeader4 As C1.Win.InputPanel.InputGroupHeader
+    Friend WithEvents C1CommandControl4 As C1.Win.Command.C1CommandControl
+    Friend WithEvents PictureBoxModo As PictureBox
+    Friend WithEvents C1CommandLink20 As C1.Win.Command.C1CommandLink
+    Friend WithEvents C1CommandLink19 As C1.Win.Command.C1CommandLink
+    Private WithEvents TextBoxFreqMin As C1.Win.InputPanel.InputTextBox
+    Private WithEvents InputLabel8 As C1.Win.InputPanel.InputLabel
+    Private WithEvents TextBoxFreqMax As C1.Win.InputPanel.InputTextBox
+    Private WithEvents InputLabel10 As C1.Win.InputPanel.InputLabel
+    Private WithEvents InputSeparator1 As C1.Win.InputPanel.InputSeparator
+    Private WithEvents TextBoxVmin As C1.Win.InputPanel.InputTextBox
+    Private WithEvents InputLabel2 As C1.Win.InputPanel.InputLabel
+    Private WithEvents TextBoxVmax As C1.Win.InputPanel.InputTextBox
+    Private WithEvents InputLabel4 As C1.Win.InputPanel.InputLabel
+    Private WithEvents TextBoxDv As C1.Win.InputPanel.InputTextBox
+    Private WithEvents InputLabel6 As C1.Win.InputPanel.InputLabel
+    Private WithEvents ComboTipoAnalisi As C1.Win.InputPanel.InputComboBox
+    Private WithEvents OptionVelocitaFreq As C1.Win.InputPanel.InputOption
+    Private WithEvents OptionNumOndaFreq As C1.Win.InputPanel.InputOption
+    Private WithEvents InputSeparator3 As C1.Win.InputPanel.InputSeparator
+    Private WithEvents InputSeparator5 As C1.Win.InputPanel.InputSeparator
+    Private WithEvents InputLabel17 As C1.Win.InputPanel.InputLabel
+    Private WithEvents InputGroupHeader2 As C1.Win.InputPanel.InputGroupHeader
+    Private WithEvents InputLabel12 As C1.Win.InputPanel.InputLabel
+    Private WithEvents TextBoxNPunti As C1.Win.InputPanel.InputTextBox
+    Private WithEvents ButtonIndividuaAutomaticamente As C1.Win.InputPanel.InputButton
+    Private WithEvents CheckTendenza As C1.Win.InputPanel.InputCheckBox
+    Private WithEvents InputLabel16 As C1.Win.InputPanel.InputLabel
+    Private WithEvents ComboPolinomio As C1.Win.InputPanel.InputComboBox
+    Private WithEvents InputOption1 As C1.Win.InputPanel.InputOption
+    Private WithEvents InputOption2 As C1.Win.InputPanel.InputOption
+    Private WithEvents InputOption3 As C1.Win.InputPanel.InputOption
+    Private WithEvents InputOption4 As C1.Win.InputPanel.InputOption
+    Private WithEvents InputOption5 As C1.Win.InputPanel.InputOption
+    Private WithEvents InputOption6 As C1.Win.InputPanel.InputOption
+    Private WithEvents InputOption7 As C1.Win.InputPanel.InputOption
+    Private WithEvents InputOption8 As C1.Win.InputPanel.InputOption
+    Private WithEvents InputOption9 As C1.Win.InputPanel.InputOption
+    Private WithEvents InputButtonEsludiDaRegressione As C1.Win.InputPanel.InputButton
+    Private WithEvents InputButtonIncludiPunti As C1.Win.InputPanel.InputButton
+    Private WithEvents InputButtonResetSelezione As C1.Win.InputPanel.InputButton
+    Private WithEvents InputSeparator2 As C1.Win.InputPanel.InputSeparator
+    Private WithEvents InputGroupHeader1 As C1.Win.InputPanel.InputGroupHeader
+    Private WithEvents InputLabel1 As C1.Win.InputPanel.InputLabel
+    Private WithEvents InputLabel7 As C1.Win.InputPanel.InputLabel
+    Private WithEvents InputLabel9 As C1.Win.InputPanel.InputLabel
+    Private WithEvents InputLabel3 As C1.Win.InputPanel.InputLabel
+    Private WithEvents InputLabel5 As C1.Win.InputPanel.InputLabel
+    Private WithEvents InputLabel15 As C1.Win.InputPanel.InputLabel
+    Private WithEvents InputButton1 As C1.Win.InputPanel.InputButton
+End Class
