@@ -1385,5 +1385,50 @@ Namespace My.Resources
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to FontArialFamily.
+        '''</summary>
+        Friend ReadOnly Property FontArialFamily() As String
+            Get
+                Return ResourceManager.GetString("FontArialFamily", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to NameMaster.
+        '''</summary>
+        Friend ReadOnly Property NameMaster() As String
+            Get
+                Return ResourceManager.GetString("NameMaster", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to NameProdotto.
+        '''</summary>
+        Friend ReadOnly Property NameProdotto() As String
+            Get
+                Return ResourceManager.GetString("NameProdotto", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to PathProdotto.
+        '''</summary>
+        Friend ReadOnly Property PathProdotto() As String
+            Get
+                Return ResourceManager.GetString("PathProdotto", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string similar to Versione.
+        '''</summary>
+        Friend ReadOnly Property Versione() As String
+            Get
+                Return ResourceManager.GetString("Versione", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace
