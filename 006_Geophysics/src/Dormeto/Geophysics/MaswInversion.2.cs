@@ -200,7 +200,7 @@ public sealed class MaswInversion
         try
         {
             xOut = MaswEngine.RayleighSlowness(_nLayers, thickOut, vp, vsOut, _rho,
-                _omega, _nModes, includeRayleighPhaseCoefficient: false);
+                _omega, _nModes, groupSlowness: false);
         }
         catch
         {
