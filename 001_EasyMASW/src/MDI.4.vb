@@ -368,8 +368,8 @@ Partial Public Class MDI
         If Progetto.FileName.Length > 0 Then
             Me.Text = Application.ProductName & " - " & Progetto.ZippedName
         End If
-        ' Tag must hold an integer translation id; CInt throws otherwise.
-        RibbonButtonVersioneEControllo.Text = ClassTranslate.Translate.Lr(CInt(RibbonButtonVersioneEControllo.Tag), "")
+        ' The designer's Tag is not a number: Val reads it as id 0, and the designer's text stays as the default.
+        RibbonButtonVersioneEControllo.Text = ClassTranslate.Translate.Lr(CInt(Val(RibbonButtonVersioneEControllo.Tag)), RibbonButtonVersioneEControllo.Text)
         RibbonLabelVersione.Text = Application.ProductName & " Versione " _
                                    & Application.ProductVersion
         Dim versione As String = ""
@@ -446,13 +446,13 @@ Partial Public Class MDI
         ColoreCorpoTabelle.Color = Progetto.OpzioniReport.ColoreCorpoTabelle
         ColoreCorpoTabelle.DefaultColor = Progetto.OpzioniReport.ColoreCorpoTabelle
 
-        ' Only the first argument is used, and only if the file exists and ends in .pspt, .maxm or
-        ' .mdtm. With an argument that fails these checks, no context is selected here.
+        ' Only the first argument is used, and only if the file exists and ends in one of the project
+        ' extensions (those registered by ModuleMain among them). Otherwise no context is selected here.
         If My.Application.CommandLineArgs.Count > 0 Then
             Dim fileName As String = My.Application.CommandLineArgs.Item(0)
             Dim ext As String = Path.GetExtension(fileName).ToLower()
             If File.Exists(fileName) Then
-                If ext = ".pspt" OrElse ext = ".maxm" OrElse ext = ".mdtm" Then
+                If ext = ".pspt" OrElse ext = ".maxm" OrElse ext = ".mdtm" OrElse ext = ".easymasw" OrElse ext = ".dd" OrElse ext = ".mswx" Then
                     LoadRecentDocument(fileName)
                 End If
             End If

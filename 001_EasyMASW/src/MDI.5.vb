@@ -23,7 +23,7 @@ Partial Public Class MDI
 
         SalvaContestoAttuale(True)
 
-        If Not ModuleMain.ProgettoSalvato.Equals(ModuleMain.ProgettoSalvato) Then
+        If Not ModuleMain.Progetto.Equals(ModuleMain.ProgettoSalvato) Then
 
             Dim Result As DialogResult = ChiediSalvataggioFileEsteso(Nothing)
 
