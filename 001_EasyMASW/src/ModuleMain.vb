@@ -222,13 +222,13 @@ err_apertura_dati:
         Dim Fname As String = ""
         Dim ProgettoAppenaCreato As Boolean = False
         Fname = Progetto.FileName
-        ProgettoAppenaCreato = (Fname.Length > 0 AndAlso Fname.ToLower.EndsWith(".easymasw"))
+        ProgettoAppenaCreato = (Fname.Length > 0 AndAlso Fname.ToLower.EndsWith(".mswx"))
 
         If Fname.Length = 0 OrElse ConNome OrElse ProgettoAppenaCreato = False Then
             Dim objSaveFileDialog As New SaveFileDialog
             With objSaveFileDialog
-                .Filter = "Easy_Masw File (*.easymasw)|*.easymasw"
-                .DefaultExt = "easymasw"
+                .Filter = "Easy_Masw File (*.mswx)|*.mswx"
+                .DefaultExt = "mswx"
                 .AddExtension = True
                 If Fname.Length > 0 Then .FileName = Path.GetFileNameWithoutExtension(Fname)
             End With
@@ -238,7 +238,7 @@ err_apertura_dati:
             Else
                 MDI.SalvaContestoAttuale(True)
                 Fname = objSaveFileDialog.FileName
-                If Fname.ToLower.EndsWith(".easymasw") = False Then Fname += ".easymasw"
+                If Fname.ToLower.EndsWith(".mswx") = False Then Fname += ".mswx"
                 Progetto.FileName = Fname
             End If
         End If
@@ -268,7 +268,7 @@ err_apertura_dati:
         If Fname.Length = 0 Then
             Dim objOpenFileDialog As New OpenFileDialog
             With objOpenFileDialog
-                .Filter = "Easy_Masw File(*.mswx)|*.mswx;"
+                .Filter = "Easy_Masw File(*.mswx;*.easymasw;*.dd)|*.mswx;*.easymasw;*.dd"
                 If Path.Length > 0 Then .InitialDirectory = Path
                 ris = .ShowDialog()
                 If ris = vbCancel Then Return ris
