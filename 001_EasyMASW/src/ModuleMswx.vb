@@ -419,10 +419,10 @@ Public Module ModuleMswx
         }
 
         ' Campi privati letti tramite riflessione
-        Dim ff As Double() = TryCast(GetPriv(s, "_FreqPeaking"), Double())
-        Dim vv As Double() = TryCast(GetPriv(s, "_VPeacking"), Double())
-        Dim vmin As Double() = TryCast(GetPriv(s, "_VPeackingMin"), Double())
-        Dim vmax As Double() = TryCast(GetPriv(s, "_vpeackingMax"), Double())
+        Dim ff As Double() = TryCast(GetPriv(s, "_XPeacking"), Double())
+        Dim vv As Double() = TryCast(GetPriv(s, "_YPeacking"), Double())
+        Dim vmin As Double() = TryCast(GetPriv(s, "_YMin"), Double())
+        Dim vmax As Double() = TryCast(GetPriv(s, "_YMax"), Double())
         If ff IsNot Nothing AndAlso vv IsNot Nothing Then
             ' Only as many rows as the shorter of the two arrays are saved. For example, 10
             ' frequencies and 8 velocities give 8 rows. Missing min/max entries are saved as
@@ -517,10 +517,10 @@ Public Module ModuleMswx
                 vmin(i) = dto.Peaking(i).YMin
                 vmax(i) = dto.Peaking(i).YMax
             Next
-            SetPriv(s, "_FreqPeaking", ff)
-            SetPriv(s, "_VPeacking", vv)
-            SetPriv(s, "_VPeackingMin", vmin)
-            SetPriv(s, "_vpeackingMax", vmax)
+            SetPriv(s, "_XPeacking", ff)
+            SetPriv(s, "_YPeacking", vv)
+            SetPriv(s, "_YMin", vmin)
+            SetPriv(s, "_YMax", vmax)
         End If
 
         ' Punti della curva di dispersione
@@ -645,11 +645,11 @@ Public Module ModuleMswx
             .CalculatedThicknesses = inv.SpessoriCalcolati,
             .MaxSolutions = inv.NMaxSoluzioni,
             .SortType = GetEnumName(inv, "sorttype"),
-            .VsEquivalent = ToDbl(GetPriv(inv, "_VsEquivalente")),
-            .BedrockDepth = ToDbl(GetPriv(inv, "_ProfonditaSubstraro")),
+            .VsEquivalent = ToDbl(GetPriv(inv, "_vseq")),
+            .BedrockDepth = ToDbl(GetPriv(inv, "_Hsubstrato")),
             .Vs30 = ToDbl(GetPriv(inv, "_vs30")),
-            .CalcMode = ToInt(GetPriv(inv, "_Modo")),
-            .CurrentSolution = ToInt(GetPriv(inv, "_SolutionIDX")),
+            .CalcMode = ToInt(GetPriv(inv, "modicalcolo")),
+            .CurrentSolution = ToInt(GetPriv(inv, "_solCorrente")),
             .NVels = ToInt(GetPriv(inv, "_nVels")),
             .Layers = InvLayersToDto(inv.Strati, parts),
             .Solutions = SolutionsToDto(inv.Soluzioni)
@@ -688,11 +688,11 @@ Public Module ModuleMswx
         ' FieldInfo.SetValue throws ArgumentException when the field's type cannot take the
         ' boxed Double or Integer. The types of these private fields must therefore match the
         ' DTO properties.
-        SetPriv(inv, "_VsEquivalente", dto.VsEquivalent)
-        SetPriv(inv, "_ProfonditaSubstraro", dto.BedrockDepth)
+        SetPriv(inv, "_vseq", dto.VsEquivalent)
+        SetPriv(inv, "_Hsubstrato", dto.BedrockDepth)
         SetPriv(inv, "_vs30", dto.Vs30)
-        SetPriv(inv, "_Modo", dto.CalcMode)
-        SetPriv(inv, "_SolutionIDX", dto.CurrentSolution)
+        SetPriv(inv, "modicalcolo", dto.CalcMode)
+        SetPriv(inv, "_solCorrente", dto.CurrentSolution)
         SetPriv(inv, "_nVels", dto.NVels)
         ' An empty name, a missing field or an unknown enum name leaves sorttype unchanged.
         SetEnumFromName(inv, "sorttype", dto.SortType)
@@ -709,7 +709,7 @@ Public Module ModuleMswx
         inv.Strati = strati
         ' strati is never Nothing at this point, so nS is always its Count.
         Dim nS As Integer = If(strati Is Nothing, 0, strati.Count)
-        SetPriv(inv, "_nStrati", nS)
+        SetPriv(inv, "nlayers", nS)
 
         ' Ricostruisci gli array per-strato e ridimensiona SpessoriCalcolati
         ' se ha meno elementi degli strati.
@@ -861,7 +861,7 @@ Public Module ModuleMswx
             .FoundationDepth = cs.ProfonditaPianoPosa,
             .BedrockDepth = cs.ProfonditaSubstrato,
             .Standard = cs.ClassificazioneSecondo,
-            .CalculatedCategory = TryCast(GetPriv(cs, "_CategoriaCalcolata"), String),
+            .CalculatedCategory = TryCast(GetPriv(cs, "CategoriaCalc"), String),
             .Tests = New List(Of MswxSoilTestDto)(),
             .LayerGeotech = New List(Of MswxLayerGeotechDto)()
         }
@@ -882,7 +882,7 @@ Public Module ModuleMswx
         cs.ProfonditaPianoPosa = CSng(dto.FoundationDepth)
         cs.ProfonditaSubstrato = CSng(dto.BedrockDepth)
         cs.ClassificazioneSecondo = dto.Standard
-        SetPriv(cs, "_CategoriaCalcolata", dto.CalculatedCategory)
+        SetPriv(cs, "CategoriaCalc", dto.CalculatedCategory)
 
         ' An empty test list keeps the array held by the new ClassCategoriaSuolo instead of an
         ' empty one.
@@ -1021,16 +1021,16 @@ Public Module ModuleMswx
         If tf Is Nothing Then Return Nothing
         Dim dto As New MswxTransferFunctionDto() With {
             .H = TryCast(GetPriv(tf, "_H"), Double()),
-            .Vs = TryCast(GetPriv(tf, "_vs"), Double()),
-            .Density = TryCast(GetPriv(tf, "_Densita"), Double()),
-            .Transfer = TryCast(GetPriv(tf, "_FunT"), Double()),
-            .Freq = TryCast(GetPriv(tf, "_FreqT"), Double()),
+            .Vs = TryCast(GetPriv(tf, "_Vs"), Double()),
+            .Density = TryCast(GetPriv(tf, "_Rho"), Double()),
+            .Transfer = TryCast(GetPriv(tf, "_Trasferimento"), Double()),
+            .Freq = TryCast(GetPriv(tf, "_Freq"), Double()),
             .FMin = ToDbl(GetPriv(tf, "_fmin")),
             .FMax = ToDbl(GetPriv(tf, "_fmax"))
         }
         ' The stored bytes are decoded and encoded again, so the part is always a PNG written
         ' by MswxImage. Bytes that do not decode leave the transfer function with no image.
-        Dim pngBytes As Byte() = TryCast(GetPriv(tf, "_png"), Byte())
+        Dim pngBytes As Byte() = TryCast(GetPriv(tf, "_image"), Byte())
         If pngBytes IsNot Nothing AndAlso pngBytes.Length > 0 Then
             Dim i As Image = MswxImage.FromPng(pngBytes)
             If i IsNot Nothing Then
@@ -1045,8 +1045,8 @@ Public Module ModuleMswx
     Private Function DtoToTransferFunction(dto As MswxTransferFunctionDto, arc As MswxArchive) As ClassTrasferimento
         If dto Is Nothing Then Return Nothing
         Dim tf As New ClassTrasferimento(dto.H, dto.Vs, dto.Density, dto.Freq, dto.FMin, dto.FMax)
-        ' _FunT is not among the constructor arguments, so it is set after construction.
-        SetPriv(tf, "_FunT", dto.Transfer)
+        ' _Trasferimento is not among the constructor arguments, so it is set after construction.
+        SetPriv(tf, "_Trasferimento", dto.Transfer)
         If Not String.IsNullOrEmpty(dto.Image) AndAlso arc.Parts.ContainsKey(dto.Image) Then
             Dim i As Image = MswxImage.FromPng(arc.Parts(dto.Image))
             If i IsNot Nothing Then tf.Image = CType(i, Bitmap)
@@ -1280,7 +1280,7 @@ Public Module ModuleMswx
             .MaxTime = inp.MaxTime,
             .SampleInterval = inp.SampleInterval,
             .TracesInverted = inp.TracceInvertite,
-            .SelectionPolygon = FlattenSelection(GetPriv(inp, "_SelectionPolygon")),
+            .SelectionPolygon = FlattenSelection(GetPriv(inp, "_ContrornoSelezione")),
             .SamplesType = "double",
             .Traces = New List(Of MswxTraceDto)()
         }
@@ -1333,7 +1333,7 @@ Public Module ModuleMswx
         ' private fields, so the setters are bypassed on load.
         SetPriv(inp, "_MaxTime", dto.MaxTime)
         inp.SampleInterval = dto.SampleInterval
-        SetPriv(inp, "_TracceInvertite", dto.TracesInverted)
+        SetPriv(inp, "_tracceInvertite", dto.TracesInverted)
 
         ' The 4x2 polygon is stored row-major as r0c0, r0c1, r1c0 and so on. With fewer than 8
         ' values the polygon is left unchanged.
@@ -1347,7 +1347,7 @@ Public Module ModuleMswx
                     t += 1
                 Next
             Next
-            SetPriv(inp, "_SelectionPolygon", pol)
+            SetPriv(inp, "_ContrornoSelezione", pol)
         End If
 
         Dim rd As BinPartReader = Nothing
