@@ -55,7 +55,8 @@ Namespace SEG2
         End Function
 
         Public Sub SetInfo(Key_Value As String)
-            Key_Value = Key_Value.Trim
+            ' The string terminator read with the entry (a NUL in most files) goes with the blanks.
+            Key_Value = Key_Value.Replace(ChrW(0), " ").Trim
             Try
 
                 If UBound(Key_Value.Split(" ")) < 1 Then Exit Sub
@@ -321,6 +322,7 @@ Namespace SEG2
                 Tracce.Add(Traccia)
             Next i
             Flussofile.Close()
+            Return True
         End Function
 
         Public Function ToFile(Fname As String) As Boolean

@@ -116,7 +116,8 @@ Public Class ClassTracciaSeg2
     ''' </summary>
     Public Sub SetInfo(ByVal key_value As String)
         Try
-            key_value = key_value.Trim
+            ' The string terminator read with the entry (a NUL in most files) goes with the blanks.
+            key_value = key_value.Replace(ChrW(0), " ").Trim
             'Splitto al primo spazio
             If UBound(key_value.Split(" ")) < 1 Then Exit Sub
             Dim key As String = key_value.Split(" ")(0)
@@ -479,8 +480,10 @@ Public Class ClassTracciaSeg2
         ' written next is always 5 whatever DataFormatCode holds.
         w.Write(Convert.ToInt32(Me.Samples.Count))
         w.Write(CByte(5))
-        ' Reserved is declared with upper bound 17, so it always adds 18 bytes.
+        ' Reserved holds 18 bytes; one more zero byte completes the 32-byte descriptor that the
+        ' block size counts, so the samples start where a reader looks for them.
         w.Write(Reserved)
+        w.Write(CByte(0))
 
         w.Write(b)
         For i As Integer = 0 To Me.Samples.Count - 1
