@@ -1,0 +1,106 @@
+// Stand-in for Dormeto.xDirectCad, the maker's CAD library: GCadPrint, the print preview of a
+// DirectCAD document, with its settings. The drawing is fitted to the page inside the margin
+// and can be sent to a printer.
+using System;
+using System.Drawing;
+using System.Drawing.Printing;
+using System.Windows.Forms;
+using Dormeto.xDirectCad.DormeToCad;
+
+namespace Dormeto.xDirectCad
+{
+    public static class PrintValues
+    {
+        public enum DrawMeasureUnits { Centimeters, Millimeters, Inches }
+        public enum DrawingPosition { Fit, Center }
+    }
+
+    public class GCadPrint : Form
+    {
+        public class GCadPrintSettings
+        {
+            private readonly object[] _initial;
+
+            // margin in the measure units, scale in percent (used when not fitted), line width in
+            // hundredths of an inch.
+            public GCadPrintSettings(string language, PrintValues.DrawMeasureUnits units, float margin, float scalePercent,
+                PrintValues.DrawingPosition position, int copies, float lineWidth)
+            {
+                _initial = new object[] { language, units, margin, scalePercent, position, copies, lineWidth };
+                Reset();
+            }
+
+            public string Language { get; set; }
+            public PrintValues.DrawMeasureUnits Units { get; set; }
+            public float Margin { get; set; }
+            public float ScalePercent { get; set; }
+            public PrintValues.DrawingPosition Position { get; set; }
+            public int Copies { get; set; }
+            public float LineWidth { get; set; }
+
+            // Back to the values it was made with.
+            public void Reset()
+            {
+                Language = (string)_initial[0];
+                Units = (PrintValues.DrawMeasureUnits)_initial[1];
+                Margin = (float)_initial[2];
+                ScalePercent = (float)_initial[3];
+                Position = (PrintValues.DrawingPosition)_initial[4];
+                Copies = (int)_initial[5];
+                LineWidth = (float)_initial[6];
+            }
+
+            // The margin in hundredths of an inch.
+            internal float MarginHundredths =>
+                Margin * (Units == PrintValues.DrawMeasureUnits.Centimeters ? 100 / 2.54f : Units == PrintValues.DrawMeasureUnits.Millimeters ? 10 / 2.54f : 100);
+        }
+
+        private readonly DirectCAD _doc;
+        private readonly GCadPrintSettings _settings;
+        private readonly PrintDocument _print = new PrintDocument { DocumentName = "Drawing" };
+
+        public GCadPrint(DirectCAD document, GCadPrintSettings settings)
+        {
+            _doc = document;
+            _settings = settings ?? new GCadPrintSettings("en", PrintValues.DrawMeasureUnits.Centimeters, 0, 100, PrintValues.DrawingPosition.Fit, 1, 1);
+            _print.PrinterSettings.Copies = (short)Math.Max(1, _settings.Copies);
+            _print.PrintPage += PrintPage;
+            Text = "Print preview";
+            Size = new Size(800, 650);
+            var preview = new PrintPreviewControl { Dock = DockStyle.Fill, Document = _print };
+            var tools = new ToolStrip();
+            tools.Items.Add("Print", null, (s, e) =>
+            {
+                using (var dialog = new PrintDialog { Document = _print, UseEXDialog = true })
+                    if (dialog.ShowDialog(this) == DialogResult.OK) _print.Print();
+            });
+            tools.Items.Add("Close", null, (s, e) => Close());
+            Controls.Add(preview);
+            Controls.Add(tools);
+        }
+
+        private void PrintPage(object sender, PrintPageEventArgs e)
+        {
+            RectangleF area = e.MarginBounds;
+            float m = _settings.MarginHundredths;
+            area.Inflate(-m, -m);
+            RectangleF world = _doc.MaxExtendRect;
+            CadView v = CadView.Fit(world, area);
+            if (_settings.Position != PrintValues.DrawingPosition.Fit)
+            {
+                // The scale asked for, 100 % being the screen's pixels per unit, centred.
+                double s = _doc.ViewNow.Scale * _settings.ScalePercent / 100;
+                v = new CadView { Scale = s, X0 = world.X + world.Width / 2 - (area.X + area.Width / 2) / s, Y0 = world.Y + world.Height / 2 + (area.Y + area.Height / 2) / s };
+            }
+            e.Graphics.SetClip(area);
+            _doc.Paint(e.Graphics, v, _settings.LineWidth);
+            e.HasMorePages = false;
+        }
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing) _print.Dispose();
+            base.Dispose(disposing);
+        }
+    }
+}
