@@ -1336,7 +1336,7 @@ Public Class ControlInversione
         Dim Strato As ClassInversion.ClassStratoInversione
         ModuleMain.Progetto.Inversione.Strati = New ArrayList
         For Riga As Integer = 0 To UBound(Righe)
-            ColonneStringa = Righe(Riga).Split(vbTab, StringSplitOptions.None)
+            ColonneStringa = Righe(Riga).Split({vbTab}, StringSplitOptions.None)
             Strato = New ClassInversion.ClassStratoInversione
             If Riga = 0 Then
                 Strato.QuotaIniziale = 0

@@ -646,6 +646,11 @@ Public Class HeatPickChart
     Public Sub RedrawChart()
         fc.Invalidate()
     End Sub
+
+    ''' <summary>Ferma il trascinamento in corso (pan o zoom), così la vista non si muove più.</summary>
+    Public Sub PauseAnimation()
+        _dragging = False
+    End Sub
 #End Region
 
 #Region "Immagine"

@@ -248,7 +248,7 @@ Partial Public Class MDI
         Else
             SaveSetting(ClassPub.Aggiornamenti.KeyReg, ClassPub.Aggiornamenti.KeySectionSettings, "RegistrationIDDemo", "")
         End If
-        ClassPub.RegisterUseEnd()
+        ClassUsoSoftware.RegisterUseEnd()
     End Sub
 
     Private Sub ApriFileProgetto_click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _

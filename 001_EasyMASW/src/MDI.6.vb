@@ -21,7 +21,7 @@ Partial Class MDI
 
 
             'Parte aggiunta in visual studio modificata per Report DLL----------------------------------------------------------------------------------------
-            Dim report = Dormeto.Report.ClassReport.getInstance(ClassRegistrazione.VersioneGPA_WP() <> ClassRegistrazione.EVersion.FULL, ClassTranslate.Translate.CurrentLanguage)
+            Dim report = ClassReport.getInstance(ClassRegistrazione.VersioneGPA_WP() <> ClassRegistrazione.EVersion.FULL, ClassTranslate.Translate.CurrentLanguage)
             ' The report flags are shared and stay set between prints, so they are assigned on
             ' every print. DEMO and TRIAL are never both true; FULL clears both. Any other value
             ' leaves them as they were.

@@ -101,13 +101,15 @@ Public Class MaswUpdater
             .WorkingDirectory = InstallDir
         }
 
-        psi.ArgumentList.Add(ah.ej(17312))
+        Dim ArgumentList As New List(Of String)
+        ArgumentList.Add(ah.ej(17312))
         ' The updater receives this process id and the current version cut to three segments.
-        psi.ArgumentList.Add(ah.ej(17340) & Process.GetCurrentProcess().Id.ToString())
-        psi.ArgumentList.Add(ah.ej(17333) & InstallDir)
-        psi.ArgumentList.Add(ah.ej(17042) & stagingDir)
-        psi.ArgumentList.Add(ah.ej(16855) & ThreeSegmentOf(CurrentVersion))
-        psi.ArgumentList.Add(ah.ej(16465) & hostExePath)
+        ArgumentList.Add(ah.ej(17340) & Process.GetCurrentProcess().Id.ToString())
+        ArgumentList.Add(ah.ej(17333) & InstallDir)
+        ArgumentList.Add(ah.ej(17042) & stagingDir)
+        ArgumentList.Add(ah.ej(16855) & ThreeSegmentOf(CurrentVersion))
+        ArgumentList.Add(ah.ej(16465) & hostExePath)
+        psi.Arguments = String.Join(" ", ArgumentList.Select(AddressOf QuoteArgument))
 
         Process.Start(psi)
     End Sub
@@ -141,6 +143,18 @@ Public Class MaswUpdater
 
     Public Shared Function DetectInstallDir() As String
         Return AppContext.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar)
+    End Function
+
+    ''' <summary>
+    ''' One argument of a command line, quoted as the started program's runtime reads it back:
+    ''' text with spaces or quotes goes in quotes, a quote becomes \" and the backslashes before a
+    ''' quote are doubled.
+    ''' </summary>
+    Private Shared Function QuoteArgument(arg As String) As String
+        If arg.Length > 0 AndAlso arg.IndexOfAny({" "c, ControlChars.Tab, """"c}) < 0 Then Return arg
+        Dim s As String = Text.RegularExpressions.Regex.Replace(arg, "(\\*)""", "$1$1\""")
+        s = Text.RegularExpressions.Regex.Replace(s, "(\\+)$", "$1$1")
+        Return """" & s & """"
     End Function
 
     Private Shared Function ParseFour(s As String) As Integer()

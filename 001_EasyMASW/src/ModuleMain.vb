@@ -120,7 +120,7 @@ err_apertura_dati:
             Using client As New Net.Http.HttpClient()
                 client.Timeout = TimeSpan.FromSeconds(3)
                 Using req = New Net.Http.HttpRequestMessage(Net.Http.HttpMethod.Head, url)
-                    Using resp = client.Send(req)
+                    Using resp = client.SendAsync(req).GetAwaiter().GetResult()
                         Return resp.StatusCode = Net.HttpStatusCode.OK
                     End Using
                 End Using
@@ -494,7 +494,7 @@ err_apertura_dati:
         Try
             Dim candidate As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, simpleName & ".dll")
             If IO.File.Exists(candidate) Then
-                Return Runtime.Loader.AssemblyLoadContext.Default.LoadFromAssemblyPath(candidate)
+                Return Assembly.LoadFrom(candidate)
             End If
         Catch
         End Try

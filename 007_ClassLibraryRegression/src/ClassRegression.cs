@@ -544,7 +544,8 @@ namespace ClassLibraryRegression
         }
 
         /// <summary>
-        /// The enum order maps to degrees 2 through 10.
+        /// The enum order maps to degrees 2 through 10. Degree1 ... Degree9 are the program's
+        /// names of the same nine choices, in the same order; either name reads back.
         /// </summary>
         public enum EDegree
         {
@@ -556,7 +557,16 @@ namespace ClassLibraryRegression
             pow7,
             pow8,
             pow9,
-            pow10
+            pow10,
+            Degree1 = pow2,
+            Degree2 = pow3,
+            Degree3 = pow4,
+            Degree4 = pow5,
+            Degree5 = pow6,
+            Degree6 = pow7,
+            Degree7 = pow8,
+            Degree8 = pow9,
+            Degree9 = pow10
         }
     }
 }
