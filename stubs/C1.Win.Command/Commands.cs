@@ -242,7 +242,8 @@ namespace C1.Win.Command
             {
                 Control c = link.Command is C1CommandControl cc ? cc.Control : ButtonOf(link);
                 if (c == null) continue;
-                if (c is Button) c.Size = new Size(c.GetPreferredSize(Size.Empty).Width, Math.Max(ClientSize.Height - 2, 1));
+                if (c is Button b)
+                    b.Size = new Size(TextRenderer.MeasureText(b.Text, b.Font).Width + (b.Image?.Width ?? 0) + 12, Math.Max(ClientSize.Height - 2, 1));
                 c.Location = new Point(x, Math.Max((ClientSize.Height - c.Height) / 2, 0));
                 x += c.Width + 2;
             }

@@ -92,8 +92,10 @@ namespace C1.Win.InputPanel
         protected virtual void ApplyAlignment() { }
 
         protected virtual int DefaultWidth => Control.GetPreferredSize(Size.Empty).Width;
+        /// <summary>Edit boxes keep the height that their font gives them.</summary>
+        int DefaultHeight => Control is TextBoxBase || Control is UpDownBase || Control is ComboBox ? Control.Height : Control.GetPreferredSize(Size.Empty).Height;
         internal int ItemWidth => width > 0 ? width : DefaultWidth;
-        internal int ItemHeight => height > 0 ? height : Control.GetPreferredSize(Size.Empty).Height;
+        internal int ItemHeight => height > 0 ? height : DefaultHeight;
 
         public override string ToString() => Text;
 
