@@ -22,7 +22,7 @@ namespace C1.Win.FlexGrid
     public enum SelectionModeEnum { Default, Row }
     public enum TextAlignEnum { LeftCenter, CenterTop, CenterCenter, RightCenter }
     public enum DrawModeEnum { Normal, OwnerDraw }
-    [Flags] public enum ClearFlags { Content = 1, Style = 2 }
+    [Flags] public enum ClearFlags { Content = 1 }
     [Flags] public enum DrawCellFlags { Background = 1, Border = 2, Content = 4, All = 7 }
 
     public delegate void RowColEventHandler(object sender, RowColEventArgs e);
