@@ -644,7 +644,7 @@ Public Module ModuleMswx
             .FVal = inv.FVal,
             .CalculatedThicknesses = inv.SpessoriCalcolati,
             .MaxSolutions = inv.NMaxSoluzioni,
-            .SortType = GetEnumName(inv, "sorttype"),
+            .SortType = GetEnumName(inv, "_tipoOrdinamento"),
             .VsEquivalent = ToDbl(GetPriv(inv, "_vseq")),
             .BedrockDepth = ToDbl(GetPriv(inv, "_Hsubstrato")),
             .Vs30 = ToDbl(GetPriv(inv, "_vs30")),
@@ -694,8 +694,8 @@ Public Module ModuleMswx
         SetPriv(inv, "modicalcolo", dto.CalcMode)
         SetPriv(inv, "_solCorrente", dto.CurrentSolution)
         SetPriv(inv, "_nVels", dto.NVels)
-        ' An empty name, a missing field or an unknown enum name leaves sorttype unchanged.
-        SetEnumFromName(inv, "sorttype", dto.SortType)
+        ' An empty name, a missing field or an unknown enum name leaves _tipoOrdinamento unchanged.
+        SetEnumFromName(inv, "_tipoOrdinamento", dto.SortType)
 
         ' Strati
         Dim strati As New ArrayList()
@@ -714,7 +714,7 @@ Public Module ModuleMswx
         ' Ricostruisci gli array per-strato e ridimensiona SpessoriCalcolati
         ' se ha meno elementi degli strati.
         If nS > 0 Then
-            SetPriv(inv, "VS", New Double(nS - 1) {})
+            SetPriv(inv, "vs", New Double(nS - 1) {})
             SetPriv(inv, "_VsFit", New Double(nS - 1) {})
             SetPriv(inv, "_PesoGr", New Double(nS - 1) {})
             SetPriv(inv, "_ordinamento", New Double(nS - 1) {})
