@@ -1,6 +1,6 @@
 // Stand-in for Dormeto.xDirectCad, the maker's CAD library: GCadPrint, the print preview of a
 // DirectCAD document, with its settings. The drawing is fitted to the page inside the margin
-// and can be sent to a printer.
+// and can be sent to a printer. The preview is drawn on an A4 page image, so it needs no printer.
 using System;
 using System.Drawing;
 using System.Drawing.Printing;
@@ -58,6 +58,7 @@ namespace Dormeto.xDirectCad
         private readonly DirectCAD _doc;
         private readonly GCadPrintSettings _settings;
         private readonly PrintDocument _print = new PrintDocument { DocumentName = "Drawing" };
+        private readonly Bitmap _page = new Bitmap(827, 1169); // A4 in hundredths of an inch
 
         public GCadPrint(DirectCAD document, GCadPrintSettings settings)
         {
@@ -67,7 +68,13 @@ namespace Dormeto.xDirectCad
             _print.PrintPage += PrintPage;
             Text = "Print preview";
             Size = new Size(800, 650);
-            var preview = new PrintPreviewControl { Dock = DockStyle.Fill, Document = _print };
+            using (Graphics g = Graphics.FromImage(_page))
+            {
+                g.Clear(Color.White);
+                g.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias;
+                Render(g, new RectangleF(100, 100, 627, 969));
+            }
+            var preview = new PictureBox { Dock = DockStyle.Fill, Image = _page, SizeMode = PictureBoxSizeMode.Zoom, BackColor = Color.Gray };
             var tools = new ToolStrip();
             tools.Items.Add("Print", null, (s, e) =>
             {
@@ -81,7 +88,12 @@ namespace Dormeto.xDirectCad
 
         private void PrintPage(object sender, PrintPageEventArgs e)
         {
-            RectangleF area = e.MarginBounds;
+            Render(e.Graphics, e.MarginBounds);
+            e.HasMorePages = false;
+        }
+
+        private void Render(Graphics g, RectangleF area)
+        {
             float m = _settings.MarginHundredths;
             area.Inflate(-m, -m);
             RectangleF world = _doc.MaxExtendRect;
@@ -92,14 +104,17 @@ namespace Dormeto.xDirectCad
                 double s = _doc.ViewNow.Scale * _settings.ScalePercent / 100;
                 v = new CadView { Scale = s, X0 = world.X + world.Width / 2 - (area.X + area.Width / 2) / s, Y0 = world.Y + world.Height / 2 + (area.Y + area.Height / 2) / s };
             }
-            e.Graphics.SetClip(area);
-            _doc.Paint(e.Graphics, v, _settings.LineWidth);
-            e.HasMorePages = false;
+            g.SetClip(area);
+            _doc.Paint(g, v, _settings.LineWidth);
         }
 
         protected override void Dispose(bool disposing)
         {
-            if (disposing) _print.Dispose();
+            if (disposing)
+            {
+                _print.Dispose();
+                _page.Dispose();
+            }
             base.Dispose(disposing);
         }
     }
