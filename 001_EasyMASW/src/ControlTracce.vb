@@ -276,11 +276,6 @@ Public Class ControlTracce
         Return Progetto.InputDati.TracceElaborazione(Indice)
     End Function
 
-    Private Sub ControlTracce_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ButtonUndo.Enabled = False
-        ButtonRedo.Enabled = False
-    End Sub
-
     Private Sub MenuInCoda_Click(sender As Object, e As EventArgs) Handles MenuInCoda.Click, ButtonImporta.ButtonClick
         ImportaTracce(ClassInputDati.EnumInsert.ECoda)
     End Sub
