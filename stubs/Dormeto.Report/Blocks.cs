@@ -114,11 +114,11 @@ namespace Dormeto.Report
 
         public override bool Print(Graphics g, Rectangle area, ref float y, ref int row)
         {
-            int i = 0;
+            int i = 0, none = 0;
             foreach (Paragraph p in Lines())
             {
                 if (i++ < row) continue;
-                if (!p.Print(g, area, ref y, ref row)) return false;
+                if (!p.Print(g, area, ref y, ref none)) return false;
                 row = i;
             }
             return true;

@@ -13,7 +13,7 @@ using TXTextControl;
 
 namespace Dormeto.Report
 {
-    public partial class ClassPrintReport
+    public class ClassPrintReport
     {
         public enum EnumAlign { eaLeft, eaCenter, eaRight }
 
@@ -120,7 +120,7 @@ namespace Dormeto.Report
             _form.Show();
         }
 
-        public void SaveDoc(string path) => File.WriteAllText(path, BuildRtf(), Encoding.ASCII);
+        internal void SaveDoc(string path) => File.WriteAllText(path, BuildRtf(), Encoding.ASCII);
 
         internal string Mark => DEMO ? "DEMO" : TRIAL ? "TRIAL" : null;
 

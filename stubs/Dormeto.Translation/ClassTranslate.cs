@@ -69,7 +69,7 @@ namespace Dormeto.Translation
                 }
                 return _language;
             }
-            set
+            internal set
             {
                 if (Array.IndexOf(Codes, value) < 0) throw new ArgumentException("Unknown language: " + value);
                 Directory.CreateDirectory(SettingsFolder);

@@ -11,8 +11,8 @@ namespace Dormeto.xDirectCad
 {
     public static class PrintValues
     {
-        public enum DrawMeasureUnits { Centimeters, Millimeters, Inches }
-        public enum DrawingPosition { Fit, Center }
+        public enum DrawMeasureUnits { Centimeters }
+        public enum DrawingPosition { Fit }
     }
 
     public class GCadPrint : Form
@@ -21,8 +21,8 @@ namespace Dormeto.xDirectCad
         {
             private readonly object[] _initial;
 
-            // margin in the measure units, scale in percent (used when not fitted), line width in
-            // hundredths of an inch.
+            // margin in the measure units, scale in percent (the drawing is always fitted to the
+            // page here), line width in hundredths of an inch.
             public GCadPrintSettings(string language, PrintValues.DrawMeasureUnits units, float margin, float scalePercent,
                 PrintValues.DrawingPosition position, int copies, float lineWidth)
             {
@@ -51,8 +51,7 @@ namespace Dormeto.xDirectCad
             }
 
             // The margin in hundredths of an inch.
-            internal float MarginHundredths =>
-                Margin * (Units == PrintValues.DrawMeasureUnits.Centimeters ? 100 / 2.54f : Units == PrintValues.DrawMeasureUnits.Millimeters ? 10 / 2.54f : 100);
+            internal float MarginHundredths => Margin * 100 / 2.54f;
         }
 
         private readonly DirectCAD _doc;
@@ -96,16 +95,8 @@ namespace Dormeto.xDirectCad
         {
             float m = _settings.MarginHundredths;
             area.Inflate(-m, -m);
-            RectangleF world = _doc.MaxExtendRect;
-            CadView v = CadView.Fit(world, area);
-            if (_settings.Position != PrintValues.DrawingPosition.Fit)
-            {
-                // The scale asked for, 100 % being the screen's pixels per unit, centred.
-                double s = _doc.ViewNow.Scale * _settings.ScalePercent / 100;
-                v = new CadView { Scale = s, X0 = world.X + world.Width / 2 - (area.X + area.Width / 2) / s, Y0 = world.Y + world.Height / 2 + (area.Y + area.Height / 2) / s };
-            }
             g.SetClip(area);
-            _doc.Paint(g, v, _settings.LineWidth);
+            _doc.Paint(g, CadView.Fit(_doc.MaxExtendRect, area), _settings.LineWidth);
         }
 
         protected override void Dispose(bool disposing)

@@ -21,7 +21,7 @@ namespace Dormeto.xDirectCad.DormeToCad.Objects
 
         public string Label { get; set; } = "";
         public bool Visible { get; set; } = true;
-        public Color Color { get; set; } = DirectCAD.Default?.ForeColor ?? Color.Black;
+        internal Color Color { get; set; } = DirectCAD.Default?.ForeColor ?? Color.Black;
 
         // Repaints the document the object belongs to.
         public void Invalidate() => Owner?.DrawAll();
@@ -91,9 +91,9 @@ namespace Dormeto.xDirectCad.DormeToCad.Objects
 
         public GCadPoint[] Vertex => _vertex.ToArray();
         public int VertexCount => _vertex.Count;
-        public bool Closed { get; private set; }
+        internal bool Closed { get; private set; }
         public bool ShowGrips { get; set; }
-        public Color FillColor { get; set; } = Color.Empty;
+        internal Color FillColor { get; set; } = Color.Empty;
 
         public Color BorderColor
         {
@@ -162,7 +162,7 @@ namespace Dormeto.xDirectCad.DormeToCad.Objects
 
         public string Text { get; set; } = "";
         public double Height { get; set; } = DirectCAD.Default?.FontDefault.Size ?? 1;
-        public double Angle { get; set; }
+        internal double Angle { get; set; }
         public GCadPoint InsertPoint { get; set; } = new GCadPoint();
 
         // The font of the text, its size being the text height.
@@ -205,7 +205,7 @@ namespace Dormeto.xDirectCad.DormeToCad.Objects
     }
 
     // An arc of circle, angles in degrees counter-clockwise from the x axis.
-    public class GCadArc : GCadObjBase
+    internal class GCadArc : GCadObjBase
     {
         public GCadPoint Center { get; set; } = new GCadPoint();
         public double Radius { get; set; }
