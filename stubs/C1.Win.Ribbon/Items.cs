@@ -51,7 +51,7 @@ namespace C1.Win.Ribbon
 
     public class RibbonItem : Component
     {
-        private static readonly ToolTip tips = new ToolTip();
+        internal static readonly ToolTip Tips = new ToolTip();
         private readonly Dictionary<Control, ViewStyle> views = new Dictionary<Control, ViewStyle>();
         private readonly Dictionary<int, Tuple<Image, Image>> scaled = new Dictionary<int, Tuple<Image, Image>>();
         private string name, text = "", toolTip;
@@ -107,7 +107,7 @@ namespace C1.Win.Ribbon
             v.Name = name ?? "";
             v.Enabled = enabled;
             v.Visible = visible;
-            tips.SetToolTip(v, toolTip?.Replace('⁞', ' '));
+            Tips.SetToolTip(v, toolTip?.Replace('⁞', ' '));
         }
 
         /// <summary>Brings every view up to date, on the thread that owns it.</summary>
@@ -181,7 +181,6 @@ namespace C1.Win.Ribbon
         internal override Control CreateView(ViewStyle s)
         {
             var b = Flat(new CheckBox { Appearance = Appearance.Button, AutoCheck = false });
-            b.FlatAppearance.CheckedBackColor = Color.LightSkyBlue;
             b.Click += (o, e) => { if (!Enabled) return; Pressed = !Pressed; PerformClick(); };
             return b;
         }
@@ -192,6 +191,7 @@ namespace C1.Win.Ribbon
             var b = (CheckBox)v;
             Ui.Fit(b, FitButton(b, s));
             b.Checked = pressed;
+            b.BackColor = pressed ? Color.LightSkyBlue : Color.Transparent;
         }
     }
 
@@ -383,6 +383,12 @@ namespace C1.Win.Ribbon
             row.MouseEnter += (o, e) => { if (AllowSelection) row.BackColor = Color.LightSkyBlue; };
             row.MouseLeave += (o, e) => row.BackColor = Color.Transparent;
             return row;
+        }
+
+        internal override void UpdateView(Control v, ViewStyle s)
+        {
+            base.UpdateView(v, s);
+            foreach (Control c in v.Controls) Tips.SetToolTip(c, ToolTip);
         }
     }
 
