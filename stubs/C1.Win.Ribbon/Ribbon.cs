@@ -132,7 +132,7 @@ namespace C1.Win.Ribbon
     public class C1Ribbon : Control, ISupportInitialize
     {
         private readonly RowPanel header = new RowPanel(2, false, true) { Dock = DockStyle.Top, Height = 26 };
-        private readonly RowPanel body = new RowPanel(3, false, false) { Dock = DockStyle.Fill, BackColor = Color.White };
+        private readonly RowPanel body = new RowPanel(3, false, false) { Dock = DockStyle.Fill, BackColor = Color.White, AutoScroll = true };
         private RibbonApplicationMenu applicationMenu = new RibbonApplicationMenu { Text = "File" };
         private RibbonQat qat = new RibbonQat();
         private RibbonGroupCollection shownGroups;
@@ -283,7 +283,7 @@ namespace C1.Win.Ribbon
         protected override void OnLayout(LayoutEventArgs e)
         {
             var shown = Controls.Cast<Control>().Where(Ui.Shown).ToList();
-            int x = 2, h = 0;
+            int x = 2 + AutoScrollPosition.X, h = 0;
             for (int i = 0; i < shown.Count; i++)
             {
                 var c = shown[i];
@@ -295,6 +295,7 @@ namespace C1.Win.Ribbon
             }
             if (AutoWidth) Ui.Fit(this, new Size(x, Dock == DockStyle.None ? h + 2 : Height));
             else if (Dock == DockStyle.None) Ui.Fit(this, new Size(x, h + 2));
+            if (AutoScroll) base.OnLayout(e);
         }
     }
 
