@@ -13,6 +13,7 @@ using C1.Framework;
 
 namespace C1.Win.Ribbon
 {
+    /// <summary>How an item may shrink when its group lacks room; this ribbon never shrinks groups (it scrolls).</summary>
     public enum SupportedGroupSizing { LargeImageOnly, TextAlwaysVisible }
 
     public delegate void RibbonEventHandler(object sender, RibbonEventArgs e);
