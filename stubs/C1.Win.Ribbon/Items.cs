@@ -115,7 +115,7 @@ namespace C1.Win.Ribbon
         internal void Sync()
         {
             foreach (var kv in views.ToArray())
-                if (kv.Key.IsHandleCreated && kv.Key.InvokeRequired) kv.Key.BeginInvoke((Action)(() => UpdateView(kv.Key, kv.Value)));
+                if (kv.Key.IsHandleCreated && kv.Key.InvokeRequired) kv.Key.BeginInvoke((Action)(() => { if (!kv.Key.IsDisposed) UpdateView(kv.Key, kv.Value); }));
                 else UpdateView(kv.Key, kv.Value);
         }
 
