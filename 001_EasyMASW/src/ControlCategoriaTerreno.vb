@@ -510,6 +510,7 @@ Public Class ControlCategoriaTerreno
         End If
 
         LblTipoSuolo.Text = st
+        CDrawCatTerreni.CaricaDati(ModuleMain.Progetto.CategoriaSuolo)
 
 
     End Sub
@@ -587,6 +588,7 @@ Public Class ControlCategoriaTerreno
 
         ChkPossibileTipoE.Enabled = chkE
         LblTipoSuolo.Text = st
+        CDrawCatTerreni.CaricaDati(ModuleMain.Progetto.CategoriaSuolo)
     End Sub
 
 #End Region
