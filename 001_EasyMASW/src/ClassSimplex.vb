@@ -52,7 +52,7 @@
     ''' </summary>
     Public Sub Setup(DatiX As Double(), DatiY As Double(), NPar As Long, Vinit() As Double, CostraintMin() As Double, CostraintMax() As Double, VsIncreasing As Boolean())
 
-        NPAR = NPar
+        Me.NPAR = NPar
         ReDim XDati(UBound(DatiX))
         ReDim YDati(UBound(DatiY))
 
