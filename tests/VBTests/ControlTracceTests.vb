@@ -1,0 +1,96 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports EasyMASW
+Imports FileStandard.SEG2
+Imports Xunit
+
+' The traces panel (jobs H1-H2): a trace file imported into the project and onto the
+' seismogram, then the list edited and the edits undone. Both tests set the program's project.
+<Collection("ModuleMain.Progetto")>
+Public Class ControlTracceTests
+    ''' <summary>
+    ''' A new project, and the panel joined to its view as the main window joins them.
+    ''' </summary>
+    Private Shared Function Pannello() As ControlTracce
+        Progetto = New ClassProgetto()
+        ProgettoSalvato = CType(Progetto.Clone(), ClassProgetto)
+        Dim P As New ControlTracce()
+        P.SetControlDrawTracce(New ControlDrawTracce())
+        Return P
+    End Function
+
+    ''' <summary>
+    ''' Three traces 0.5 ms apart; receivers at 10, 12 and 14 m, the source at 5 m.
+    ''' </summary>
+    Private Shared Function FileSeg2() As String
+        Dim seg As New ClassSeg2()
+        seg.StringTerminator = New Byte() {0, 0}
+        seg.Tracce = New List(Of ClassTracciaSeg2)
+        For t As Integer = 0 To 2
+            Dim tr As New ClassTracciaSeg2(seg.SizeOfStringTerminator, seg.StringTerminator, seg.SizeOfLineTerminator, seg.LineTerminator)
+            tr.CHANNEL_NUMBER = CStr(t + 1)
+            tr.SAMPLE_INTERVAL = "0.0005"
+            tr.RECEIVER_LOCATION = CStr(10 + 2 * t)
+            tr.SOURCE_LOCATION = "5"
+            tr.Samples = {t + 1, -0.5, 0.25, 0}
+            seg.Tracce.Add(tr)
+        Next
+        Dim f As String = Path.Combine(Path.GetTempPath(), "VBTests_" & Guid.NewGuid().ToString("N") & ".sg2")
+        seg.ToFile(f)
+        Return f
+    End Function
+
+    Private Shared Function Ordine() As Integer()
+        Return Progetto.InputDati.TracceElaborazione.Cast(Of ClassInputDati.ClassTraccia)().Select(Function(t) t.ID).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Importing_a_Seg2_file_puts_its_traces_and_geometry_in_the_project_and_on_the_view()
+        Dim P As ControlTracce = Pannello()
+        Assert.True(P.ImportaFile({FileSeg2()}, ControlTracce.EFormatoTraccia.SEG2, ClassInputDati.EnumInsert.ECoda))
+
+        Dim Dati As ClassInputDati = Progetto.InputDati
+        Assert.Equal(3, Dati.TracceElaborazione.Count)
+        Assert.Equal(0.0005, Dati.SampleInterval, 9)
+        Assert.Equal(2.0F, Dati.InterdistanzaGeofoni)
+        Assert.Equal(5.0F, Dati.DistanzaSorgenteGeofono)
+        Assert.Equal(New Object() {3.0, -0.5, 0.25, 0.0}, CType(Dati.TracceElaborazione(2), ClassInputDati.ClassTraccia).Samples.ToArray())
+
+        Dim Documento = P.CdrawTracce.AxVDPro1.ActiveDocument
+        Dim Etichette = Documento.GetObjectList.Select(Function(o) o.Label).ToList()
+        For Each Id As Integer In Ordine()
+            Assert.Contains(Id & "_TR", Etichette)
+        Next
+        Assert.Equal(3, P.CheckedListBoxTracce.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Moving_deleting_and_inverting_follow_the_model_and_undo_restores_each_step()
+        Dim P As ControlTracce = Pannello()
+        P.ImportaFile({FileSeg2()}, ControlTracce.EFormatoTraccia.SEG2, ClassInputDati.EnumInsert.ECoda)
+        Dim Inizio() As Integer = Ordine()
+        Dim Lista As CheckedListBox = P.CheckedListBoxTracce
+
+        Lista.SelectedIndex = 0
+        P.ButtonGiu.PerformClick()
+        Assert.Equal({Inizio(1), Inizio(0), Inizio(2)}, Ordine())
+        Assert.Equal(1, Lista.SelectedIndex)
+
+        P.ButtonElimina.PerformClick()
+        Assert.Equal({Inizio(1), Inizio(2)}, Ordine())
+
+        P.CheckBoxInvertiTracce.Checked = True
+        Assert.Equal({Inizio(2), Inizio(1)}, Ordine())
+        Assert.True(Progetto.InputDati.TracceInvertite)
+
+        P.ButtonUndo.PerformClick()
+        Assert.Equal({Inizio(1), Inizio(2)}, Ordine())
+        Assert.False(Progetto.InputDati.TracceInvertite)
+        Assert.False(P.CheckBoxInvertiTracce.Checked)
+        P.ButtonUndo.PerformClick()
+        P.ButtonUndo.PerformClick()
+        Assert.Equal(Inizio, Ordine())
+        P.ButtonRedo.PerformClick()
+        Assert.Equal({Inizio(1), Inizio(0), Inizio(2)}, Ordine())
+    End Sub
+End Class
