@@ -60,13 +60,14 @@ Partial Public Class ControlDrawInversione
 
     Public Sub New()
         InitializeComponent()
+        ' Titles and ranges are set here rather than on Load, which comes when the view is first
+        ' shown and would wipe what was drawn before.
+        ClearChart()
         AgganciaHandlerColori()
     End Sub
 
     Private Sub ControlDrawInversione_Load(sender As Object, e As EventArgs) Handles Me.Load
         Translation.ClassTranslate.Translate().translateControls(Me.Controls)
-        ClearChart()
-        Me.chartInversione.SetPalette(ControlDrawSpettri.PaletteCorrente())
     End Sub
 
 #Region "Spettro e curve teoriche"
