@@ -59,6 +59,9 @@ Public Class ControlCategoriaTerrenoEdit
             .Item(0, 2) = "A [m]"
             .Item(0, 3) = "Spessore [m]"
             .Item(0, 4) = "Vs [m/s]"
+            For c As Integer = 1 To 4
+                .Cols(c).Width = 90
+            Next
             Dim quota As Double = 0
             For i As Integer = 0 To inv.Strati.Count - 1
                 Dim s As ClassInversion.ClassStratoInversione = inv.Strati(i)
