@@ -54,7 +54,7 @@ namespace C1.Win.InputPanel
             breakType = defaultBreak;
             if (control == null) return;
             control.Click += (s, e) => OnClick(e);
-            control.TextChanged += (s, e) => TextChanged?.Invoke(this, e);
+            control.TextChanged += (s, e) => { if (!Quiet) TextChanged?.Invoke(this, e); };
             control.Validated += (s, e) => Validated?.Invoke(this, e);
             control.MouseEnter += (s, e) => MouseEnter?.Invoke(this, e);
             control.KeyDown += (s, e) => KeyDown?.Invoke(this, e);
@@ -62,6 +62,9 @@ namespace C1.Win.InputPanel
 
         /// <summary>The control that shows the item (none for a combo box option).</summary>
         internal Control Control { get; }
+
+        /// <summary>Values set while the item's panel is being initialized raise no change events.</summary>
+        internal bool Quiet => Control?.Parent is C1InputPanel panel && panel.Initializing;
 
         public string Name { get; set; }
         public string Text { get => Control?.Text ?? text; set { if (Control != null) Control.Text = value; else text = value ?? ""; OnModified(true); } }
@@ -132,7 +135,7 @@ namespace C1.Win.InputPanel
 
     public class InputCheckBox : InputComponent
     {
-        public InputCheckBox() : base(new CheckBox(), BreakType.Row) { ((CheckBox)Control).CheckedChanged += (s, e) => CheckedChanged?.Invoke(this, e); }
+        public InputCheckBox() : base(new CheckBox(), BreakType.Row) { ((CheckBox)Control).CheckedChanged += (s, e) => { if (!Quiet) CheckedChanged?.Invoke(this, e); }; }
         public bool Checked { get => ((CheckBox)Control).Checked; set => ((CheckBox)Control).Checked = value; }
         public CheckState CheckState { get => ((CheckBox)Control).CheckState; set => ((CheckBox)Control).CheckState = value; }
         public event EventHandler CheckedChanged;
@@ -148,7 +151,7 @@ namespace C1.Win.InputPanel
     /// <summary>A radio button; the radio buttons of one panel form one group. SelectedIndexChanged is raised when Checked changes.</summary>
     public class InputRadioButton : InputComponent
     {
-        public InputRadioButton() : base(new RadioButton(), BreakType.Row) { ((RadioButton)Control).CheckedChanged += (s, e) => SelectedIndexChanged?.Invoke(this, e); }
+        public InputRadioButton() : base(new RadioButton(), BreakType.Row) { ((RadioButton)Control).CheckedChanged += (s, e) => { if (!Quiet) SelectedIndexChanged?.Invoke(this, e); }; }
         public bool Checked { get => ((RadioButton)Control).Checked; set => ((RadioButton)Control).Checked = value; }
         public event EventHandler SelectedIndexChanged;
 
@@ -176,7 +179,7 @@ namespace C1.Win.InputPanel
         {
             combo = (ComboBox)Control;
             Items.Changed += resize => Refill();
-            combo.SelectedIndexChanged += (s, e) => { if (!refilling) SelectedIndexChanged?.Invoke(this, e); };
+            combo.SelectedIndexChanged += (s, e) => { if (!refilling && !Quiet) SelectedIndexChanged?.Invoke(this, e); };
             combo.SelectionChangeCommitted += (s, e) => ChangeCommitted?.Invoke(this, e);
         }
 
@@ -221,7 +224,7 @@ namespace C1.Win.InputPanel
         public InputNumericBox() : base(new NumericUpDown(), BreakType.Row)
         {
             box = (NumericUpDown)Control;
-            box.ValueChanged += (s, e) => ValueChanged?.Invoke(this, e);
+            box.ValueChanged += (s, e) => { if (!Quiet) ValueChanged?.Invoke(this, e); };
         }
 
         public decimal Minimum { get => box.Minimum; set => box.Minimum = value; }
@@ -298,6 +301,8 @@ namespace C1.Win.InputPanel
         public AutoSizeElement AutoSizeElement { get => autoSizeElement; set { autoSizeElement = value; Sync(true); } }
 
         protected override Size DefaultSize => new Size(300, 100);
+
+        internal bool Initializing => initDepth > 0;
 
         public void BeginInit() => initDepth++;
         public void EndInit() { if (--initDepth == 0) Sync(true); }
