@@ -13,20 +13,17 @@ fi
 command -v dotnet >/dev/null || { echo "the .NET SDK (dotnet) is required"; exit 1; }
 
 export MONO_IOMAP=all DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
-projects=(tests/CSharpTests/CSharpTests.csproj)
-[ -f tests/VBTests/VBTests.vbproj ] && projects+=(tests/VBTests/VBTests.vbproj)
-for p in "${projects[@]}"; do
-  dotnet build "$p" -nologo -v q -clp:ErrorsOnly || { echo "build failed: $p"; echo "0 passed, 1 failed"; exit 1; }
-done
+projects=(tests/CSharpTests/CSharpTests.csproj tests/VBTests/VBTests.vbproj)
+dotnet build EasyMASW.sln -nologo -v q -clp:ErrorsOnly || { echo "build failed"; echo "0 passed, 1 failed"; exit 1; }
 
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 rm -rf test-results; mkdir -p test-results
-status=0
+dlls=()
 for p in "${projects[@]}"; do
-  name=$(basename "$p"); name=${name%.*}
-  dll="$(dirname "$p")/bin/Debug/net48/$name.dll"
-  xvfb-run -a mono "$runner" "$dll" -noappdomain -xml "test-results/$name.xml" || status=1
+  name=$(basename "$p"); dlls+=("$(dirname "$p")/bin/Debug/net48/${name%.*}.dll")
 done
+status=0
+xvfb-run -a mono "$runner" "${dlls[@]}" -noappdomain -parallel none -xml test-results/tests.xml || status=1
 python3 - "$status" <<'PY'
 import glob, sys, xml.etree.ElementTree as ET
 p = f = 0
