@@ -8,6 +8,7 @@ Imports Xunit
 ''' Tests of 001's own code that the other parts rest on: the licence gate, number reading, the
 ''' regression degree of the spectrum panel and the recent-files list.
 ''' </summary>
+<Collection("ModuleMain.Progetto")>
 Public Class OwnCodeTests
 
     <Fact>
@@ -27,6 +28,39 @@ Public Class OwnCodeTests
     <InlineData(3, 3.0)>
     Public Sub ValrReadsNumbersAsCallersPassThem(value As Object, expected As Double)
         Assert.Equal(expected, ClassPub.Valr(value))
+    End Sub
+
+    <Fact>
+    Public Sub RegressionDegreeChosenInSpectrumPanelReachesClassRegression()
+        ModuleMain.Progetto = New ClassProgetto()
+        Dim s = ModuleMain.Progetto.Spettri
+        ' Ten frequencies from 5 Hz, twenty velocities from 100 m/s: the map peaks on a velocity
+        ' that falls from 250 to 160 m/s as the frequency rises.
+        Dim mappa(19)() As Double
+        For j As Integer = 0 To 19
+            mappa(j) = New Double(9) {}
+            For i As Integer = 0 To 9
+                mappa(j)(i) = If(j = 15 - i, 1.0, 0.1)
+            Next
+        Next
+        s.Mappa = mappa
+        s.df = 1 : s.dv = 10 : s.Fmin = 5 : s.Vmin = 100 : s.Vmax = 1000
+        ModuleMain.Progetto.InputDati.InterdistanzaGeofoni = 2.5
+
+        Using panel As New ControlSpettri(), disegno As New ControlDrawSpettri()
+            panel.SetControlDrawSpettri(disegno)
+            Dim combo = CType(GetType(ControlSpettri).GetProperty("ComboPolinomio", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(panel),
+                              C1.Win.InputPanel.InputComboBox)
+            ' The third entry of the combo is a degree-4 polynomial.
+            combo.SelectedIndex = 2
+        End Using
+
+        Assert.Equal(4, s.gradoapprossimazionepol)
+        Assert.Equal(ClassRegression.EDegree.Degree3, s.Regression.PowSel)
+        ' The degree is saved by name and must read back.
+        Dim lettoDalFile As ClassRegression.EDegree
+        Assert.True([Enum].TryParse(s.Regression.PowSel.ToString(), lettoDalFile))
+        Assert.Equal(ClassRegression.EDegree.Degree3, lettoDalFile)
     End Sub
 
     <Fact>
