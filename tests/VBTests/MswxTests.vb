@@ -1,11 +1,12 @@
 Imports System.Drawing
 Imports System.IO
 Imports System.Reflection
+Imports System.Windows.Forms
 Imports EasyMASW
 Imports Xunit
 
-' The project job: Save writes the .mswx archive as ModuleMain.Salva calls it, and Open reads it
-' as ModuleMain.Apri calls it. Save is gated in the DEMO edition: the tests start behind the gate.
+' The project job: Save writes the .mswx archive as ModuleMain.Salva calls it, and ModuleMain.Apri
+' reads it back. Save is gated in the DEMO edition: the tests start behind the gate.
 <Collection("ModuleMain.Progetto")>
 Public Class MswxTests
     Private Shared Function TempFile(name As String) As String
@@ -143,20 +144,21 @@ Public Class MswxTests
 
     <Fact>
     Public Sub Save_then_Open_gives_back_the_project_field_by_field()
+        ' Apri fills the main window from the project, as in the running program, where the window is made first.
+        Dim main As MDI = EasyMASW.My.MyProject.Forms.MDI
         Dim f As String = TempFile("prova.mswx")
         Dim p As ClassProgetto = Progetto(f)
         Dim colori As ClassColori = ClassColori.getIstanza().Clone()
         colori.ColoreModo_2 = Color.FromArgb(12, 34, 56)
         ModuleMswx.Save(p, colori, 5, 50, f)
 
-        ' Apri goes on to fill the main window from the project; the tests have no main window.
         ClassColori.getIstanza().ColoreModo_2 = Color.Black
-        Dim back As ModuleMswx.MswxLoadResult = ModuleMswx.Open(f)
+        Assert.Equal(DialogResult.OK, ModuleMain.Apri(f))
 
-        AssertSame(p, back.Progetto, "Progetto")
-        Assert.Equal(Color.FromArgb(12, 34, 56).ToArgb(), back.Colori.ColoreModo_2.ToArgb())
-        Assert.Equal(5.0F, back.PassoX)
-        Assert.Equal(50.0F, back.PassoY)
+        AssertSame(p, ModuleMain.Progetto, "Progetto")
+        Assert.Equal(Color.FromArgb(12, 34, 56).ToArgb(), ClassColori.getIstanza().ColoreModo_2.ToArgb())
+        Assert.Equal("5", main.getTextPassoX.Text)
+        Assert.Equal("50", main.getTextPassoY.Text)
     End Sub
 
     <Fact>
