@@ -712,9 +712,17 @@ Public Module ModuleMswx
         SetPriv(inv, "nlayers", nS)
 
         ' Ricostruisci gli array per-strato e ridimensiona SpessoriCalcolati
-        ' se ha meno elementi degli strati.
+        ' se ha meno elementi degli strati. Vs and densities are taken from the layers as
+        ' ExecuteInversion takes them, since GetVelocita reads them for the saved solutions.
         If nS > 0 Then
-            SetPriv(inv, "vs", New Double(nS - 1) {})
+            Dim vsStrati(nS - 1) As Double, rhoStrati(nS - 1) As Double
+            For j As Integer = 0 To nS - 1
+                Dim s As ClassInversion.ClassStratoInversione = CType(strati(j), ClassInversion.ClassStratoInversione)
+                vsStrati(j) = s.VsIniziale
+                rhoStrati(j) = If(s.Falda, s.PesoSaturoUnitaVolume, s.PesoUnitaVolume)
+            Next
+            SetPriv(inv, "vs", vsStrati)
+            SetPriv(inv, "rho", rhoStrati)
             SetPriv(inv, "_VsFit", New Double(nS - 1) {})
             SetPriv(inv, "_PesoGr", New Double(nS - 1) {})
             SetPriv(inv, "_ordinamento", New Double(nS - 1) {})

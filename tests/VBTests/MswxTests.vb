@@ -104,7 +104,7 @@ Public Class MswxTests
     End Function
 
     ' Open rebuilds these from the layers instead of reading them: the inversion's working arrays.
-    Private Shared ReadOnly Rebuilt As String() = {"ClassInversion.nlayers", "ClassInversion.vs"}
+    Private Shared ReadOnly Rebuilt As String() = {"ClassInversion.nlayers", "ClassInversion.vs", "ClassInversion.rho"}
 
     ' Field by field: ClassProgetto.Equals compares serialized bytes, which also differ by list
     ' capacities and shared strings. Nothing and an empty list hold the same project; colours
@@ -156,6 +156,11 @@ Public Class MswxTests
         Assert.Equal(DialogResult.OK, ModuleMain.Apri(f))
 
         AssertSame(p, ModuleMain.Progetto, "Progetto")
+        ' The solutions' curves (GetVelocita) read each layer's Vs and density from the rebuilt arrays.
+        Dim inv As ClassInversion = ModuleMain.Progetto.Inversione
+        Dim strati = inv.Strati.Cast(Of ClassInversion.ClassStratoInversione)()
+        Assert.Equal(strati.Select(Function(s) s.VsIniziale), CType(GetType(ClassInversion).GetField("vs", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(inv), Double()))
+        Assert.Equal(strati.Select(Function(s) If(s.Falda, s.PesoSaturoUnitaVolume, s.PesoUnitaVolume)), CType(GetType(ClassInversion).GetField("rho", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(inv), Double()))
         Assert.Equal(Color.FromArgb(12, 34, 56).ToArgb(), ClassColori.getIstanza().ColoreModo_2.ToArgb())
         Assert.Equal("5", main.getTextPassoX.Text)
         Assert.Equal("50", main.getTextPassoY.Text)
