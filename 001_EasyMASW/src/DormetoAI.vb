@@ -41,29 +41,28 @@ Namespace DormetoAI
         ''' Opens DormetoAI's site in the browser (setting SitoWeb).
         ''' </summary>
         Public Sub OpenSite()
-            Process.Start(New ProcessStartInfo(My.Settings.SitoWeb) With {.UseShellExecute = True})
+            ClassPub.ShowGeoApp()
         End Sub
 
     End Module
 
     Public Class AIPromoInfoBar
+        Inherits InfoBar
 
         Private ReadOnly _key As String
 
         Public Sub New(ByVal key As String)
-            InitializeComponent()
             _key = key
             LabelTesto.Text = "DormetoAI: l'assistente che risponde alle domande sul programma."
+            ButtonAzione.Text = "Scopri"
         End Sub
 
         Private Sub ButtonAzione_Click(sender As Object, e As EventArgs) Handles ButtonAzione.Click
             Promo.OpenSite()
         End Sub
 
-        Private Sub ButtonChiudi_Click(sender As Object, e As EventArgs) Handles ButtonChiudi.Click
+        Protected Overrides Sub OnChiusa()
             Promo.SetFlag(_key)
-            Parent?.Controls.Remove(Me)
-            Dispose()
         End Sub
 
     End Class

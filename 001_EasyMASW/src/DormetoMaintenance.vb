@@ -31,19 +31,15 @@ Namespace DormetoMaintenance
     End Module
 
     Public Class MaintenanceInfoBar
+        Inherits InfoBar
 
         Public Sub New(ByVal scaduta As Boolean, ByVal expiration As Date)
-            InitializeComponent()
             LabelTesto.Text = String.Format(If(scaduta, "La manutenzione è scaduta il {0:d}.", "La manutenzione scade il {0:d}."), expiration)
+            ButtonAzione.Text = "Rinnova"
         End Sub
 
         Private Sub ButtonAzione_Click(sender As Object, e As EventArgs) Handles ButtonAzione.Click
-            Process.Start(New ProcessStartInfo(My.Settings.SitoWeb) With {.UseShellExecute = True})
-        End Sub
-
-        Private Sub ButtonChiudi_Click(sender As Object, e As EventArgs) Handles ButtonChiudi.Click
-            Parent?.Controls.Remove(Me)
-            Dispose()
+            ClassPub.ShowGeoApp()
         End Sub
 
     End Class
