@@ -64,7 +64,7 @@ Public Module ClassPub
     Public Function Valr(ByVal value As Object) As Double
         If value Is Nothing OrElse IsDBNull(value) Then Return 0
         If TypeOf value Is String OrElse TypeOf value Is Char Then
-            Return Val(CStr(value).Replace(",", "."))
+            Return FileStandard.Utility.ClassUtility.ValR(CStr(value))
         End If
         Try
             Return CDbl(value)
