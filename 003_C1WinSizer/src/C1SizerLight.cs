@@ -155,6 +155,10 @@ namespace C1.Win.Sizer
                 formInfo.Control.Layout -= OnFormLayout;
                 formInfo = null;
             }
+            if (!value)
+            {
+                return;
+            }
             formInfo = new ControlInfo(frm);
             formInfo.Control.SizeChanged += OnFormSizeChanged;
             formInfo.Control.Layout += OnFormLayout;
@@ -162,9 +166,9 @@ namespace C1.Win.Sizer
 
         private void OnFormLayout(object sender, LayoutEventArgs e)
         {
-            // Layout of the form itself: apply any pending scale, and treat a form font change as
-            // a resize unless a resize pass is already running.
-            if (e.AffectedControl == formInfo.Control)
+            // Layout of the form itself (under Mono, with no affected control): apply any pending
+            // scale, and treat a form font change as a resize unless a resize pass is running.
+            if (e.AffectedControl == null || e.AffectedControl == formInfo.Control)
             {
                 ApplyPendingScale();
                 if (!resizing && e.AffectedProperty == "Font")

@@ -114,8 +114,6 @@ public class SizerTests
             form.Controls.Add(label);
             var light = new C1SizerLight();
             light.SetAutoResize(form, true);
-            // Mono raises the form's Layout with no affected control, which the component does not expect.
-            form.SuspendLayout();
             form.ClientSize = new Size(800, 450);
             Assert.Equal(15f, label.Font.Size, 2);
             Assert.Equal(new Rectangle(40, 15, 200, 30), label.Bounds);
