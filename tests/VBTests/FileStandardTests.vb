@@ -17,7 +17,7 @@ Public Class FileStandardTests
     <Fact>
     Public Sub Seg2_ToFile_then_Estrai_gives_back_traces_and_header()
         Dim seg As New ClassSeg2()
-        ' SEG-2 recorders end their strings with a NUL, the terminator the trace reader expects.
+        ' SEG-2 recorders end their strings with a NUL.
         seg.StringTerminator = New Byte() {0, 0}
         seg.COMPANY = "Dormeto"
         seg.ACQUISITION_DATE = "02/01/2024"

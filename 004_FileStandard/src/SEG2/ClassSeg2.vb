@@ -90,8 +90,8 @@ Namespace SEG2
 
 
             SizeOfLineTerminator = 1
-            StringTerminator(0) = &HA    'LineFeed
-            StringTerminator(1) = &H0    'LineFeed
+            LineTerminator(0) = &HA    'LineFeed
+            LineTerminator(1) = &H0    'LineFeed
 
         End Sub
 
@@ -123,12 +123,12 @@ Namespace SEG2
             reserver = Flussofile.ReadBytes(reserver.Count)
 
             ReDim PointersSubblock(numeroTracce - 1)
-            Pointer = 32
+            Pointer = 32 + TracePointerSize
 
             For j As Integer = 0 To numeroTracce - 1
                 PointersSubblock(j) = Flussofile.ReadInt32
-                Pointer += 4
             Next
+            Flussofile.BaseStream.Position = Pointer
             Dim stringa As String = ""
             Dim bite() As Byte = Flussofile.ReadBytes(CheckCount(Flussofile, PointersSubblock(0) - Pointer))
             Dim chiudi As Boolean
@@ -199,7 +199,7 @@ Namespace SEG2
                 stringa = ""
                 chiudi = False
 
-                For j As Integer = 0 To bite.Length - 1
+                For j As Integer = 3 To bite.Length - 1
                     stringa &= Chr(bite(j))
                     If SizeOfStringTerminator = 1 Then
                         If bite(j) = StringTerminator(0) Then
@@ -360,6 +360,7 @@ Namespace SEG2
                 Scrittura.Write(bytearray(i))
             Next
             Scrittura.Close()
+            Return True
 
         End Function
 
