@@ -141,8 +141,8 @@ namespace ClassLibraryRegression
 
             tRPI.XMean = SigmaX / N;
             tRPI.YMean = SigmaY / N;
-            tRPI.XStdDev = System.Math.Sqrt(((double)((N * SigmaXX) - (SigmaX * SigmaX))) / ((double)N * (double)N - 1));
-            tRPI.YStdDev = System.Math.Sqrt(((double)((N * SigmaYY) - (SigmaY * SigmaY))) / ((double)N * (double)N - 1));
+            tRPI.XStdDev = System.Math.Sqrt(((double)((N * SigmaXX) - (SigmaX * SigmaX))) / ((double)N * ((double)N - 1)));
+            tRPI.YStdDev = System.Math.Sqrt(((double)((N * SigmaYY) - (SigmaY * SigmaY))) / ((double)N * ((double)N - 1)));
 
             tRPI.StandardError = System.Math.Sqrt(tRPI.SigmaError / tRPI.SampleSize);
 
