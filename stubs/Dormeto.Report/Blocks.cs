@@ -157,7 +157,7 @@ namespace Dormeto.Report
                       .Append(@"\cellx").Append(WidthTwips * (c + 1) / Cols);
                 for (int c = 0; c < Cols; c++)
                     sb.Append(@"\pard\intbl").Append(Q(AlignOf(r, c))).Append(@"{\cf").Append(w.Color(Fore(r)))
-                      .Append(Header(r) ? @"\b " : " ").Append(RtfWriter.Escape(Cell(r, c))).Append(@"}\cell");
+                      .Append(Header(r) ? @"\b " : " ").Append(RtfWriter.Escape(Cell(r, c))).Append(w.ForMono ? @"\tab}\cell" : @"}\cell");
                 sb.Append(@"\row").Append('\n');
             }
             sb.Append(@"\pard").Append('\n');
@@ -212,6 +212,11 @@ namespace Dormeto.Report
 
         public override void WriteRtf(RtfWriter w, StringBuilder sb)
         {
+            if (w.ForMono)
+            {
+                sb.Append(@"\pard").Append(Q(_align)).Append(@"{\i [Image ").Append(_image.Width).Append(" x ").Append(_image.Height).Append(@"]}\par").Append('\n');
+                return;
+            }
             byte[] png;
             using (var ms = new MemoryStream())
             {
@@ -247,6 +252,10 @@ namespace Dormeto.Report
     {
         private readonly List<string> _fonts = new List<string> { "Arial" };
         private readonly List<Color> _colors = new List<Color>();
+
+        // For Mono's RichTextBox, which fails on pictures and drops the ends of table cells: a
+        // line in place of each picture, and a tab at the end of each cell.
+        public bool ForMono;
 
         public int Font(string name)
         {

@@ -138,9 +138,9 @@ namespace Dormeto.Report
             }
         }
 
-        internal string BuildRtf()
+        internal string BuildRtf(bool forMono = false)
         {
-            var w = new RtfWriter();
+            var w = new RtfWriter { ForMono = forMono };
             var body = new StringBuilder();
             if (Mark != null)
             {

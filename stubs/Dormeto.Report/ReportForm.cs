@@ -17,7 +17,7 @@ namespace Dormeto.Report
             _report = report;
             Text = "Report";
             Size = new Size(900, 700);
-            var split = new SplitContainer { Dock = DockStyle.Fill, SplitterDistance = 220 };
+            var split = new SplitContainer { Dock = DockStyle.Fill, FixedPanel = FixedPanel.Panel1 };
             split.Panel1.Controls.Add(_tree);
             split.Panel2.Controls.Add(_text);
             var tools = new ToolStrip();
@@ -25,6 +25,7 @@ namespace Dormeto.Report
             tools.Items.Add("Save", null, (s, e) => Save());
             Controls.Add(split);
             Controls.Add(tools);
+            split.SplitterDistance = 220; // once docked, so that the text takes the rest
             _tree.AfterSelect += (s, e) =>
             {
                 int at = _text.Find(e.Node.Text);
@@ -34,7 +35,7 @@ namespace Dormeto.Report
 
         public void Reload()
         {
-            _text.Rtf = _report.BuildRtf();
+            _text.Rtf = _report.BuildRtf(Type.GetType("Mono.Runtime") != null);
             _tree.Nodes.Clear();
             var parents = new TreeNodeCollection[16];
             parents[0] = _tree.Nodes;

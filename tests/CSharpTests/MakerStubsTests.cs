@@ -2,6 +2,8 @@ using System;
 using System.Drawing;
 using System.Drawing.Drawing2D;
 using System.IO;
+using System.Linq;
+using System.Windows.Forms;
 using Dormeto.Report;
 using Dormeto.Translation;
 using Dormeto.xDirectCad;
@@ -14,7 +16,7 @@ using Xunit;
 public class MakerStubsTests
 {
     // The technical report: ClassReport writes a section as a bookmark, its heading, data
-    // tables and images, in this order.
+    // tables and images, in this order, shown in the report window and saved whole.
     [Fact]
     public void ReportKeepsTheOrderOfTheCallsAndMarksDemo()
     {
@@ -28,6 +30,9 @@ public class MakerStubsTests
             report.Write("Paragraph B", ClassPrintReport.EnumAlign.eaCenter, false, false, "");
             report.PrintMatrixDati(new[,] { { "Cell C", "1" } });
             report.AddImage(new Bitmap(4, 3));
+            report.AddImage(new Bitmap(4, 3));
+            report.showForm(false); // the window shows the document, pictures and all
+            Application.OpenForms.Cast<Form>().Single(f => f.GetType().Name == "ReportForm").Close();
             report.SaveDoc(file);
             string rtf = File.ReadAllText(file);
             int demo = rtf.IndexOf("DEMO"), a = rtf.IndexOf("Heading A"), b = rtf.IndexOf("Paragraph B"), c = rtf.IndexOf("Cell C"), pict = rtf.IndexOf(@"\pict");
