@@ -1238,26 +1238,26 @@ Public Class ClassInversion
             _Colore = System.Drawing.Color.White
         End Sub
 
-        Friend Spessore As Double
-        Friend QuotaIniziale As Double
-        Friend PesoUnitaVolume As Double
-        Friend PesoSaturoUnitaVolume As Double
-        Friend Falda As Boolean
-        Friend VsMinCalc As Double
-        Friend VsMaxCalc As Double
-        Friend VsCalc As Double
-        Friend VsMinCostraint As Double
-        Friend VsMaxCostraint As Double
-        Friend VsIniziale As Double
-        Friend Vp As Double
-        Friend Poisson As Double
-        Friend Descrizione As String
-        Friend Locked As Boolean
-        Friend VSCrescente As Boolean = True
-        Friend SpessoreCalcolato As Double
-        Friend SpessoreMin As Double
-        Friend SpessoreMax As Double
-        Friend SpessoreLocked As Boolean
+        Public Spessore As Double
+        Public QuotaIniziale As Double
+        Public PesoUnitaVolume As Double
+        Public PesoSaturoUnitaVolume As Double
+        Public Falda As Boolean
+        Public VsMinCalc As Double
+        Public VsMaxCalc As Double
+        Public VsCalc As Double
+        Public VsMinCostraint As Double
+        Public VsMaxCostraint As Double
+        Public VsIniziale As Double
+        Public Vp As Double
+        Public Poisson As Double
+        Public Descrizione As String
+        Public Locked As Boolean
+        Public VSCrescente As Boolean = True
+        Public SpessoreCalcolato As Double
+        Public SpessoreMin As Double
+        Public SpessoreMax As Double
+        Public SpessoreLocked As Boolean
 
         Public Sub XMLExport(ByRef Doc As XmlDocument, ByRef Parent As XmlElement)
 
