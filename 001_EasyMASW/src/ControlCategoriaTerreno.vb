@@ -774,7 +774,7 @@ Public Class ControlCategoriaTerreno
                     ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(e.Row - C1FlexGrid2.Rows.Fixed).AlfaNSPT = ClassCategoriaSuolo.ECompGranul.SabbieEGhiaie
                 End If
                 ' Recalculates, then ToGrid rebuilds both grids from the new values.
-                CalcolaCategoriaEParametri()
+                If ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo = 1 Then CalcolaCategoriaEParametriNTC2018() Else CalcolaCategoriaEParametri()
                 ToGrid()
             Case 6 'Fattore età
                 If C1FlexGrid2.Item(e.Row, e.Col) = ClassCategoriaSuolo.getNameFattoreEta(ClassCategoriaSuolo.EFattoreEta.Olocenici) Then
@@ -782,7 +782,7 @@ Public Class ControlCategoriaTerreno
                 Else
                     ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(e.Row - C1FlexGrid2.Rows.Fixed).BetaNSPT = ClassCategoriaSuolo.EFattoreEta.Pleistocenici
                 End If
-                CalcolaCategoriaEParametri()
+                If ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo = 1 Then CalcolaCategoriaEParametriNTC2018() Else CalcolaCategoriaEParametri()
                 ToGrid()
             Case 8 ' terreno Qc
                 If C1FlexGrid2.Item(e.Row, e.Col) = ClassCategoriaSuolo.getNameTerrenoQc(ClassCategoriaSuolo.ETerrenoQC.Alluvionale) Then
@@ -792,7 +792,7 @@ Public Class ControlCategoriaTerreno
                 Else
                     ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(e.Row - C1FlexGrid2.Rows.Fixed).BetaQc = ClassCategoriaSuolo.ETerrenoQC.Pleistocenica
                 End If
-                CalcolaCategoriaEParametri()
+                If ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo = 1 Then CalcolaCategoriaEParametriNTC2018() Else CalcolaCategoriaEParametri()
                 ToGrid()
         End Select
     End Sub
@@ -845,12 +845,6 @@ Public Class ControlCategoriaTerreno
         ChkPossibileTipoE.Enabled = True
         InputLabel1.Text = "Possibile tipo E"
         ModuleMain.Progetto.CategoriaSuolo.LoadTerrenoCategoria()
-        CDrawCatTerreni.CaricaDati(ModuleMain.Progetto.CategoriaSuolo)
-
-        CheckBoxS2.Enabled = False
-        ChkPossibileTipoE.Enabled = False
-        InputLabel1.Text = "Strato di base"
-        ModuleMain.Progetto.CategoriaSuolo.LoadTerrenoCategoriaNTC2018()
         CDrawCatTerreni.CaricaDati(ModuleMain.Progetto.CategoriaSuolo)
 
         CmdTipoSuolo_Click(sender, e)
