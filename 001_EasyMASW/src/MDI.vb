@@ -95,8 +95,8 @@ Partial Public Class MDI
     Private checkUpd As ICheckVersion
 
     ''' <summary>
-    ''' Holds Nothing until a ToolTip is created for it.
+    ''' Shows the update warning when the pointer enters its pane.
     ''' </summary>
-    Private ToolTipStatus As ToolTip
+    Private ToolTipStatus As New ToolTip
 
 End Class
