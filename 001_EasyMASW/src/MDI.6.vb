@@ -222,6 +222,8 @@ Partial Class MDI
             Else
                 My.Settings.DatiStudioTecnico.Add("")
             End If
+            ' Sub Main is the program's own, so nothing else saves the settings.
+            My.Settings.Save()
             d = Nothing
 
         Catch ex As Exception
