@@ -161,11 +161,7 @@ Partial Public Class MDI
             Case EnumContesto.Tracce
 
 
-                ' Controls.Find with False searches only the direct children of Panel1, and the
-                ' (0) index throws when nothing matches. The key must name a ControlDrawTracce
-                ' placed directly in Panel1. The same lookup pattern recurs in the trace branches
-                ' below.
-                CType(CType(Panel1, System.Windows.Forms.Control).Controls.Find(ah.ej(44074), False)(0), EasyMASW.ControlDrawTracce).AnteprimaDiStampa()
+                Me.ControlDrawTracce.AnteprimaDiStampa()
 
             Case EnumContesto.AnalisiSpettrale
                 ControlSpettri1.CDrawSpettri.PrintPreview(EasyMASW.ControlDrawSpettri.Edisegno.Dis2D)
@@ -210,7 +206,7 @@ Partial Public Class MDI
 
             Case EnumContesto.Tracce
 
-                CType(CType(Panel1, System.Windows.Forms.Control).Controls.Find(ah.ej(44095), False)(0), EasyMASW.ControlDrawTracce).CopyImmage()
+                Me.ControlDrawTracce.CopyImmage()
 
             Case EnumContesto.AnalisiSpettrale
                 ' The first copy button copies Dis3D for spectra and Dis1 for inversion; the
@@ -265,7 +261,7 @@ Partial Public Class MDI
 
             Case EnumContesto.Tracce
 
-                CType(CType(Panel1, System.Windows.Forms.Control).Controls.Find(ah.ej(44236), False)(0), EasyMASW.ControlDrawTracce).SaveAs()
+                Me.ControlDrawTracce.SaveAs()
 
             Case EnumContesto.AnalisiSpettrale
                 ControlSpettri1.CDrawSpettri.SalvaImm(EasyMASW.ControlDrawSpettri.Edisegno.Dis3D)
@@ -305,7 +301,7 @@ Partial Public Class MDI
     Private Sub RibbonButton7_Click(sender As Object, e As EventArgs) Handles RibbonButtonZoomTutto.Click
         Select Case ContestoCorrente
             Case EnumContesto.Tracce
-                CType(CType(Panel1, System.Windows.Forms.Control).Controls.Find(ah.ej(44241), False)(0), EasyMASW.ControlDrawTracce).ZoomTutto()
+                Me.ControlDrawTracce.ZoomTutto()
 
             Case EnumContesto.AnalisiSpettrale
                 ControlSpettri1.CDrawSpettri.ZoomTutto2D()
@@ -324,7 +320,7 @@ Partial Public Class MDI
         Select Case ContestoCorrente
 
             Case EnumContesto.Tracce
-                CType(CType(Panel1, System.Windows.Forms.Control).Controls.Find(ah.ej(44262), False)(0), EasyMASW.ControlDrawTracce).ZoomIn()
+                Me.ControlDrawTracce.ZoomIn()
 
             Case EnumContesto.AnalisiSpettrale
                 ControlSpettri1.CDrawSpettri.ZoomPiu2D()
@@ -342,7 +338,7 @@ Partial Public Class MDI
         Select Case ContestoCorrente
 
             Case EnumContesto.Tracce
-                CType(CType(Panel1, System.Windows.Forms.Control).Controls.Find(ah.ej(44171), False)(0), EasyMASW.ControlDrawTracce).ZoomOut()
+                Me.ControlDrawTracce.ZoomOut()
 
             Case EnumContesto.AnalisiSpettrale
                 ControlSpettri1.CDrawSpettri.ZoomMeno2D()
@@ -359,7 +355,7 @@ Partial Public Class MDI
     Private Sub RibbonButton11_Click(sender As Object, e As EventArgs) Handles RibbonButtonZoomPrec.Click
         Select Case ContestoCorrente
             Case EnumContesto.Tracce
-                CType(CType(Panel1, System.Windows.Forms.Control).Controls.Find(ah.ej(44184), False)(0), EasyMASW.ControlDrawTracce).ZoomPrev()
+                Me.ControlDrawTracce.ZoomPrev()
 
             Case EnumContesto.Inversione
                 With ControlInversione1.CDrawInversione
@@ -382,7 +378,7 @@ Partial Public Class MDI
 
 
             Case EnumContesto.Tracce
-                CType(CType(Panel1, System.Windows.Forms.Control).Controls.Find(ah.ej(44205), False)(0), EasyMASW.ControlDrawTracce).Pan()
+                Me.ControlDrawTracce.Pan()
 
 
             Case EnumContesto.AnalisiSpettrale
@@ -415,7 +411,7 @@ Partial Public Class MDI
         Select Case ContestoCorrente
 
             Case EnumContesto.Tracce
-                Dim cdt2d As EasyMASW.ControlDrawTracce = CType(CType(Panel1, System.Windows.Forms.Control).Controls.Find(ah.ej(44210), False)(0), EasyMASW.ControlDrawTracce)
+                Dim cdt2d As EasyMASW.ControlDrawTracce = Me.ControlDrawTracce
 
                 ' Unpressed turns pan off on the trace view. Pressed starts pan and then releases
                 ' the toggle, so it never stays down in this context.
@@ -475,7 +471,7 @@ Partial Public Class MDI
 
             Case EnumContesto.Tracce
 
-                Dim cdt2d As EasyMASW.ControlDrawTracce = CType(CType(Panel1, System.Windows.Forms.Control).Controls.Find(ah.ej(43847), False)(0), EasyMASW.ControlDrawTracce)
+                Dim cdt2d As EasyMASW.ControlDrawTracce = Me.ControlDrawTracce
 
                 cdt2d.ZoomWindow()
 
