@@ -54,7 +54,7 @@ Public Class RecentDocument
     Private Shared Sub ReadRecentFile()
         RecentFile = New System.Collections.Specialized.StringCollection
         Dim i As Integer = 0
-        Dim str As String = GetSetting(ClassPub.Aggiornamenti.KeyReg, ClassPub.Aggiornamenti.KeySectionSettings, ah.ej(19584) & i, "")
+        Dim str As String = GetSetting(ClassPub.Aggiornamenti.KeyReg, ClassPub.Aggiornamenti.KeySectionSettings, ah.ej(19696) & i, "")
         ' Stops at the first empty value or after index 10, so at most 11 entries are read. Paths
         ' that no longer exist are dropped but still use up an index.
         While ((str.Trim.Length > 0) And (i <= 10))
@@ -62,7 +62,7 @@ Public Class RecentDocument
                 RecentFile.Add(str)
             End If
             i = i + 1
-            str = GetSetting(ClassPub.Aggiornamenti.KeyReg, ClassPub.Aggiornamenti.KeySectionSettings, ah.ej(19584) & i, "")
+            str = GetSetting(ClassPub.Aggiornamenti.KeyReg, ClassPub.Aggiornamenti.KeySectionSettings, ah.ej(19696) & i, "")
         End While
     End Sub
 
