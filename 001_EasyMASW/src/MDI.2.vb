@@ -110,7 +110,7 @@ Partial Public Class MDI
                 Dim parola = RibbonTextBox1.Text.Trim().ToUpperInvariant()
                 If parola = ah.ej(37443) OrElse parola = ah.ej(37467) Then
                     ' Reset the flag before rebuilding so ShouldShow can pass again.
-                    DormetoAI.Promo.ResetFlag(ah.ej(37459))
+                    DormetoAI.Promo.ResetFlag(ah.ej(37448))
                     MostraBarraDormetoAI()
                     RibbonTextBox1.Text = ah.ej(37462)
                 End If
