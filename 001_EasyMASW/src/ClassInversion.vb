@@ -21,10 +21,10 @@ Public Class ClassInversion
     Public Enum ETipoElaborazione
         EProfessional
         ESemplificata
-        Menu
         ' Other names of the two analyses.
         EStandard = EProfessional
         EClassic = ESemplificata
+        Menu = EProfessional
     End Enum
 
     Public Sub setImage(Img As Image, Tipo As ETipoImg)

@@ -90,8 +90,8 @@ Partial Public Class ControlDrawInversione
                 End If
             Next Jf
         Next ik
-        ' Same bounds as the spectrum view: nf*df and nk*dv with no origin offset.
-        _specFMin = originX : _specFMax = nf * df : _specVMin = originY : _specVMax = nk * dv
+        ' Same bounds as the spectrum view: the origins plus nf*df and nk*dv.
+        _specFMin = originX : _specFMax = originX + nf * df : _specVMin = originY : _specVMax = originY + nk * dv
         Me.chartInversione.SetRange(_specFMin, _specFMax, _specVMin, _specVMax)
         Dim palette = ControlDrawSpettri.PaletteCorrente()
         Me.chartInversione.SetPalette(palette)

@@ -206,9 +206,9 @@ Partial Public Class ControlDrawSpettri
                 End If
             Next Jf
         Next ik
-        ' Here the upper bounds are nf*df and nk*dv with no origin offset: 200 × 0.5 Hz gives 100
-        ' Hz, and 160 × 5 m/s gives 800 m/s.
-        ApplicaHeatmap(data, originX, nf * df, originY, nk * dv, Translation.ClassTranslate.Translate().Lr(5039, "") & "f [Hz]", Translation.ClassTranslate.Translate().Lr(2562, "") & "V [m/s]")
+        ' The upper bounds are the origins plus nf*df and nk*dv: 200 × 0.5 Hz from 5 Hz gives 105
+        ' Hz, and 140 × 5 m/s from 100 m/s gives 800 m/s.
+        ApplicaHeatmap(data, originX, originX + nf * df, originY, originY + nk * dv, Translation.ClassTranslate.Translate().Lr(5039, "") & "f [Hz]", Translation.ClassTranslate.Translate().Lr(2562, "") & "V [m/s]")
     End Sub
 
     Public Sub DrawSpettroFp3d(Mappa()() As Double, df As Double, dv As Double, originX As Double, originY As Double)
@@ -222,7 +222,7 @@ Partial Public Class ControlDrawSpettri
                 End If
             Next Jf
         Next ik
-        ApplicaHeatmap(data, originX, nf * df, originY, nk * dv, Translation.ClassTranslate.Translate().Lr(5039, "") & "f [Hz]", "p [1/m]")
+        ApplicaHeatmap(data, originX, originX + nf * df, originY, originY + nk * dv, Translation.ClassTranslate.Translate().Lr(5039, "") & "f [Hz]", "p [1/m]")
     End Sub
 
     Public Sub SetGrid(Grid As Boolean)

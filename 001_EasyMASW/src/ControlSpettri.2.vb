@@ -341,8 +341,8 @@ Partial Public Class ControlSpettri
 
     Public Sub ToGrid(ByVal sender As Object, ByVal Vect As System.Collections.ArrayList)
 
-        ' The grid is filled only when processing was started from the menu; every other
-        ' processing type leaves it untouched.
+        ' The grid is filled only in the professional analysis; the simplified one has its own
+        ' grid and leaves this one untouched.
         Select Case ClassInversion.TipoElaborazione
             Case EasyMASW.ClassInversion.ETipoElaborazione.Menu
             Case Else
