@@ -614,6 +614,14 @@ Public Class ControlCategoriaTerreno
             ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo = 2
             InputGroupHeader1.Text = RbEC.Text
         End If
+        CalcolaSecondoClassificazione()
+
+    End Sub
+
+    ''' <summary>
+    ''' Recalculates by the chosen standard: NTC 2018 by Vs,eq, NTC 2008 and EC8 by Vs30.
+    ''' </summary>
+    Private Sub CalcolaSecondoClassificazione()
         If ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo = 0 Or
            ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo = 2 Then
             CalcolaCategoriaEParametri()
@@ -621,7 +629,6 @@ Public Class ControlCategoriaTerreno
             CalcolaCategoriaEParametriNTC2018()
 
         End If
-
     End Sub
 
     Private Sub C1CommandSelezionaTutto_Click(sender As Object, e As C1.Win.Command.ClickEventArgs) Handles C1CommandSelezionaTutto.Click
@@ -748,13 +755,7 @@ Public Class ControlCategoriaTerreno
                 InputGroupHeader1.Text = RbEC.Text
             End If
 
-            If ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo = 0 Or
-                ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo = 2 Then
-                CalcolaCategoriaEParametri()
-            Else
-                CalcolaCategoriaEParametriNTC2018()
-
-            End If
+            CalcolaSecondoClassificazione()
         End If
     End Sub
 
@@ -774,7 +775,7 @@ Public Class ControlCategoriaTerreno
                     ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(e.Row - C1FlexGrid2.Rows.Fixed).AlfaNSPT = ClassCategoriaSuolo.ECompGranul.SabbieEGhiaie
                 End If
                 ' Recalculates, then ToGrid rebuilds both grids from the new values.
-                If ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo = 1 Then CalcolaCategoriaEParametriNTC2018() Else CalcolaCategoriaEParametri()
+                CalcolaSecondoClassificazione()
                 ToGrid()
             Case 6 'Fattore età
                 If C1FlexGrid2.Item(e.Row, e.Col) = ClassCategoriaSuolo.getNameFattoreEta(ClassCategoriaSuolo.EFattoreEta.Olocenici) Then
@@ -782,7 +783,7 @@ Public Class ControlCategoriaTerreno
                 Else
                     ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(e.Row - C1FlexGrid2.Rows.Fixed).BetaNSPT = ClassCategoriaSuolo.EFattoreEta.Pleistocenici
                 End If
-                If ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo = 1 Then CalcolaCategoriaEParametriNTC2018() Else CalcolaCategoriaEParametri()
+                CalcolaSecondoClassificazione()
                 ToGrid()
             Case 8 ' terreno Qc
                 If C1FlexGrid2.Item(e.Row, e.Col) = ClassCategoriaSuolo.getNameTerrenoQc(ClassCategoriaSuolo.ETerrenoQC.Alluvionale) Then
@@ -792,7 +793,7 @@ Public Class ControlCategoriaTerreno
                 Else
                     ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(e.Row - C1FlexGrid2.Rows.Fixed).BetaQc = ClassCategoriaSuolo.ETerrenoQC.Pleistocenica
                 End If
-                If ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo = 1 Then CalcolaCategoriaEParametriNTC2018() Else CalcolaCategoriaEParametri()
+                CalcolaSecondoClassificazione()
                 ToGrid()
         End Select
     End Sub
