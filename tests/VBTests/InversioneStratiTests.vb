@@ -10,16 +10,6 @@ Imports Xunit
 <Collection("ModuleMain.Progetto")>
 Public Class InversioneStratiTests
 
-    Private Shared Function NuovoStrato(spessore As Double, vs As Double) As ClassInversion.ClassStratoInversione
-        Dim s As New ClassInversion.ClassStratoInversione()
-        s.Spessore = spessore
-        s.SpessoreCalcolato = spessore
-        s.VsIniziale = vs
-        s.VsCalc = vs
-        s.Vp = vs * 1.7
-        Return s
-    End Function
-
     Private Shared Sub NuovoProgetto(ParamArray strati() As ClassInversion.ClassStratoInversione)
         ModuleMain.Progetto = New ClassProgetto()
         ModuleMain.ProgettoSalvato = New ClassProgetto()

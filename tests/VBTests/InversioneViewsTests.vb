@@ -11,16 +11,6 @@ Imports Xunit
 <Collection("ModuleMain.Progetto")>
 Public Class InversioneViewsTests
 
-    Private Shared Function NuovoStrato(spessore As Double, vs As Double) As ClassInversion.ClassStratoInversione
-        Dim s As New ClassInversion.ClassStratoInversione()
-        s.Spessore = spessore
-        s.SpessoreCalcolato = spessore
-        s.VsIniziale = vs
-        s.VsCalc = vs
-        s.Vp = vs * 1.7
-        Return s
-    End Function
-
     ''' <summary>A designer field that the panel keeps private.</summary>
     Private Shared Function Privato(o As Object, nome As String) As Object
         Return o.GetType().GetProperty(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)

@@ -31,18 +31,7 @@ Public Class SpettriMappaEPickTests
                 .AddTraccia(tr)
             Next
         End With
-        Dim pannello As New ControlSpettri()
-        pannello.SetControlDrawSpettri(New ControlDrawSpettri())
-        Dim finestra As New Form()
-        finestra.Controls.Add(pannello)
-        finestra.Show()
-        pannello.Open()
-        For Each c In {"TextBoxFreqMin|5", "TextBoxFreqMax|50", "TextBoxVmin|100", "TextBoxVmax|800", "TextBoxDv|5"}
-            CType(Privato(pannello, GetType(ControlSpettri), "_" & c.Split("|"c)(0)), C1.Win.InputPanel.InputTextBox).Text = c.Split("|"c)(1)
-        Next
-        GetType(ControlSpettri).GetMethod("InputButton1_Click", BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(pannello, New Object() {Nothing, EventArgs.Empty})
-        Return pannello
+        Return SpettroCalcolato("TextBoxFreqMin|5", "TextBoxFreqMax|50", "TextBoxVmin|100", "TextBoxVmax|800", "TextBoxDv|5")
     End Function
 
     ' The ridge of the f-v map, at 25 Hz, is drawn at the velocity that the dispersion curve reads.

@@ -25,21 +25,7 @@ Public Class SpettriTests
             Next
         End With
 
-        ' The panel as the main window holds it: shown (its Load sets the analysis up) and opened.
-        Dim pannello As New ControlSpettri()
-        pannello.SetControlDrawSpettri(New ControlDrawSpettri())
-        Dim finestra As New Form()
-        finestra.Controls.Add(pannello)
-        finestra.Show()
-        pannello.Open()
-        Dim campo = Function(nome As String) CType(GetType(ControlSpettri).GetField("_" & nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(pannello), C1.Win.InputPanel.InputTextBox)
-        campo("TextBoxFreqMin").Text = "5"
-        campo("TextBoxFreqMax").Text = "60"
-        campo("TextBoxVmin").Text = "100"
-        campo("TextBoxVmax").Text = "500"
-        campo("TextBoxDv").Text = "5"
-        GetType(ControlSpettri).GetMethod("InputButton1_Click", BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(pannello, New Object() {Nothing, EventArgs.Empty})
+        Dim pannello = SpettroCalcolato("TextBoxFreqMin|5", "TextBoxFreqMax|60", "TextBoxVmin|100", "TextBoxVmax|500", "TextBoxDv|5")
 
         With ModuleMain.Progetto.Spettri
             Assert.NotNull(.Mappa)
@@ -47,7 +33,7 @@ Public Class SpettriTests
             Assert.True(i >= 0, "no dispersion point at the wave's frequency")
             Assert.Equal(v0, ._VDisp(i), 0)
         End With
-        finestra.Dispose()
+        pannello.FindForm().Dispose()
     End Sub
 
 End Class

@@ -19,20 +19,13 @@ Public Class StartupDataTests
         Assert.Equal(24, ModuleMain.Progetto.InputDati.TracceElaborazione.Count)
         Assert.Equal(2.0F, ModuleMain.Progetto.InputDati.InterdistanzaGeofoni)
 
-        Dim pannello As New ControlSpettri()
-        pannello.SetControlDrawSpettri(New ControlDrawSpettri())
-        Dim finestra As New Form()
-        finestra.Controls.Add(pannello)
-        finestra.Show()
-        pannello.Open()
-        GetType(ControlSpettri).GetMethod("InputButton1_Click", BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(pannello, New Object() {Nothing, EventArgs.Empty})
+        Dim pannello = SpettroCalcolato()
         With ModuleMain.Progetto.Spettri
             Dim i As Integer = Array.FindIndex(._FDisp, Function(f) Math.Abs(f - 15) <= .df / 2)
             Assert.True(i >= 0, "no dispersion point at 15 Hz")
             Assert.InRange(._VDisp(i), 212, 234)
         End With
-        finestra.Dispose()
+        pannello.FindForm().Dispose()
     End Sub
 
     ' The firm-data dialog's OK stores the data in the settings; after a reload from disk, as at
