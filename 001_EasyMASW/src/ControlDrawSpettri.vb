@@ -185,13 +185,13 @@ Partial Public Class ControlDrawSpettri
                 data(ik, Jf) = Mappa(ik)(Jf).Abs
             Next Jf
         Next ik
-        ' The k bounds follow from the grid step: with nk = 100, dk = 0.01 and originY = 0, k_min
-        ' is about 0.063 and k_max about 6.28.
-        Dim k_min As Double = (2 * Math.PI * dk - originY)
-        Dim k_max As Double = ((nk * 2) * Math.PI * dk - originY)
-        ' The upper frequency is nf*df minus originX: 200 samples at 0.5 Hz from origin 0 give 0
-        ' to 100 Hz.
-        ApplicaHeatmap(data, originX, ((nf * df) - originX), k_min, k_max, Translation.ClassTranslate.Translate().Lr(5039, "") & "f [Hz]", "k [1/m]')")
+        ' Row ik lies at originY + ik * 2π·dk and column Jf at originX + Jf * df: with nk = 100,
+        ' dk = 0.01 and originY = 0, k runs from 0 to about 6.28.
+        Dim k_min As Double = originY
+        Dim k_max As Double = originY + nk * 2 * Math.PI * dk
+        ' The upper frequency is originX plus nf*df: 200 samples at 0.5 Hz from 5 Hz give 5 to
+        ' 105 Hz.
+        ApplicaHeatmap(data, originX, originX + nf * df, k_min, k_max, Translation.ClassTranslate.Translate().Lr(5039, "") & "f [Hz]", "k [1/m]")
     End Sub
 
     Public Sub DrawSpettroFV3d(Mappa()() As Double, df As Double, dv As Double, originX As Double, originY As Double)

@@ -743,8 +743,8 @@ Public Class ControlInversione
                         C1FlexGridStrati_(C1FlexGridStrati_.Row, EColonneGriglia.VsMin) = ChrW(8734)
                         C1FlexGridStrati_(C1FlexGridStrati_.Row, EColonneGriglia.VsMax) = ChrW(8734)
                     Else
-                        C1FlexGridStrati_(C1FlexGridStrati_.Row, EColonneGriglia.VsMin) = ModuleMain.Progetto.Inversione.Strati(C1FlexGridStrati_.Row - 1).VsMinCostraint.ToString("#,##0")
-                        C1FlexGridStrati_(C1FlexGridStrati_.Row, EColonneGriglia.VsMax) = ModuleMain.Progetto.Inversione.Strati(C1FlexGridStrati_.Row - 1).VsMaxCostraint.ToString("#,##0")
+                        C1FlexGridStrati_(C1FlexGridStrati_.Row, EColonneGriglia.VsMin) = CType(ModuleMain.Progetto.Inversione.Strati(C1FlexGridStrati_.Row - 1), ClassInversion.ClassStratoInversione).VsMinCostraint.ToString("#,##0")
+                        C1FlexGridStrati_(C1FlexGridStrati_.Row, EColonneGriglia.VsMax) = CType(ModuleMain.Progetto.Inversione.Strati(C1FlexGridStrati_.Row - 1), ClassInversion.ClassStratoInversione).VsMaxCostraint.ToString("#,##0")
                     End If
             End Select
         End With

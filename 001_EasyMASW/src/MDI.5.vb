@@ -413,15 +413,13 @@ Partial Public Class MDI
             Case EnumContesto.Tracce
                 Dim cdt2d As EasyMASW.ControlDrawTracce = Me.ControlDrawTracce
 
-                ' Unpressed turns pan off on the trace view. Pressed starts pan and then releases
-                ' the toggle, so it never stays down in this context.
+                ' Unpressed turns pan off on the trace view. Pressed starts pan and the toggle stays
+                ' down while pan is on, so the next click turns it off.
                 If Me.RibbonToggleButton2.Pressed = False Then
                     cdt2d.AxVDPro1.Pan(False)
                     Me.RibbonToggleButton2.Pressed = False
                 Else
                     cdt2d.Pan()
-
-                    If RibbonToggleButton2.Pressed Then Me.RibbonToggleButton2.Pressed = False
                 End If
 
             Case EnumContesto.AnalisiSpettrale

@@ -67,6 +67,24 @@ Public Class InversioneStratiTests
         Assert.True(s.Locked)
     End Sub
 
+    ' "Vs fissa" ticked hides the layer's Vs bounds; un-ticked shows them again.
+    <Fact>
+    Public Sub GrigliaStrati_VsFissaTolta_MostraDiNuovoILimitiDiVs()
+        Dim s As ClassInversion.ClassStratoInversione = NuovoStrato(5, 180)
+        s.VsMinCostraint = 120
+        s.VsMaxCostraint = 1500
+        NuovoProgetto(s, NuovoStrato(Double.MaxValue, 400))
+        Dim pannello As New ControlInversione()
+        pannello.SetControlDrawInversione(New ControlDrawInversione())
+        pannello.ToGrid()
+
+        Modifica(pannello, 1, 15, True)
+        Assert.Equal(CStr(ChrW(8734)), CStr(pannello.C1FlexGridStrati_(1, 11)))
+        Modifica(pannello, 1, 15, False)
+        Assert.False(s.Locked)
+        Assert.Equal({120.0.ToString("#,##0"), 1500.0.ToString("#,##0")}, {CStr(pannello.C1FlexGridStrati_(1, 11)), CStr(pannello.C1FlexGridStrati_(1, 13))})
+    End Sub
+
     ''' <summary>5 m at 180 m/s over 400 m/s resonates first at 180 / (4 * 5) = 9 Hz.</summary>
     <Fact>
     Public Sub FunzioneTrasferimento_PrimoPiccoAVsSu4H()

@@ -55,6 +55,14 @@ Public Class RibbonCommandsTests
         GetType(C1.Win.Ribbon.RibbonItem).GetMethod("PerformClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item, Nothing)
     End Sub
 
+    ''' <summary>
+    ''' What a click on a toggle does: it changes its state, then acts.
+    ''' </summary>
+    Private Shared Sub Commuta(item As C1.Win.Ribbon.RibbonToggleButton)
+        item.Pressed = Not item.Pressed
+        Clic(item)
+    End Sub
+
     <Fact>
     Public Sub GraficiButtonsActOnTheSeismogramOfImportedTraces()
         Dim seg As New ClassSeg2()
@@ -89,9 +97,11 @@ Public Class RibbonCommandsTests
                 Clic(m.RibbonButtonZoomIn)
                 Clic(m.RibbonButtonZoomPrec)
                 Assert.Equal(tutto, largo(), 6)
-                m.RibbonToggleButton2.Pressed = True
-                Clic(m.RibbonToggleButton2)
+                ' Pan: a click turns it on, the next one off.
+                Commuta(m.RibbonToggleButton2)
                 Assert.True(cad.PanAttivo)
+                Commuta(m.RibbonToggleButton2)
+                Assert.False(cad.PanAttivo)
                 m.RibbonToggleButtonZoomFinestra.Pressed = True
                 Clic(m.RibbonToggleButtonZoomFinestra)
                 Assert.True(cad.ZoomRWindow)

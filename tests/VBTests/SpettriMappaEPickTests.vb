@@ -74,4 +74,59 @@ Public Class SpettriMappaEPickTests
         pannello.FindForm().Dispose()
     End Sub
 
+    ' The f-k map: at 40 Hz (above the old 39.9 Hz cut) its ridge is drawn at k = 2πf / v(f), and the
+    ' chart spans the full 5-50 Hz.
+    <Fact>
+    Public Sub MappaFK_LaCrestaStaANumeroDOnda2PiFSuV()
+        Dim pannello = Calcolato()
+        CType(Privato(pannello, GetType(ControlSpettri), "_ComboTipoAnalisi"), C1.Win.InputPanel.InputComboBox).SelectedIndex = 1
+        GetType(ControlSpettri).GetMethod("InputButton1_Click", BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(pannello, New Object() {Nothing, EventArgs.Empty})
+        Dim disegno = pannello.CDrawSpettri
+        Dim kMin = CDbl(Privato(disegno, GetType(ControlDrawSpettri), "_specVMin"))
+        Dim kMax = CDbl(Privato(disegno, GetType(ControlDrawSpettri), "_specVMax"))
+        Dim fMin = CDbl(Privato(disegno, GetType(ControlDrawSpettri), "_specFMin"))
+        Dim fMax = CDbl(Privato(disegno, GetType(ControlDrawSpettri), "_specFMax"))
+        With ModuleMain.Progetto.Spettri
+            Dim mappa = .MappaFK
+            Dim primo As Integer = CInt(Math.Ceiling(5 / .df))
+            Dim jf As Integer = CInt(40 / .df) - primo
+            Dim f As Double = (primo + jf) * .df
+            ' The positive wavenumbers are the first half of the rows.
+            Dim colonna = Enumerable.Range(0, mappa.Length \ 2).Select(Function(ik) mappa(ik)(jf).Abs).ToList()
+            Dim cresta As Integer = colonna.IndexOf(colonna.Max())
+            Dim passoK As Double = (kMax - kMin) / mappa.Length
+            Assert.Equal(50, fMax, 0)
+            Assert.Equal(f, fMin + (jf + 0.5) * (fMax - fMin) / mappa(0).Length, .df)
+            Assert.Equal(2 * Math.PI * f / (150 + 1500 / f), kMin + cresta * passoK, passoK / 2)
+        End With
+        pannello.FindForm().Dispose()
+    End Sub
+
+    ' An automatic pick is removed from the grid by the Delete key and by "Rimuovi dato" of the
+    ' grid's context menu.
+    <Fact>
+    Public Sub GrigliaPick_CancRimuoviDatoTolgonoIlPick()
+        Dim pannello = Calcolato()
+        Dim privato = Function(nome As String) GetType(ControlSpettri).GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance)
+        privato("InputButton2_Click_1").Invoke(pannello, New Object() {Nothing, EventArgs.Empty})
+        Dim picks = ModuleMain.Progetto.Spettri.VectorPeaking
+        Dim n As Integer = picks.Count
+        Dim griglia = pannello.C1FlexGridPeak
+        Dim primo = picks(0)
+
+        griglia.Select(1, 1, 1, 1)
+        privato("C1FlexGridPeak_KeyDown").Invoke(pannello, New Object() {griglia, New KeyEventArgs(Keys.Delete)})
+        Assert.Equal(n - 1, picks.Count)
+        Assert.DoesNotContain(primo, picks.Cast(Of Object))
+
+        Dim secondo = picks(0)
+        griglia.Select(1, 1, 1, 1)
+        privato("C1FlexGridPeak_MouseDown").Invoke(pannello, New Object() {griglia, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)})
+        pannello.C1Command9.PerformClick()
+        Assert.Equal(n - 2, picks.Count)
+        Assert.DoesNotContain(secondo, picks.Cast(Of Object))
+        pannello.FindForm().Dispose()
+    End Sub
+
 End Class
