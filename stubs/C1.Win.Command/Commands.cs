@@ -179,6 +179,7 @@ namespace C1.Win.Command
     {
         readonly Dictionary<C1CommandLink, Button> buttons = new Dictionary<C1CommandLink, Button>();
         readonly ToolTip tips = new ToolTip();
+        ContextMenuStrip shown;
 
         public C1ToolBar() { CommandLinks.Changed += (s, e) => Sync(); }
 
@@ -196,9 +197,11 @@ namespace C1.Win.Command
             foreach (var link in CommandLinks)
             {
                 var c = link.Command;
-                if (c is C1CommandControl cc)
+                if (c is C1CommandControl cc && cc.Control != null)
                 {
-                    if (cc.Control != null && cc.Control.Parent != this) Controls.Add(cc.Control);
+                    // The designer sets a link's command after adding the link: its control replaces the button made then.
+                    if (buttons.TryGetValue(link, out var made)) { made.Dispose(); buttons.Remove(link); }
+                    if (cc.Control.Parent != this) Controls.Add(cc.Control);
                     continue;
                 }
                 if (!buttons.TryGetValue(link, out var b))
@@ -228,8 +231,11 @@ namespace C1.Win.Command
             {
                 var b = buttons[link];
                 var strip = menu.BuildStrip();
-                strip.Closed += (s, e) => BeginInvoke((Action)strip.Dispose);
                 strip.Show(b, new Point(0, b.Height));
+                // Mono routes the next mouse-down to the last menu shown, even closed: the one before
+                // is disposed only once this one shows.
+                shown?.Dispose();
+                shown = strip;
             }
             else link.Command?.Invoke(link);
         }
@@ -240,7 +246,7 @@ namespace C1.Win.Command
             int x = 2;
             foreach (var link in CommandLinks.Ordered)
             {
-                Control c = link.Command is C1CommandControl cc ? cc.Control : ButtonOf(link);
+                Control c = link.Command is C1CommandControl cc && cc.Control != null ? cc.Control : ButtonOf(link);
                 if (c == null) continue;
                 if (c is Button b)
                     b.Size = new Size(TextRenderer.MeasureText(b.Text, b.Font).Width + (b.Image?.Width ?? 0) + 12, Math.Max(ClientSize.Height - 2, 1));
@@ -249,6 +255,6 @@ namespace C1.Win.Command
             }
         }
 
-        protected override void Dispose(bool disposing) { if (disposing) tips.Dispose(); base.Dispose(disposing); }
+        protected override void Dispose(bool disposing) { if (disposing) { tips.Dispose(); shown?.Dispose(); } base.Dispose(disposing); }
     }
 }

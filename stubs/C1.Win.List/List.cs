@@ -1,6 +1,6 @@
 // Stand-in for the ComponentOne C1.Win.List library: C1Combo in AddItem mode, built on the
 // System.Windows.Forms combo box. AddItem adds a row (its columns split on AddItemSeparator,
-// the first one shown); ItemChanged is raised when the selected row changes.
+// the first one shown); ItemChanged and TextChanged are raised when the selected row changes.
 using System;
 using System.Collections.Generic;
 using System.ComponentModel;
@@ -18,6 +18,7 @@ namespace C1.Win.List
     public class C1Combo : ComboBox, ISupportInitialize
     {
         ComboStyleEnum comboStyle;
+        string shownText;
 
         public C1Combo() { DropDownStyle = ComboBoxStyle.DropDown; }
 
@@ -57,6 +58,15 @@ namespace C1.Win.List
         {
             base.OnSelectedIndexChanged(e);
             ItemChanged?.Invoke(this, EventArgs.Empty);
+            // The text changes with the selection; Mono's DropDownList raises no TextChanged for it.
+            OnTextChanged(EventArgs.Empty);
+        }
+
+        protected override void OnTextChanged(EventArgs e)
+        {
+            if (Text == shownText) return;
+            shownText = Text;
+            base.OnTextChanged(e);
         }
 
         void ISupportInitialize.BeginInit() { }

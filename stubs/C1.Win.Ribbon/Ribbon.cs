@@ -382,7 +382,7 @@ namespace C1.Win.Ribbon
     /// <summary>Drop-downs that hold item views; a click on an item closes them all.</summary>
     internal static class Popup
     {
-        private static readonly List<ToolStripDropDown> open = new List<ToolStripDropDown>();
+        private static readonly List<ToolStripDropDown> open = new List<ToolStripDropDown>(), closed = new List<ToolStripDropDown>();
 
         public static void Show(Control anchor, Control content, bool toRight)
         {
@@ -395,12 +395,12 @@ namespace C1.Win.Ribbon
             GC.SuppressFinalize(dd);
             content.SizeChanged += (s, e) => host.Size = content.Size;
             open.Add(dd);
-            dd.Closed += (s, e) =>
-            {
-                open.Remove(dd);
-                if (anchor.IsHandleCreated) anchor.BeginInvoke((Action)dd.Dispose); else dd.Dispose();
-            };
+            dd.Closed += (s, e) => { open.Remove(dd); closed.Add(dd); };
             dd.Show(anchor, toRight ? new Point(anchor.Width, 0) : new Point(0, anchor.Height));
+            // Mono routes the next mouse-down to the last drop-down shown, even closed, until another
+            // shows: a closed one is disposed only now.
+            foreach (var d in closed) d.Dispose();
+            closed.Clear();
         }
 
         public static void Menu(Control anchor, RibbonItemCollection items, bool toRight)

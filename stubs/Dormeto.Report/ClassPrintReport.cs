@@ -29,6 +29,7 @@ namespace Dormeto.Report
         private ReportForm _form;
 
         internal IReadOnlyList<Bookmark> Bookmarks => _bookmarks;
+        internal bool HasIndex => _blocks.Exists(b => b is Index);
 
         // The cover template: a file that isn't there starts an empty document. An RTF file is
         // taken as its text, so that its placeholders can be replaced.

@@ -28,8 +28,10 @@ namespace Dormeto.Report
             split.SplitterDistance = 220; // once docked, so that the text takes the rest
             _tree.AfterSelect += (s, e) =>
             {
-                int at = _text.Find(e.Node.Text);
-                if (at >= 0) _text.ScrollToCaret();
+                // Mono's Find doesn't select what it finds: the heading is selected here.
+                if (!(e.Node.Tag is int at) || at < 0) return;
+                _text.Select(at, e.Node.Text.Length);
+                _text.ScrollToCaret();
             };
         }
 
@@ -39,11 +41,19 @@ namespace Dormeto.Report
             _tree.Nodes.Clear();
             var parents = new TreeNodeCollection[16];
             parents[0] = _tree.Nodes;
+            // The index lists the bookmarks' texts first; each heading is the next match after it.
+            int from = _report.HasIndex ? Math.Max(_text.Find(_report.IndexTitle), 0) : 0;
+            if (_report.HasIndex)
+                foreach (Bookmark b in _report.Bookmarks) from = Math.Max(from, _text.Find(b.Text, from, RichTextBoxFinds.None) + b.Text.Length);
             foreach (Bookmark b in _report.Bookmarks)
             {
                 int level = Math.Max(0, Math.Min(b.Level, 14));
                 while (parents[level] == null) level--;
-                parents[level + 1] = parents[level].Add(b.Text).Nodes;
+                int at = _text.Find(b.Text, from, RichTextBoxFinds.None);
+                if (at >= 0) from = at + b.Text.Length;
+                TreeNode node = parents[level].Add(b.Text);
+                node.Tag = at;
+                parents[level + 1] = node.Nodes;
                 for (int i = level + 2; i < parents.Length; i++) parents[i] = null;
             }
             _tree.ExpandAll();

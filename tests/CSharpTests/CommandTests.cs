@@ -44,6 +44,29 @@ public class CommandTests
         }
     }
 
+    // The designer adds the links first and sets their commands after: a hosted control takes its
+    // link's place, with no button over it.
+    [Fact]
+    public void ToolBarShowsAHostedControlInItsPlaceWithNoButtonOverIt()
+    {
+        var combo = new C1Combo { ComboStyle = ComboStyleEnum.DropdownList };
+        var comboLink = new C1CommandLink();
+        var nextLink = new C1CommandLink { SortOrder = 1 };
+        var bar = new C1ToolBar();
+        bar.CommandLinks.AddRange(new[] { comboLink, nextLink });
+        comboLink.Command = new C1CommandControl { Control = combo };
+        nextLink.Command = new C1Command { Text = "Nuova selezione attiva" };
+        using (var form = new Form())
+        {
+            form.Controls.Add(bar);
+            form.Show();
+            Assert.Same(bar, combo.Parent);
+            Button next = Assert.Single(bar.Controls.OfType<Button>());
+            Assert.Same(next, bar.ButtonOf(nextLink));
+            Assert.True(next.Left >= combo.Right);
+        }
+    }
+
     [Fact]
     public void RightClickShowsTheAttachedMenuWhoseItemsRaiseTheirCommands()
     {
@@ -171,11 +194,14 @@ public class CommandTests
     {
         var combo = new C1Combo { ComboStyle = ComboStyleEnum.DropdownList, DataMode = DataModeEnum.AddItem };
         int changes = 0;
+        var texts = new System.Collections.Generic.List<string>();
         combo.ItemChanged += (s, e) => changes++;
+        combo.TextChanged += (s, e) => texts.Add(combo.Text);
         for (int i = 0; i < 5; i++) combo.AddItem(i.ToString());
         combo.SelectedIndex = 3;
         Assert.Equal("3", combo.Text);
         Assert.Equal(1, changes);
+        Assert.Equal(new[] { "3" }, texts);
         combo.ClearItems();
         Assert.Equal(-1, combo.SelectedIndex);
     }

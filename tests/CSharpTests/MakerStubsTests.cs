@@ -49,6 +49,30 @@ public class MakerStubsTests
         }
     }
 
+    // The report window's index tree: a node selects its section's heading, not its line in the index.
+    [Fact]
+    public void ReportTreeNodeSelectsItsHeadingAfterTheIndex()
+    {
+        var report = new ClassPrintReport();
+        foreach (string heading in new[] { "Sezione A", "Sezione B" })
+        {
+            report.InsertBookMark(heading, 0, true);
+            report.Write(heading, ClassPrintReport.EnumAlign.eaLeft, true, false, "");
+            report.Write("testo", ClassPrintReport.EnumAlign.eaLeft, false, false, "");
+        }
+        report.showForm(false);
+        report.StampaIndice();
+        Form form = Application.OpenForms.Cast<Form>().Single(f => f.GetType().Name == "ReportForm");
+        var split = form.Controls.OfType<SplitContainer>().Single();
+        var tree = (TreeView)split.Panel1.Controls[0];
+        var text = (RichTextBox)split.Panel2.Controls[0];
+
+        tree.SelectedNode = tree.Nodes[1];
+        Assert.Equal("Sezione B", text.SelectedText);
+        Assert.Equal(text.Text.LastIndexOf("Sezione B"), text.SelectionStart);
+        form.Close();
+    }
+
     // The trace drawing: ControlDrawTracce adds lines, polylines, polygons and texts, zooms to
     // all of them and turns mouse pixels into drawing units.
     [Fact]
