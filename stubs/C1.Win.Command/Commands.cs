@@ -199,7 +199,8 @@ namespace C1.Win.Command
                 var c = link.Command;
                 if (c is C1CommandControl cc && cc.Control != null)
                 {
-                    // The designer sets a link's command after adding the link: its control replaces the button made then.
+                    // The designer sets a link's command after adding the link: its control replaces
+                    // the button made then.
                     if (buttons.TryGetValue(link, out var made)) { made.Dispose(); buttons.Remove(link); }
                     if (cc.Control.Parent != this) Controls.Add(cc.Control);
                     continue;

@@ -28,7 +28,7 @@ namespace Dormeto.Report
             split.SplitterDistance = 220; // once docked, so that the text takes the rest
             _tree.AfterSelect += (s, e) =>
             {
-                // Mono's Find doesn't select what it finds: the heading is selected here.
+                // The heading found when the document was loaded (Mono's Find selects nothing).
                 if (!(e.Node.Tag is int at) || at < 0) return;
                 _text.Select(at, e.Node.Text.Length);
                 _text.ScrollToCaret();
@@ -42,9 +42,16 @@ namespace Dormeto.Report
             var parents = new TreeNodeCollection[16];
             parents[0] = _tree.Nodes;
             // The index lists the bookmarks' texts first; each heading is the next match after it.
-            int from = _report.HasIndex ? Math.Max(_text.Find(_report.IndexTitle), 0) : 0;
+            int from = 0;
             if (_report.HasIndex)
-                foreach (Bookmark b in _report.Bookmarks) from = Math.Max(from, _text.Find(b.Text, from, RichTextBoxFinds.None) + b.Text.Length);
+            {
+                from = Math.Max(_text.Find(_report.IndexTitle), 0);
+                foreach (Bookmark b in _report.Bookmarks)
+                {
+                    int entry = _text.Find(b.Text, from, RichTextBoxFinds.None);
+                    if (entry >= 0) from = entry + b.Text.Length;
+                }
+            }
             foreach (Bookmark b in _report.Bookmarks)
             {
                 int level = Math.Max(0, Math.Min(b.Level, 14));
