@@ -43,23 +43,23 @@ namespace Dormeto.Report
             parents[0] = _tree.Nodes;
             // The index lists the bookmarks' texts first; each heading is the next match after it.
             int from = 0;
+            int Next(string text) // where text is after the last match (moving past it), or -1
+            {
+                int at = _text.Find(text, from, RichTextBoxFinds.None);
+                if (at >= 0) from = at + text.Length;
+                return at;
+            }
             if (_report.HasIndex)
             {
-                from = Math.Max(_text.Find(_report.IndexTitle), 0);
-                foreach (Bookmark b in _report.Bookmarks)
-                {
-                    int entry = _text.Find(b.Text, from, RichTextBoxFinds.None);
-                    if (entry >= 0) from = entry + b.Text.Length;
-                }
+                Next(_report.IndexTitle);
+                foreach (Bookmark b in _report.Bookmarks) Next(b.Text);
             }
             foreach (Bookmark b in _report.Bookmarks)
             {
                 int level = Math.Max(0, Math.Min(b.Level, 14));
                 while (parents[level] == null) level--;
-                int at = _text.Find(b.Text, from, RichTextBoxFinds.None);
-                if (at >= 0) from = at + b.Text.Length;
                 TreeNode node = parents[level].Add(b.Text);
-                node.Tag = at;
+                node.Tag = Next(b.Text);
                 parents[level + 1] = node.Nodes;
                 for (int i = level + 2; i < parents.Length; i++) parents[i] = null;
             }
