@@ -1,12 +1,35 @@
+Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports EasyMASW
+Imports FileStandard.SEG2
 
 ''' <summary>
-''' What several test classes build the same way: a layer of the inversion, and the spectrum
-''' panel after its Calcola button.
+''' What several test classes build the same way: a SEG-2 file, a layer of the inversion, and
+''' the spectrum panel after its Calcola button.
 ''' </summary>
 Friend Module Comuni
+
+    ''' <summary>
+    ''' A SEG-2 file of n traces 0.5 ms apart; receivers from 10 m every 2 m, the source at 5 m.
+    ''' </summary>
+    Friend Function FileSeg2(n As Integer) As String
+        Dim seg As New ClassSeg2()
+        seg.StringTerminator = New Byte() {0, 0}
+        seg.Tracce = New List(Of ClassTracciaSeg2)
+        For t As Integer = 0 To n - 1
+            Dim tr As New ClassTracciaSeg2(seg.SizeOfStringTerminator, seg.StringTerminator, seg.SizeOfLineTerminator, seg.LineTerminator)
+            tr.CHANNEL_NUMBER = CStr(t + 1)
+            tr.SAMPLE_INTERVAL = "0.0005"
+            tr.RECEIVER_LOCATION = CStr(10 + 2 * t)
+            tr.SOURCE_LOCATION = "5"
+            tr.Samples = {t + 1, -0.5, 0.25, 0}
+            seg.Tracce.Add(tr)
+        Next
+        Dim f As String = Path.Combine(Path.GetTempPath(), "VBTests_" & Guid.NewGuid().ToString("N") & ".sg2")
+        seg.ToFile(f)
+        Return f
+    End Function
 
     Friend Function NuovoStrato(spessore As Double, vs As Double) As ClassInversion.ClassStratoInversione
         Dim s As New ClassInversion.ClassStratoInversione()

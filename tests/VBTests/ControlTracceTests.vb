@@ -1,7 +1,5 @@
-Imports System.IO
 Imports System.Windows.Forms
 Imports EasyMASW
-Imports FileStandard.SEG2
 Imports Xunit
 
 ' The traces panel (jobs H1-H2): a trace file imported into the project and onto the
@@ -19,27 +17,6 @@ Public Class ControlTracceTests
         Return P
     End Function
 
-    ''' <summary>
-    ''' Three traces 0.5 ms apart; receivers at 10, 12 and 14 m, the source at 5 m.
-    ''' </summary>
-    Private Shared Function FileSeg2() As String
-        Dim seg As New ClassSeg2()
-        seg.StringTerminator = New Byte() {0, 0}
-        seg.Tracce = New List(Of ClassTracciaSeg2)
-        For t As Integer = 0 To 2
-            Dim tr As New ClassTracciaSeg2(seg.SizeOfStringTerminator, seg.StringTerminator, seg.SizeOfLineTerminator, seg.LineTerminator)
-            tr.CHANNEL_NUMBER = CStr(t + 1)
-            tr.SAMPLE_INTERVAL = "0.0005"
-            tr.RECEIVER_LOCATION = CStr(10 + 2 * t)
-            tr.SOURCE_LOCATION = "5"
-            tr.Samples = {t + 1, -0.5, 0.25, 0}
-            seg.Tracce.Add(tr)
-        Next
-        Dim f As String = Path.Combine(Path.GetTempPath(), "VBTests_" & Guid.NewGuid().ToString("N") & ".sg2")
-        seg.ToFile(f)
-        Return f
-    End Function
-
     Private Shared Function Ordine() As Integer()
         Return Progetto.InputDati.TracceElaborazione.Cast(Of ClassInputDati.ClassTraccia)().Select(Function(t) t.ID).ToArray()
     End Function
@@ -47,7 +24,7 @@ Public Class ControlTracceTests
     <Fact>
     Public Sub Importing_a_Seg2_file_puts_its_traces_and_geometry_in_the_project_and_on_the_view()
         Dim P As ControlTracce = Pannello()
-        Assert.True(P.ImportaFile({FileSeg2()}, ControlTracce.EFormatoTraccia.SEG2, ClassInputDati.EnumInsert.ECoda))
+        Assert.True(P.ImportaFile({FileSeg2(3)}, ControlTracce.EFormatoTraccia.SEG2, ClassInputDati.EnumInsert.ECoda))
 
         Dim Dati As ClassInputDati = Progetto.InputDati
         Assert.Equal(3, Dati.TracceElaborazione.Count)
@@ -67,7 +44,7 @@ Public Class ControlTracceTests
     <Fact>
     Public Sub Moving_deleting_and_inverting_follow_the_model_and_undo_restores_each_step()
         Dim P As ControlTracce = Pannello()
-        P.ImportaFile({FileSeg2()}, ControlTracce.EFormatoTraccia.SEG2, ClassInputDati.EnumInsert.ECoda)
+        P.ImportaFile({FileSeg2(3)}, ControlTracce.EFormatoTraccia.SEG2, ClassInputDati.EnumInsert.ECoda)
         Dim Inizio() As Integer = Ordine()
         Dim Lista As CheckedListBox = P.CheckedListBoxTracce
 

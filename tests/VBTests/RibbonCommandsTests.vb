@@ -3,7 +3,6 @@ Imports System.Reflection
 Imports System.Threading
 Imports System.Windows.Forms
 Imports EasyMASW
-Imports FileStandard.SEG2
 Imports Xunit
 
 ' The main window's own commands, from the program's start (DEMO edition, licence window closed):
@@ -65,20 +64,7 @@ Public Class RibbonCommandsTests
 
     <Fact>
     Public Sub GraficiButtonsActOnTheSeismogramOfImportedTraces()
-        Dim seg As New ClassSeg2()
-        seg.StringTerminator = New Byte() {0, 0}
-        seg.Tracce = New List(Of ClassTracciaSeg2)
-        For t As Integer = 0 To 11
-            Dim tr As New ClassTracciaSeg2(seg.SizeOfStringTerminator, seg.StringTerminator, seg.SizeOfLineTerminator, seg.LineTerminator)
-            tr.CHANNEL_NUMBER = CStr(t + 1)
-            tr.SAMPLE_INTERVAL = "0.0005"
-            tr.RECEIVER_LOCATION = CStr(10 + 2 * t)
-            tr.SOURCE_LOCATION = "5"
-            tr.Samples = {t + 1, -0.5, 0.25, 0}
-            seg.Tracce.Add(tr)
-        Next
-        Dim file As String = Path.Combine(Path.GetTempPath(), "VBTests_" & Guid.NewGuid().ToString("N") & ".sg2")
-        seg.ToFile(file)
+        Dim file As String = FileSeg2(12)
 
         ConIlProgramma(
             Sub(m)
