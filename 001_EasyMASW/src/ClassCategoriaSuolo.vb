@@ -138,9 +138,8 @@ Public Class ClassCategoriaSuolo
                         End If
 
                     ElseIf i = 4 Then
-                        ' At this point c can hold a DI.C. name only as the seven-row default, so
-                        ' E replaces it only when rows 0 to 3 all failed to match.
-                        If (c = "DI.C.A." Or c = "DI.C.C.") And PossibileTipoE Then
+                        ' With possibile tipo E, E replaces C or D from rows 2 and 3.
+                        If (c = "C" Or c = "D") And PossibileTipoE Then
                             c = Tc(i).Categoria
                         End If
                     ElseIf i = 5 Then

@@ -349,7 +349,7 @@ Public Class ControlInversione
         C1FlexGridStrati_(0, 10) = ClassTranslate.Translate.Lr(1711, "Coefficiente" & vbLf & "Poisson")
         C1FlexGridStrati_(0, 11) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5070, "min.") + ChrW(8201) & "(" & ChrW(8534) & ")"
         C1FlexGridStrati_(0, 12) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(1969, "iniziale") + ChrW(8201) & "(" & ChrW(8534) & ")"
-        C1FlexGridStrati_(0, 13) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5071, "min.") + ChrW(8201) & "(" & ChrW(8534) & ")"
+        C1FlexGridStrati_(0, 13) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5071, "max.") + ChrW(8201) & "(" & ChrW(8534) & ")"
 
         C1FlexGridStrati_(0, 14) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5073, "crescente")
 

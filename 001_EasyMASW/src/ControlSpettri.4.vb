@@ -215,13 +215,14 @@ Partial Public Class ControlSpettri
     End Sub
     ''' <summary>
     ''' Finds the pick shown in a grid row. It matches the current mode and coordinates rounded to
-    ''' the four decimals that ToGrid shows, and returns the first match, or Nothing.
+    ''' the four decimals that ToGrid shows, half away from zero as its text, and returns the first
+    ''' match, or Nothing.
     ''' </summary>
     Private Function FindPick(f As Double, v As Double) As ClassSpettri.NodePick
         For Each n As ClassSpettri.NodePick In Progetto.Spettri.VectorPeaking
             If n.modo = C1ComboModo.SelectedIndex Then
-                If Math.Abs(f - Math.Round(n.x, 4)) < 0.00001 Then
-                    If Math.Abs(v - Math.Round(n.y, 4)) < 0.00001 Then
+                If Math.Abs(f - Math.Round(n.x, 4, MidpointRounding.AwayFromZero)) < 0.00001 Then
+                    If Math.Abs(v - Math.Round(n.y, 4, MidpointRounding.AwayFromZero)) < 0.00001 Then
                         Return n
                     End If
                 End If

@@ -90,14 +90,14 @@ Public Class ControlTracce
     End Sub
 
     ''' <summary>
-    ''' Asks for the files and imports them; see ImportaFile.
+    ''' Asks for the files and imports them; see ImportaFile. When nothing is imported the traces
+    ''' are drawn again, as the caller may have cleared the drawing.
     ''' </summary>
     Public Sub ImportaTracce(ByVal Modo As ClassInputDati.EnumInsert)
         Dim Dlg As New OpenFileDialog
         Dlg.Multiselect = True
         Dlg.Filter = "SEG2 / DRM Sara (*.sg2;*.seg2;*.dat;*.sgt)|*.sg2;*.seg2;*.dat;*.sgt|SEG-Y (*.sgy;*.segy)|*.sgy;*.segy|SU (*.su)|*.su|SEG1 (*.seg1;*.sg1)|*.seg1;*.sg1|ASCII (*.txt;*.csv;*.asc)|*.txt;*.csv;*.asc"
-        If Dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
-        ImportaFile(Dlg.FileNames, CType(Dlg.FilterIndex, EFormatoTraccia), Modo)
+        If Dlg.ShowDialog() <> DialogResult.OK OrElse Not ImportaFile(Dlg.FileNames, CType(Dlg.FilterIndex, EFormatoTraccia), Modo) Then DisegnaTutto()
     End Sub
 
     ''' <summary>

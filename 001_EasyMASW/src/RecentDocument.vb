@@ -35,12 +35,12 @@ Public Class RecentDocument
     End Sub
 
     Public Shared Sub WriteRecentFile()
-        ' Entries are written over existing indexes only. Stored values beyond the current count
-        ' are not removed.
+        ' An empty value after the last entry ends the list that ReadRecentFile reads back.
         If RecentFile Is Nothing Then Exit Sub
         For i = 0 To RecentFile.Count - 1
             SaveSetting(ClassPub.Aggiornamenti.KeyReg, ClassPub.Aggiornamenti.KeySectionSettings, ah.ej(19696) & i, RecentFile(i))
         Next
+        SaveSetting(ClassPub.Aggiornamenti.KeyReg, ClassPub.Aggiornamenti.KeySectionSettings, ah.ej(19696) & RecentFile.Count, "")
     End Sub
 
     Public Shared RecentFile As System.Collections.Specialized.StringCollection

@@ -70,4 +70,27 @@ Public Class ControlTracceTests
         P.ButtonRedo.PerformClick()
         Assert.Equal({Inizio(1), Inizio(0), Inizio(2)}, Ordine())
     End Sub
+
+    ''' <summary>
+    ''' "File di traccia" clears the drawing before it asks for the files; Cancel draws the traces
+    ''' again. The file dialog is closed, as Cancel does, as soon as it shows.
+    ''' </summary>
+    <Fact>
+    Public Sub A_cancelled_import_draws_the_traces_again()
+        Dim P As ControlTracce = Pannello()
+        P.ImportaFile({FileSeg2(2)}, ControlTracce.EFormatoTraccia.SEG2, ClassInputDati.EnumInsert.ECoda)
+        P.CdrawTracce.AxVDPro1.ActiveDocument.NewDocument(True)
+        Dim Chiudi As EventHandler = Sub(s, e) Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
+        AddHandler Application.Idle, Chiudi
+        Try
+            P.ImportaTracce(ClassInputDati.EnumInsert.ECoda)
+        Finally
+            RemoveHandler Application.Idle, Chiudi
+        End Try
+
+        Dim Etichette = P.CdrawTracce.AxVDPro1.ActiveDocument.GetObjectList.Select(Function(o) o.Label).ToList()
+        For Each Id As Integer In Ordine()
+            Assert.Contains(Id & "_TR", Etichette)
+        Next
+    End Sub
 End Class

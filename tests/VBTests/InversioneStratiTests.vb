@@ -143,4 +143,24 @@ Public Class InversioneStratiTests
         Assert.Equal("E", vista.LabelCategoria.Text)
     End Sub
 
+    ''' <summary>
+    ''' 14 m at 200 m/s over 820 m/s: Vs30 = 30 / (14/200 + 16/820) = 335.2 m/s, C under NTC 2008;
+    ''' the layer of 800 m/s or more within 20 m ticks "possibile tipo E", which makes it E.
+    ''' </summary>
+    <Fact>
+    Public Sub CategoriaTerreno_PossibileTipoESpuntatoDaE()
+        NuovoProgetto(NuovoStrato(14, 200), NuovoStrato(Double.MaxValue, 820))
+        Dim pannello As New ControlCategoriaTerreno()
+        Dim vista As New ControlCategoriaTerrenoEdit()
+        pannello.SetControlCategoriaTerrenoEdit(vista)
+        pannello.Open()
+        Dim tipoE = CType(GetType(ControlCategoriaTerreno).GetProperty("ChkPossibileTipoE", BindingFlags.NonPublic Or BindingFlags.Instance).
+            GetValue(pannello), C1.Win.InputPanel.InputCheckBox)
+        Assert.True(tipoE.Checked)
+        Assert.Equal("E", vista.LabelCategoria.Text)
+
+        tipoE.Checked = False
+        Assert.Equal("C", vista.LabelCategoria.Text)
+    End Sub
+
 End Class

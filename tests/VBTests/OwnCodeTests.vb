@@ -76,4 +76,24 @@ Public Class OwnCodeTests
         Assert.Equal(file, item.FullFileName)
     End Sub
 
+    ''' <summary>
+    ''' A listed file deleted between two runs is dropped when the list is read; what is written
+    ''' then is what the next run reads back, each file once.
+    ''' </summary>
+    <Fact>
+    Public Sub RecentFilesReadBackAsWrittenAfterAListedFileIsDeleted()
+        ClassPub.Aggiornamenti = New Class_Aggiornamenti_SenzaClickOnce("easymasw_64", "Easy_Masw", 34)
+        Dim files() As String = {Path.GetTempFileName(), Path.GetTempFileName(), Path.GetTempFileName()}
+        RecentDocument.RecentFile = New Specialized.StringCollection()
+        RecentDocument.RecentFile.AddRange(files)
+        RecentDocument.WriteRecentFile()
+        File.Delete(files(1))
+
+        RecentDocument.InitializeRecentDocumentList(New C1.Win.Ribbon.RibbonItemCollection(), Nothing)
+        RecentDocument.WriteRecentFile()
+        RecentDocument.InitializeRecentDocumentList(New C1.Win.Ribbon.RibbonItemCollection(), Nothing)
+
+        Assert.Equal({files(0), files(2)}, RecentDocument.RecentFile.Cast(Of String)().ToArray())
+    End Sub
+
 End Class
