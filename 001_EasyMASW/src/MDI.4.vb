@@ -272,7 +272,8 @@ Partial Public Class MDI
             End If
         End If
 
-        ' The traces drawing is reset before Apri loads the new file.
+        ' The traces drawing is reset before Apri loads the new file; when Apri does not return
+        ' OK, the traces are drawn again.
         ControlTracce1.CdrawTracce.AxVDPro1.ActiveDocument.NewDocument(True)
 
         If Apri("", "") = DialogResult.OK Then
@@ -309,6 +310,8 @@ Partial Public Class MDI
                 RibbonNumericBoxSpessoreLinee.Value = 1
                 Progetto.SpessoreLinee = 1
             End If
+        Else
+            ControlTracce1.DisegnaTutto()
         End If
     End Sub
 

@@ -6,7 +6,7 @@ Imports EasyMASW
 Imports Xunit
 
 ' The main window's own commands, from the program's start (DEMO edition, licence window closed):
-' the Grafici buttons on the traces, the recent-files list across two runs and the DormetoAI keyword.
+' the Grafici buttons on the traces, Carica cancelled, the recent-files list across two runs and the DormetoAI keyword.
 <Collection("ModuleMain.Progetto")>
 Public Class RibbonCommandsTests
 
@@ -111,6 +111,22 @@ Public Class RibbonCommandsTests
         ConIlProgramma(Sub(m) letti = RecentDocument.RecentFile.Cast(Of String).ToArray())
 
         Assert.Equal(file, letti.FirstOrDefault())
+    End Sub
+
+    <Fact>
+    Public Sub CaricaCancelledLeavesTheTracesDrawn()
+        Dim file As String = FileSeg2(12)
+
+        ConIlProgramma(
+            Sub(m)
+                m.C1DockingTab1.SelectedIndex = 1
+                Assert.True(m.ControlTracce1.ImportaFile({file}, ControlTracce.EFormatoTraccia.SEG2, ClassInputDati.EnumInsert.ECoda))
+                Dim tracce = Function() m.ControlDrawTracce.AxVDPro1.ActiveDocument.GetObjectList.Select(Function(o) o.Label).Where(Function(l) l IsNot Nothing AndAlso l.EndsWith("_TR")).Distinct().ToList()
+                Dim prima = tracce()
+                Assert.Equal(12, prima.Count)
+                Clic(m.RibbonButtonApri)
+                Assert.Equal(prima, tracce())
+            End Sub)
     End Sub
 
     <Fact>
