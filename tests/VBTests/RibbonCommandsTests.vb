@@ -62,14 +62,23 @@ Public Class RibbonCommandsTests
         Clic(item)
     End Sub
 
-    <Fact>
-    Public Sub GraficiButtonsActOnTheSeismogramOfImportedTraces()
+    ''' <summary>
+    ''' ConIlProgramma, with a 12-trace SEG-2 file imported on the traces tab before azione.
+    ''' </summary>
+    Private Shared Sub ConTracceImportate(azione As Action(Of MDI))
         Dim file As String = FileSeg2(12)
-
         ConIlProgramma(
             Sub(m)
                 m.C1DockingTab1.SelectedIndex = 1
                 Assert.True(m.ControlTracce1.ImportaFile({file}, ControlTracce.EFormatoTraccia.SEG2, ClassInputDati.EnumInsert.ECoda))
+                azione(m)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GraficiButtonsActOnTheSeismogramOfImportedTraces()
+        ConTracceImportate(
+            Sub(m)
                 Assert.Equal(EnumContesto.Tracce, m.ContestoCorrente)
                 Dim cad = m.ControlDrawTracce.AxVDPro1
                 Dim largo = Function() cad.ActiveDocument.xPixToPt(100) - cad.ActiveDocument.xPixToPt(0)
@@ -115,12 +124,8 @@ Public Class RibbonCommandsTests
 
     <Fact>
     Public Sub CaricaCancelledLeavesTheTracesDrawn()
-        Dim file As String = FileSeg2(12)
-
-        ConIlProgramma(
+        ConTracceImportate(
             Sub(m)
-                m.C1DockingTab1.SelectedIndex = 1
-                Assert.True(m.ControlTracce1.ImportaFile({file}, ControlTracce.EFormatoTraccia.SEG2, ClassInputDati.EnumInsert.ECoda))
                 Dim tracce = Function() m.ControlDrawTracce.AxVDPro1.ActiveDocument.GetObjectList.Select(Function(o) o.Label).Where(Function(l) l IsNot Nothing AndAlso l.EndsWith("_TR")).Distinct().ToList()
                 Dim prima = tracce()
                 Assert.Equal(12, prima.Count)
