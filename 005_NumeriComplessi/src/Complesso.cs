@@ -20,10 +20,10 @@ namespace NumeriComplessi
             Re = reale;
             Im = immaginario;
             Abs = Math.Sqrt(Re * Re + Im * Im);
-            // Atan alone gives -π/2..π/2. When Re <= 0, π is added, so (-1, 1) gets Atan(-1) + π =
+            // Atan alone gives -π/2..π/2. When Re < 0, π is added, so (-1, 1) gets Atan(-1) + π =
             // 3π/4.
-            Arg = Math.Atan(Im / Re);
-            Arg = (Re <= 0) ? Arg + Math.PI : Arg;
+            Arg = (Re == 0) ? Math.Atan2(Im, 0d) : Math.Atan(Im / Re);
+            Arg = (Re < 0) ? Arg + Math.PI : Arg;
         }
 
         /// <summary>

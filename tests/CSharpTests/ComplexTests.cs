@@ -36,5 +36,10 @@ public class ComplexTests
         Assert.Equal(-3, (-b).Re);
         Complesso sum = 1 + a;
         Assert.Equal(2, sum.Re);
+        // A zero real part: the root of 2i is 1 + i, and of 0 is 0.
+        Complesso r = Complesso.Sqrt(new Complesso(0, 2)), z = Complesso.Sqrt(0);
+        Assert.Equal(1, r.Re, 12);
+        Assert.Equal(1, r.Im, 12);
+        Assert.Equal(0, z.Re);
     }
 }
