@@ -415,7 +415,7 @@ namespace TalraNo
                 {
                     Complex.Complex c = new Complex.Complex(0, 0);
                     for (j = 0; j < n_tempi; j++)
-                        c += new Complex.Complex(x[j, i], 0) * Exp(new Complex.Complex(0, -2 * Math.PI * k * df * j * deltat));
+                        c += new Complex.Complex(x[j, i], 0) * Exp(new Complex.Complex(0, -2 * Math.PI * (k * df + f_min) * j * deltat));
                     massime[i][k] = c.Abs * dp;
                     Application.DoEvents();
                 }
@@ -533,6 +533,9 @@ namespace TalraNo
             }
             // delta_l rows (slowness) by delta_f columns (frequency), weighted by dp and not
             // normalised.
+            int k0 = (int)(f_min / df);
+            if (delta_f + k0 > LetturaGeofoni[0].Length)
+                return null;
             massime = new double[delta_l][];
             for (i = 0; i < delta_l; i++)
                 massime[i] = new double[delta_f];
@@ -542,7 +545,7 @@ namespace TalraNo
                 {
                     Complex.Complex y = new Complex.Complex(0, 0);
                     for (int k = 0; k < n_geofoni; k++)
-                        y += x[i, k] * Exp(new Complex.Complex(0, -2 * Math.PI * i * f_passo * (j * dp) * k * dx));
+                        y += x[i + k0, k] * Exp(new Complex.Complex(0, -2 * Math.PI * (i + k0) * f_passo * ((j * dp) + l_min) * k * dx));
                     massime[j][i] = y.Abs * dp;
                 }
             }
@@ -706,7 +709,7 @@ namespace TalraNo
                 double[] dummy = new double[x[0].Length];
                 
                 temp.AddRange(x);
-                for (j = DoppiaTrasformata.Length; j < my_2; j++)
+                for (j = x.Length; j < my_2; j++)
                     temp.Add(dummy);
                 x = temp.ToArray();
             }

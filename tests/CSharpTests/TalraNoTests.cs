@@ -35,6 +35,25 @@ public class TalraNoTests
         Assert.Equal(v0, v[col], 0);
     }
 
+    // The slowness map by direct DFT, on a band and a slowness range that start above zero.
+    [Fact]
+    public void SlownessMapDftPutsThePlaneWaveAtItsSlowness()
+    {
+        const int traces = 12, samples = 256;
+        double dt = 1 / 512.0, dx = 2, v0 = 250, f0 = 40; // df = 2 Hz, f0 on bin 20
+        var fk = new FK(traces);
+        for (int j = 0; j < traces; j++)
+            fk.AddTraccia(Enumerable.Range(0, samples).Select(i => Math.Sin(2 * Math.PI * f0 * (i * dt - j * dx / v0))).ToArray());
+        fk.dt = dt;
+        fk.dx = dx;
+        double lmin = 0.002, dp = 0.0001, fmin = 20;
+        double[][] map = fk.MappaLentezzaDFT(lmin, 0.008, dp, fmin, 80, 2);
+
+        int col = (int)((f0 - fmin) / 2);
+        int best = Enumerable.Range(0, map.Length).OrderByDescending(r => map[r][col]).First();
+        Assert.Equal(1 / v0, lmin + best * dp, 6);
+    }
+
     [Fact]
     public void FftOfASinePeaksAtItsBin()
     {
