@@ -215,8 +215,8 @@ namespace TalraNo
             fMassimi = new double[lx];
             int i, j;
             double Max, v;
-            double kmin = 1 / (2 * dx);
-            double kmax = kmin / Mat[0].Length;
+            double kmax = 1 / (2 * dx);
+            double kmin = kmax / Mat[0].Length;
 
             for (i = 0; i < lx; i++)
             {
@@ -227,9 +227,9 @@ namespace TalraNo
                 for (j = 1; j < ly; j++)
                 {
                     // Ratio of frequency to the candidate value of row j. A row is a candidate
-                    // only when this ratio lies between kmax and kmin inclusive.
+                    // only when this ratio lies between kmin and kmax inclusive.
                     v = (df * i + fmin) / (dv * j + vmin);
-                    if ((Mat[j][i] > Max) && (!(v > kmin)) && (!(v < kmax)))
+                    if ((Mat[j][i] > Max) && (!(v > kmax)) && (!(v < kmin)))
                     {
                         Max = Mat[j][i];
 
@@ -434,12 +434,12 @@ namespace TalraNo
             int i;
             //calcolo il logaritmo in base 2 del numero di campioni:
             //se non è intero aggiungo zeri fino alla potenza del 2 superiore
-            double differenza = Math.Log10(x[0].Length) / Math.Log10(2);
+            double logaritmo2 = Math.Log10(x[0].Length) / Math.Log10(2);
             //calcolo la potenza del 2 superiore
-            int my_2 = (int)Math.Pow(2, (int)differenza + 1);
-            if (Math.Truncate(differenza) - differenza != 0)
+            int potenza2 = (int)Math.Pow(2, (int)logaritmo2 + 1);
+            if (Math.Truncate(logaritmo2) - logaritmo2 != 0)
             {
-                double[] dummy = new double[my_2 - x[0].Length];
+                double[] dummy = new double[potenza2 - x[0].Length];
 
                 for (int q = 0; q < x.Length; q++)
                 {
@@ -515,8 +515,8 @@ namespace TalraNo
             df = f_passo;
             double[][] massime;
             int i, j;
-            int delta_l = (int)((l_max - l_min) / dp);
-            int delta_f = (int)((f_max - f_min) / df);
+            int n_lentezze = (int)((l_max - l_min) / dp);
+            int n_frequenze = (int)((f_max - f_min) / df);
             int n_geofoni = LetturaGeofoni.Length;
             // x[i, j] holds bin i of geophone j's spectrum, with exponent +2π and scaled by dt.
             // Cost is n_tempi² per geophone.
@@ -531,17 +531,17 @@ namespace TalraNo
                     x[i, j] *= new Complex.Complex(dt, 0);
                 }
             }
-            // delta_l rows (slowness) by delta_f columns (frequency), weighted by dp and not
+            // n_lentezze rows (slowness) by n_frequenze columns (frequency), weighted by dp and not
             // normalised.
             int k0 = (int)(f_min / df);
-            if (delta_f + k0 > LetturaGeofoni[0].Length)
+            if (n_frequenze + k0 > LetturaGeofoni[0].Length)
                 return null;
-            massime = new double[delta_l][];
-            for (i = 0; i < delta_l; i++)
-                massime[i] = new double[delta_f];
-            for (i = 0; i < delta_f; i++)
+            massime = new double[n_lentezze][];
+            for (i = 0; i < n_lentezze; i++)
+                massime[i] = new double[n_frequenze];
+            for (i = 0; i < n_frequenze; i++)
             {
-                for (j = 0; j < delta_l; j++)
+                for (j = 0; j < n_lentezze; j++)
                 {
                     Complex.Complex y = new Complex.Complex(0, 0);
                     for (int k = 0; k < n_geofoni; k++)
@@ -623,10 +623,10 @@ namespace TalraNo
             string Binario, Binario_invertito;
             int LengthBinario, k;
 
-            int my_2 = (data.Length) - 1;
-            Binario = Convert.ToString(my_2, 2);
-            my_2 = Binario.Length;
-            my_2 = (int)(Math.Log(data.Length) / Math.Log(2));
+            int numeroBit = (data.Length) - 1;
+            Binario = Convert.ToString(numeroBit, 2);
+            numeroBit = Binario.Length;
+            numeroBit = (int)(Math.Log(data.Length) / Math.Log(2));
 
             for (k = 1; k < data.Length; k++)
             {
@@ -637,7 +637,7 @@ namespace TalraNo
                     for (i = 0; i < (ulong)(Binario.Length); i++)
                         Binario_invertito = Binario_invertito + Binario[Binario.Length - 1 - (int)i];
                     LengthBinario = Binario.Length;
-                    for (i = (ulong)LengthBinario; i < (ulong)my_2; i++)
+                    for (i = (ulong)LengthBinario; i < (ulong)numeroBit; i++)
                         Binario_invertito = Binario_invertito + "0";
                     V[k] = Convert.ToInt32(Binario_invertito, 2);
                 }
@@ -684,11 +684,11 @@ namespace TalraNo
         {
             int j;
             // rendo la lunghezza della mia stazione pari alla potenza di 2 successiva
-            double differenza = Math.Log10(x[0].Length) / Math.Log10(2);
-            int my_2 = (int)Math.Pow(2, (int)differenza + 1);
-            if (Math.Truncate(differenza) - differenza != 0)
+            double logaritmo2 = Math.Log10(x[0].Length) / Math.Log10(2);
+            int potenza2 = (int)Math.Pow(2, (int)logaritmo2 + 1);
+            if (Math.Truncate(logaritmo2) - logaritmo2 != 0)
             {
-                double[] dummy = new double[my_2 - x[0].Length];
+                double[] dummy = new double[potenza2 - x[0].Length];
 
                 for (int p = 0; p < x.Length; p++)
                 {
@@ -700,16 +700,16 @@ namespace TalraNo
                 }
             }
             // Rendo il numero di geofoni potenza del 2
-            differenza = Math.Log10(x.Length) / Math.Log10(2);
-            my_2 = x.Length;
-            if (Math.Truncate(differenza) - differenza != 0)
+            logaritmo2 = Math.Log10(x.Length) / Math.Log10(2);
+            potenza2 = x.Length;
+            if (Math.Truncate(logaritmo2) - logaritmo2 != 0)
             {
-                my_2 = (int)Math.Pow(2, (int)differenza + 1);
+                potenza2 = (int)Math.Pow(2, (int)logaritmo2 + 1);
                 List<double[]> temp = new List<double[]>();
                 double[] dummy = new double[x[0].Length];
                 
                 temp.AddRange(x);
-                for (j = x.Length; j < my_2; j++)
+                for (j = x.Length; j < potenza2; j++)
                     temp.Add(dummy);
                 x = temp.ToArray();
             }
@@ -717,7 +717,7 @@ namespace TalraNo
             df = 1 / (x[0].Length * dt);
             dk = 1 / (x.Length * dx);
             DoppiaTrasformata = new Complex.Complex[x.Length][];
-            long pippo = 0;
+            int tracceCopiate = 0;
             // The same phase total is reported while the traces are copied into complex form.
             FK_progress(this, new FKEventArgs(2 * x.Length + x[0].Length, 0));
             for (int i = 0; i < DoppiaTrasformata.Length; i++)
@@ -727,8 +727,8 @@ namespace TalraNo
                 {
                     DoppiaTrasformata[i][j] = new Complex.Complex(x[i][j], 0);
                 }
-                pippo++;
-                FK_progress(this, new FKEventArgs(2 * x.Length + x[0].Length, (int)pippo));
+                tracceCopiate++;
+                FK_progress(this, new FKEventArgs(2 * x.Length + x[0].Length, tracceCopiate));
                 Application.DoEvents();
             }
 
@@ -752,7 +752,7 @@ namespace TalraNo
                 dummy2 = new Complex.Complex[DoppiaTrasformata.Length];
                 for (j = 0; j < DoppiaTrasformata.Length; j++)
                     dummy2[j] = DoppiaTrasformata[j][i];
-                for (j = DoppiaTrasformata.Length; j < my_2; j++)
+                for (j = DoppiaTrasformata.Length; j < potenza2; j++)
                     dummy2[j] = new Complex.Complex(0, 0);
                 FFT(ref dummy2, (ulong)dummy2.Length, 1);
                 for (j = 0; j < dummy2.Length; j++)
@@ -779,12 +779,12 @@ namespace TalraNo
             int i;
             //calcolo il logaritmo in base 2 del numero di campioni:
             //se non è intero aggiungo zeri fino alla potenza del 2 superiore
-            double differenza = Math.Log10(x[0].Length) / Math.Log10(2);
+            double logaritmo2 = Math.Log10(x[0].Length) / Math.Log10(2);
             //calcolo la potenza del 2 superiore
-            int my_2 = (int)Math.Pow(2, (int)differenza + 1);
-            if (Math.Truncate(differenza) - differenza != 0)
+            int potenza2 = (int)Math.Pow(2, (int)logaritmo2 + 1);
+            if (Math.Truncate(logaritmo2) - logaritmo2 != 0)
             {
-                double[] dummy = new double[my_2 - x[0].Length];
+                double[] dummy = new double[potenza2 - x[0].Length];
 
                 for (int q = 0; q < x.Length; q++)
                 {
