@@ -169,8 +169,7 @@ public class Complex
     {
         // De Moivre: |z|^n with angle n*arg; (1+i)^2 = 2 at pi/2, about 0 + 2 i with rounding
         // error.
-        var t = z.Abs;
-        return new Complex(Math.Pow(t, n), n * z.Arg, true);
+        return new Complex(Math.Pow(z.Abs, n), n * z.Arg, true);
     }
     /// <summary>
     /// Root of a complex number
@@ -179,17 +178,17 @@ public class Complex
     {
         // n must be positive: zero gives an empty array with no roots, and a negative n throws
         // when the array is created.
-        var rootRe = new Complex[n];
+        var roots = new Complex[n];
         for (int k = 0; k < n; k++)
         {
             // Root k uses angle (arg + 2*pi*k)/n; the square roots of -4 are 2 at pi/2 and 2 at
             // 3pi/2.
-            rootRe[k] = new Complex(
+            roots[k] = new Complex(
                 Math.Pow(z.Abs, (double)1 / n),
                 (z.Arg + 2 * k * Math.PI) / n,
                 true
             );
         }
-        return rootRe;
+        return roots;
     }
 }

@@ -41,10 +41,7 @@ namespace NumeriComplessi
 
         public static Complesso Pow(Complesso cbase, double potenza)
         {
-            Complesso final = new Complesso
-            {
-            }.ComplessoPolare(Math.Pow(cbase.Abs, potenza), potenza * cbase.Arg);
-            return final;
+            return new Complesso().ComplessoPolare(Math.Pow(cbase.Abs, potenza), potenza * cbase.Arg);
         }
 
         /// <summary>
@@ -97,7 +94,7 @@ namespace NumeriComplessi
             double[] d = new double[c.Length];
             for (i = 0; i < c.Length; i++)
             {
-                d[i] = (double)(double)c[i];
+                d[i] = (double)c[i];
             }
             return d;
         }
