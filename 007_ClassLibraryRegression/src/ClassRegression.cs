@@ -141,8 +141,8 @@ namespace ClassLibraryRegression
 
             tRPI.XMean = SigmaX / N;
             tRPI.YMean = SigmaY / N;
-            tRPI.XStdDev = System.Math.Sqrt(((double)((N * SigmaXX) - (SigmaX * SigmaX))) / ((double)N * ((double)N - 1)));
-            tRPI.YStdDev = System.Math.Sqrt(((double)((N * SigmaYY) - (SigmaY * SigmaY))) / ((double)N * ((double)N - 1)));
+            tRPI.XStdDev = System.Math.Sqrt(((N * SigmaXX) - (SigmaX * SigmaX)) / (N * (N - 1)));
+            tRPI.YStdDev = System.Math.Sqrt(((N * SigmaYY) - (SigmaY * SigmaY)) / (N * (N - 1)));
 
             tRPI.StandardError = System.Math.Sqrt(tRPI.SigmaError / tRPI.SampleSize);
 
@@ -170,40 +170,39 @@ namespace ClassLibraryRegression
             object j, k;
             double s;
 
-            EDegree SelectCase = degree;
-            if (SelectCase == EDegree.pow2)
+            if (degree == EDegree.pow2)
             {
                 Degree = 2;
             }
-            else if (SelectCase == EDegree.pow3)
+            else if (degree == EDegree.pow3)
             {
                 Degree = 3;
             }
-            else if (SelectCase == EDegree.pow4)
+            else if (degree == EDegree.pow4)
             {
                 Degree = 4;
             }
-            else if (SelectCase == EDegree.pow5)
+            else if (degree == EDegree.pow5)
             {
                 Degree = 5;
             }
-            else if (SelectCase == EDegree.pow6)
+            else if (degree == EDegree.pow6)
             {
                 Degree = 6;
             }
-            else if (SelectCase == EDegree.pow7)
+            else if (degree == EDegree.pow7)
             {
                 Degree = 7;
             }
-            else if (SelectCase == EDegree.pow8)
+            else if (degree == EDegree.pow8)
             {
                 Degree = 8;
             }
-            else if (SelectCase == EDegree.pow9)
+            else if (degree == EDegree.pow9)
             {
                 Degree = 9;
             }
-            else if (SelectCase == EDegree.pow10)
+            else if (degree == EDegree.pow10)
             {
                 Degree = 10;
             }
@@ -415,7 +414,6 @@ namespace ClassLibraryRegression
         private bool ludcmp(ref double[,] a, ref long[] Indx, ref double d)
         {
             long imax = default;
-            bool ludcmp;
             long i, j;
             long n = Information.UBound(a, 1); // ultimo indice, numero righe/colonne - 1
             Indx = new long[(int)(n + 1)]; // indici di scambio linea
@@ -445,8 +443,7 @@ namespace ClassLibraryRegression
                 if (vv == 0.0)
                 {
                     Interaction.MsgBox("Singular matrix in ludcmp.\r\nNo nonzero largest element.", MsgBoxStyle.Critical, " ludcmp");
-                    ludcmp = false;
-                    return ludcmp;
+                    return false;
                 }
                 vvMx[(int)i] = 1 / vv;
             }
@@ -469,9 +466,7 @@ namespace ClassLibraryRegression
                 }
 
                 vv = 0;
-                long sga2 = j;
-                long sga3 = n;
-                for (i = sga2; i <= sga3; i += 1) // loop da j a n
+                for (i = j; i <= n; i += 1) // loop da j a n
                 {
                     sum = checked(a[(int)i, (int)j]);
                     for (k = 0, l2 = j - 1; k <= l2; k += 1) // loop da 0 a j-1
@@ -526,9 +521,7 @@ namespace ClassLibraryRegression
                 if (j != n)
                 {
                     dum = 1 / checked(a[(int)j, (int)j]);
-                    long sga4 = checked(j + 1L);
-                    long sga5 = n;
-                    for (i = sga4; i <= sga5; i += 1) // loop da j+1 a n
+                    for (i = j + 1; i <= n; i += 1) // loop da j+1 a n
                     {
                         checked
                         {
@@ -537,10 +530,7 @@ namespace ClassLibraryRegression
                     }
                 }
             } // for loop
-            ludcmp = true;
-            ludcmp = ludcmp & !singular;
-
-            return ludcmp;
+            return !singular;
         }
 
         /// <summary>
