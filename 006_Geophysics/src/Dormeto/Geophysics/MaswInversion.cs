@@ -374,7 +374,7 @@ public sealed class MaswInversion
         for (int i = 1; i <= _nPar; i++)
         {
             // Reflection with coefficient 1: 2·centre - worst.
-            temp = 2 * _centre[i] - 1.0 * _verMat[iWorstV, i];
+            temp = (1 + ALFA) * _centre[i] - ALFA * _verMat[iWorstV, i];
             if (temp < _vMin[i - 1]) temp = _vMin[i - 1];
             if (temp > _vMax[i - 1]) temp = _vMax[i - 1];
             if (_vsIncreasing[i - 1] && temp < _verMat[0, i - 1])
@@ -394,7 +394,7 @@ public sealed class MaswInversion
                 {
                     _verMat[iWorstV, i] = _verMat[0, i];
                     // Expansion goes twice as far along the same line: 2·reflected - centre.
-                    temp = -1.0 * _centre[i] + 2 * _verMat[iWorstV, i];
+                    temp = (1 - GAMMA) * _centre[i] + GAMMA * _verMat[iWorstV, i];
                     if (temp < _vMin[i - 1]) temp = _vMin[i - 1];
                     if (temp > _vMax[i - 1]) temp = _vMax[i - 1];
                     if (_vsIncreasing[i - 1] && temp < _verMat[0, i - 1])
@@ -424,7 +424,7 @@ public sealed class MaswInversion
             for (int i = 1; i <= _nPar; i++)
             {
                 // Contraction halfway between the centroid and the worst vertex.
-                temp = 0.5 * _centre[i] + 0.5 * _verMat[iWorstV, i];
+                temp = BETA * _centre[i] + (1 - BETA) * _verMat[iWorstV, i];
                 if (temp < _vMin[i - 1]) temp = _vMin[i - 1];
                 if (temp > _vMax[i - 1]) temp = _vMax[i - 1];
                 if (_vsIncreasing[i - 1] && temp < _verMat[0, i - 1])
@@ -449,7 +449,7 @@ public sealed class MaswInversion
                     if (v == iBestV) continue;
                     for (int i = 1; i <= _nPar; i++)
                     {
-                        temp = 0.5 * _verMat[iBestV, i] + 0.5 * _verMat[v, i];
+                        temp = BETA * _verMat[iBestV, i] + (1 - BETA) * _verMat[v, i];
                         if (temp < _vMin[i - 1]) temp = _vMin[i - 1];
                         if (temp > _vMax[i - 1]) temp = _vMax[i - 1];
                         if (_vsIncreasing[i - 1] && temp < _verMat[0, i - 1])
@@ -482,7 +482,6 @@ public sealed class MaswInversion
         valDf = valWV - valBV;
 
         // Hands the best vertex back to the caller through bestP using the same 1-based layout.
-        int kk = 0;
-        for (int i = 1; i <= _nPar; i++) { kk++; bestP[i] = _verMat[iBestV, kk]; }
+        for (int i = 1; i <= _nPar; i++) { bestP[i] = _verMat[iBestV, i]; }
     }
 }
