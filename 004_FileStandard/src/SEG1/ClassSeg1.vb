@@ -122,7 +122,7 @@ Namespace SEG1
 
             ' Samples are packed in groups of four: four 16-bit values plus two exponent bytes, 10
             ' bytes in all. E.g. 1001 samples make 251 groups, so 2510 bytes per trace.
-            Dim bytesPerTrace As Long = CLng((CLng(NumberOfSamples) + 3) \ 4) * 10
+            Dim bytesPerTrace As Long = ((CLng(NumberOfSamples) + 3) \ 4) * 10
             If bytesPerTrace * NumberOcChannels > br.BaseStream.Length - br.BaseStream.Position Then
                 Throw New InvalidDataException("Trace data is shorter than declared in file header.")
             End If

@@ -350,7 +350,7 @@ Namespace SEG2
             Pointer = Pointer + (Tracce.Count * 4) + d.Count
 
             For i As Integer = 0 To bytearray.Count - 1
-                Scrittura.Write(Convert.ToInt32(Pointer))
+                Scrittura.Write(Pointer)
                 Pointer += UBound(bytearray(i)) + 1
             Next
             Scrittura.Write(d)

@@ -474,11 +474,10 @@ Public Class ClassTracciaSeg2
 
         ' Each sample is written as an 8-byte Double, so 1000 samples give a data size of 8000
         ' bytes.
-        Dim ctest As Integer = 8 * Me.Samples.Count
-        w.Write(Convert.ToInt32(ctest))
+        w.Write(8 * Me.Samples.Count)
         ' The count comes from Samples, not from the NumberOfSamples field, and the format code
         ' written next is always 5 whatever DataFormatCode holds.
-        w.Write(Convert.ToInt32(Me.Samples.Count))
+        w.Write(Me.Samples.Count)
         w.Write(CByte(5))
         ' Reserved holds 18 bytes; one more zero byte completes the 32-byte descriptor that the
         ' block size counts, so the samples start where a reader looks for them.
