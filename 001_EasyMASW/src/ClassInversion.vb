@@ -240,19 +240,19 @@ Public Class ClassInversion
     Public Sub SetupInversione(VectorPeaking As ArrayList)
         Dim node As ClassSpettri.NodePick
 
-        Dim Freqs(ModuleMain.Progetto.Spettri.VectorPeaking.Count - 1) As Double
-        Dim VsMed(UBound(Freqs)) As Double
-        Dim VsMax(UBound(Freqs)) As Double
+        Dim ProfMin(ModuleMain.Progetto.Spettri.VectorPeaking.Count - 1) As Double
+        Dim ProfMed(UBound(ProfMin)) As Double
+        Dim ProfMax(UBound(ProfMin)) As Double
 
-        Dim PMin(UBound(Freqs)) As Double
-        Dim PEmp(UBound(Freqs)) As Double
-        Dim PMax(UBound(Freqs)) As Double
+        Dim PMin(UBound(ProfMin)) As Double
+        Dim PEmp(UBound(ProfMin)) As Double
+        Dim PMax(UBound(ProfMin)) As Double
 
         For ii = 0 To ModuleMain.Progetto.Spettri.VectorPeaking.Count - 1
             node = ModuleMain.Progetto.Spettri.VectorPeaking(ii)
-            Freqs(ii) = (node.ymin / node.x) / 2
-            VsMed(ii) = node.y / node.x
-            VsMax(ii) = node.ymax / node.x
+            ProfMin(ii) = (node.ymin / node.x) / 2
+            ProfMed(ii) = node.y / node.x
+            ProfMax(ii) = node.ymax / node.x
 
             PMin(ii) = node.ymin
             PEmp(ii) = node.y
@@ -269,16 +269,16 @@ Public Class ClassInversion
             VsMed1 = 0
             Counter = 0
             ProfG = Layer.QuotaIniziale + Layer.Spessore
-            For ss = 0 To UBound(VsMed)
-                If Freqs(ss) >= Layer.QuotaIniziale And Freqs(ss) <= ProfG Then
+            For ss = 0 To UBound(ProfMed)
+                If ProfMin(ss) >= Layer.QuotaIniziale And ProfMin(ss) <= ProfG Then
                     VsMed1 += PMin(ss)
                     Counter += 1
                 End If
-                If VsMed(ss) >= Layer.QuotaIniziale And VsMed(ss) <= ProfG Then
+                If ProfMed(ss) >= Layer.QuotaIniziale And ProfMed(ss) <= ProfG Then
                     VsMed1 += PEmp(ss)
                     Counter += 1
                 End If
-                If VsMax(ss) >= Layer.QuotaIniziale And VsMax(ss) <= ProfG Then
+                If ProfMax(ss) >= Layer.QuotaIniziale And ProfMax(ss) <= ProfG Then
                     VsMed1 += PMax(ss)
                     Counter += 1
                 End If
@@ -365,13 +365,13 @@ Public Class ClassInversion
 
         Dim ProfG As Double = 0
 
-        Dim arly As New ArrayList
+        Dim NuoviStrati As New ArrayList
 
         Dim BasementObject = Strati.Item(Strati.Count - 1)
         Strati.RemoveAt(Strati.Count - 1)
 
         For ii = 0 To Posizione - 1
-            arly.Add(Strati.Item(ii))
+            NuoviStrati.Add(Strati.Item(ii))
         Next
 
         Dim Strato As New ClassStratoInversione
@@ -383,14 +383,14 @@ Public Class ClassInversion
         Strato.QuotaIniziale = ProfG
         Strato.Spessore = Spessore
 
-        arly.Add(Strato)
+        NuoviStrati.Add(Strato)
 
         For ii = Posizione To Strati.Count - 1
-            arly.Add(Strati.Item(ii))
+            NuoviStrati.Add(Strati.Item(ii))
         Next
-        arly.Add(BasementObject)
+        NuoviStrati.Add(BasementObject)
 
-        Strati = arly
+        Strati = NuoviStrati
 
         For ii = 1 To Strati.Count - 1
             DirectCast(Strati.Item(ii), ClassStratoInversione).QuotaIniziale = DirectCast(Strati.Item(ii - 1), ClassStratoInversione).QuotaIniziale + DirectCast(Strati.Item(ii - 1), ClassStratoInversione).Spessore
@@ -743,7 +743,7 @@ Public Class ClassInversion
         Dim YminIn() As Double = Nothing
         Dim YmaxIn() As Double = Nothing
         Dim Ainverse() As Boolean = Nothing
-        Dim disena() As Double = Nothing
+        Dim VsIniziali() As Double = Nothing
 
         Dim Strato As ClassStratoInversione
 
@@ -760,8 +760,8 @@ Public Class ClassInversion
                 rho(j) = Strato.PesoUnitaVolume
             End If
             Poisson(j) = Strato.Poisson
-            ReDim Preserve disena(j)
-            disena(j) = vs(j)
+            ReDim Preserve VsIniziali(j)
+            VsIniziali(j) = vs(j)
             ' Only unlocked layers become inversion variables. Their bounds are the layer's Vs
             ' constraints, and the VSCrescente flag is passed as the per-variable Ainverse option.
             If Strato.Locked = False Then
@@ -836,10 +836,10 @@ Public Class ClassInversion
             ReDim slowness(nsamples - 1)
         End If
 
-        ' With no free variables Core never reads XTest, so the 0-based disena array is only used
+        ' With no free variables Core never reads XTest, so the 0-based VsIniziali array is only used
         ' to carry a vector of the right length.
         If NumeroVarInversione = 0 Then
-            SalvaSoluzione(disena, pTempOut, False, True)
+            SalvaSoluzione(VsIniziali, pTempOut, False, True)
         Else
             Simplesso.MaxCicli = ModuleMain.Progetto.Inversione.NIter
             Call Simplesso.Setup(pTempIN, pTempOut, NumeroVarInversione, XIn, YminIn, YmaxIn, Ainverse)
@@ -1092,17 +1092,17 @@ Public Class ClassInversion
 
         Call ClassWrapper.dispersion_curve_rayleigh_(nlayers, h_I, VpStrati, vs_i, rho, nsamples_i, omega_I, nmodes, theor_slowness_I, group) 'chiamata a funzione per calcolo teorico slowness a seconda dei parametri passati
 
-        Dim QQQQ(UBound(theor_slowness_I), nmodes - 1) As Double
+        Dim Velocita(UBound(theor_slowness_I), nmodes - 1) As Double
 
         For midx As Integer = 0 To nmodes - 1
             For idx As Integer = 0 To nsamples_i - 1
                 ' Slowness is mode-major (sample + mode * nsamples_i). A slowness of 0 gives
                 ' +Infinity here rather than an exception.
-                QQQQ(idx, midx) = 1 / theor_slowness_I(idx + midx * nsamples_i)
+                Velocita(idx, midx) = 1 / theor_slowness_I(idx + midx * nsamples_i)
             Next
         Next
 
-        Return (QQQQ)
+        Return (Velocita)
 
     End Function
 
@@ -1157,12 +1157,12 @@ Public Class ClassInversion
         Call ClassWrapper.dispersion_curve_rayleigh_(nlayers, h_I, VpStrati, vs_i, rho, nsamples_i, omega_I, nmodes, theor_slowness_I, group) 'chiamata a funzione per calcolo teorico slowness a seconda dei parametri passati
 
 
-        Dim upd(UBound(theor_slowness_I)) As Double
+        Dim Velocita(UBound(theor_slowness_I)) As Double
         For k As Integer = 0 To UBound(theor_slowness_I)
-            upd(k) = 1 / theor_slowness_I(k)    'creo array per l'x nello spettro
+            Velocita(k) = 1 / theor_slowness_I(k)    'creo array per l'x nello spettro
         Next
 
-        Return (upd)
+        Return (Velocita)
 
     End Function
 
@@ -1261,16 +1261,16 @@ Public Class ClassInversion
 
         Public Sub XMLExport(ByRef Doc As XmlDocument, ByRef Parent As XmlElement)
 
-            Dim xmlobserva As XmlElement = Doc.CreateElement("Layer")
+            Dim xmlLayer As XmlElement = Doc.CreateElement("Layer")
 
-            Dim xmltipoimpalcato As XmlElement = Doc.CreateElement("ID")
+            Dim xmlID As XmlElement = Doc.CreateElement("ID")
             Dim xmlnome As XmlElement = Doc.CreateElement("Name")
             Dim xmlValSpessore As XmlElement = Doc.CreateElement("Value")
             Dim xmlSimbolo As XmlElement = Doc.CreateElement("Symbol")
             Dim xmlParent As XmlElement = Doc.CreateElement("Parent")
             Dim xmlProps As XmlElement = Doc.CreateElement("Property")
 
-            xmltipoimpalcato.InnerText = ""
+            xmlID.InnerText = ""
             xmlnome.InnerText = Me.Descrizione
             ' Exports the computed thickness as Single. Single.MaxValue is written as 0.
             Dim Spess As Single = CSng(Me.SpessoreCalcolato)
@@ -1279,7 +1279,7 @@ Public Class ClassInversion
             xmlSimbolo.InnerText = "Vseg"
             xmlParent.InnerText = ""
 
-            Dim xmlparamPWNAT As XmlElement = Doc.CreateElement("Param")
+            Dim xmlParam As XmlElement = Doc.CreateElement("Param")
             Dim xnome As XmlElement = Doc.CreateElement("Name")
             Dim unit As XmlElement = Doc.CreateElement("UnitM")
             Dim sym As XmlElement = Doc.CreateElement("Symbol")
@@ -1300,13 +1300,13 @@ Public Class ClassInversion
             End If
             xvalue.AppendChild(valore)
 
-            xmlparamPWNAT.AppendChild(xnome)
-            xmlparamPWNAT.AppendChild(unit)
-            xmlparamPWNAT.AppendChild(sym)
-            xmlparamPWNAT.AppendChild(xvalue)
-            xmlProps.AppendChild(xmlparamPWNAT)
+            xmlParam.AppendChild(xnome)
+            xmlParam.AppendChild(unit)
+            xmlParam.AppendChild(sym)
+            xmlParam.AppendChild(xvalue)
+            xmlProps.AppendChild(xmlParam)
 
-            xmlparamPWNAT = Doc.CreateElement("Param")
+            xmlParam = Doc.CreateElement("Param")
             xnome = Doc.CreateElement("Name")
             unit = Doc.CreateElement("UnitM")
             sym = Doc.CreateElement("Symbol")
@@ -1323,14 +1323,14 @@ Public Class ClassInversion
             End If
             xvalue.AppendChild(valore)
 
-            xmlparamPWNAT.AppendChild(xnome)
-            xmlparamPWNAT.AppendChild(unit)
-            xmlparamPWNAT.AppendChild(sym)
-            xmlparamPWNAT.AppendChild(xvalue)
-            xmlProps.AppendChild(xmlparamPWNAT)
+            xmlParam.AppendChild(xnome)
+            xmlParam.AppendChild(unit)
+            xmlParam.AppendChild(sym)
+            xmlParam.AppendChild(xvalue)
+            xmlProps.AppendChild(xmlParam)
 
             'Vs
-            xmlparamPWNAT = Doc.CreateElement("Param")
+            xmlParam = Doc.CreateElement("Param")
             xnome = Doc.CreateElement("Name")
             unit = Doc.CreateElement("UnitM")
             sym = Doc.CreateElement("Symbol")
@@ -1343,14 +1343,14 @@ Public Class ClassInversion
             valore.InnerText = Me.VsCalc
             xvalue.AppendChild(valore)
 
-            xmlparamPWNAT.AppendChild(xnome)
-            xmlparamPWNAT.AppendChild(unit)
-            xmlparamPWNAT.AppendChild(sym)
-            xmlparamPWNAT.AppendChild(xvalue)
-            xmlProps.AppendChild(xmlparamPWNAT)
+            xmlParam.AppendChild(xnome)
+            xmlParam.AppendChild(unit)
+            xmlParam.AppendChild(sym)
+            xmlParam.AppendChild(xvalue)
+            xmlProps.AppendChild(xmlParam)
 
             'Poisson
-            xmlparamPWNAT = Doc.CreateElement("Param")
+            xmlParam = Doc.CreateElement("Param")
             xnome = Doc.CreateElement("Name")
             unit = Doc.CreateElement("UnitM")
             sym = Doc.CreateElement("Symbol")
@@ -1363,21 +1363,21 @@ Public Class ClassInversion
             valore.InnerText = Me.Poisson
             xvalue.AppendChild(valore)
 
-            xmlparamPWNAT.AppendChild(xnome)
-            xmlparamPWNAT.AppendChild(unit)
-            xmlparamPWNAT.AppendChild(sym)
-            xmlparamPWNAT.AppendChild(xvalue)
-            xmlProps.AppendChild(xmlparamPWNAT)
+            xmlParam.AppendChild(xnome)
+            xmlParam.AppendChild(unit)
+            xmlParam.AppendChild(sym)
+            xmlParam.AppendChild(xvalue)
+            xmlProps.AppendChild(xmlParam)
 
             'Append hierarchy nodes
-            xmlobserva.AppendChild(xmltipoimpalcato)
-            xmlobserva.AppendChild(xmlnome)
-            xmlobserva.AppendChild(xmlValSpessore)
-            xmlobserva.AppendChild(xmlSimbolo)
-            xmlobserva.AppendChild(xmlParent)
-            xmlobserva.AppendChild(xmlProps)
+            xmlLayer.AppendChild(xmlID)
+            xmlLayer.AppendChild(xmlnome)
+            xmlLayer.AppendChild(xmlValSpessore)
+            xmlLayer.AppendChild(xmlSimbolo)
+            xmlLayer.AppendChild(xmlParent)
+            xmlLayer.AppendChild(xmlProps)
 
-            Parent.AppendChild(xmlobserva)
+            Parent.AppendChild(xmlLayer)
         End Sub
 
         Public Property Colore As System.Drawing.Color
