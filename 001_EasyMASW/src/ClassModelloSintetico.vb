@@ -61,11 +61,11 @@ Public Class ClassModelloSintetico
             omega(i) = FreqCalc(i) * 2 * Math.PI
         Next
         Dim ncurve As Integer = nptSpectrum
-        Dim modo As Integer = 0  'considero solo il primo modo rayleigh
+        Dim group As Integer = 0  'velocità di fase, non di gruppo
         ' The wrapper fills c with ncurve values for each of the NumeroModi modes, so its size
         ' must be ncurve × NumeroModi.
         Dim c((ncurve * NumeroModi) - 1) As Double
-        Call ClassWrapper.dispersion_curve_rayleigh_(numInt, spess, vp, vs, pesoUnit, ncurve, omega, NumeroModi, c, modo)
+        Call ClassWrapper.dispersion_curve_rayleigh_(numInt, spess, vp, vs, pesoUnit, ncurve, omega, NumeroModi, c, group)
         ReDim VSCalc((ncurve * NumeroModi) - 1)
         For i As Integer = 0 To (ncurve * NumeroModi) - 1
             ' Each positive c is inverted to give the value stored in VSCalc; zero or negative

@@ -220,11 +220,11 @@ err_apertura_dati:
 
     Function Salva(Optional ConNome As Boolean = False) As DialogResult
         Dim Fname As String = ""
-        Dim ProgettoAppenaCreato As Boolean = False
+        Dim GiaInFormatoMswx As Boolean = False
         Fname = Progetto.FileName
-        ProgettoAppenaCreato = (Fname.Length > 0 AndAlso Fname.ToLower.EndsWith(".mswx"))
+        GiaInFormatoMswx = (Fname.Length > 0 AndAlso Fname.ToLower.EndsWith(".mswx"))
 
-        If Fname.Length = 0 OrElse ConNome OrElse ProgettoAppenaCreato = False Then
+        If Fname.Length = 0 OrElse ConNome OrElse GiaInFormatoMswx = False Then
             Dim objSaveFileDialog As New SaveFileDialog
             With objSaveFileDialog
                 .Filter = "Easy_Masw File (*.mswx)|*.mswx"
@@ -336,15 +336,15 @@ err_apertura_dati:
 
         'Crea vecchio peaking, oggi non vedi fase
         If Progetto.Spettri.VectorPeaking.Count > 0 AndAlso TypeOf Progetto.Spettri.VectorPeaking(0) Is ClassSpettri.NodePeacking Then
-            Dim madd As New ArrayList
+            Dim NuovoPeaking As New ArrayList
             For Each vct As ClassSpettri.NodePeacking In Progetto.Spettri.VectorPeaking
                 Dim NodePick As New ClassSpettri.NodePick(vct.x, vct.y, 0)
                 NodePick.ymin = vct.ymin
                 NodePick.ymax = vct.ymax
 
-                madd.Add(NodePick)
+                NuovoPeaking.Add(NodePick)
             Next
-            Progetto.Spettri.VectorPeaking = madd
+            Progetto.Spettri.VectorPeaking = NuovoPeaking
         End If
 
         'istanziazione per versione < 16
