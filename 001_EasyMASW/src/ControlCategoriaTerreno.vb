@@ -129,16 +129,16 @@ Public Class ControlCategoriaTerreno
         s.WordWrap = True
 
         With C1FlexGrid1
-            .Cols(1).Caption = Dormeto.Translation.ClassTranslate.Translate.Lr(1733, "Profondità [m]") + ControlChars.CrLf + "[m]"
-            .Cols(2).Caption = Dormeto.Translation.ClassTranslate.Translate.Lr(2563, "Spessore") + ControlChars.CrLf + "[m]"
-            .Cols(3).Caption = "Vs" + ControlChars.CrLf + "[m/s]"
-            .Cols(4).Caption = "Vp" + ControlChars.CrLf + "[m/s]"
-            .Cols(5).Caption = Dormeto.Translation.ClassTranslate.Translate.Lr(5090, "γ") + " " + ControlChars.CrLf + "[kN/m3]"
-            .Cols(6).Caption = Dormeto.Translation.ClassTranslate.Translate.Lr(1711, "v " + ControlChars.CrLf + "[,]")
-            .Cols(7).Caption = "G0 " + ControlChars.CrLf + "[MPa]"
-            .Cols(8).Caption = "ED " + ControlChars.CrLf + "[MPa]"
-            .Cols(9).Caption = "M0 " + ControlChars.CrLf + "[MPa]"
-            .Cols(10).Caption = "EY " + ControlChars.CrLf + "[MPa]"
+            .Cols(EcolParametri.Profondita).Caption = Dormeto.Translation.ClassTranslate.Translate.Lr(1733, "Profondità [m]") + ControlChars.CrLf + "[m]"
+            .Cols(EcolParametri.Spessore).Caption = Dormeto.Translation.ClassTranslate.Translate.Lr(2563, "Spessore") + ControlChars.CrLf + "[m]"
+            .Cols(EcolParametri.Vs).Caption = "Vs" + ControlChars.CrLf + "[m/s]"
+            .Cols(EcolParametri.Vp).Caption = "Vp" + ControlChars.CrLf + "[m/s]"
+            .Cols(EcolParametri.Densita).Caption = Dormeto.Translation.ClassTranslate.Translate.Lr(5090, "γ") + " " + ControlChars.CrLf + "[kN/m3]"
+            .Cols(EcolParametri.CoeffPoisson).Caption = Dormeto.Translation.ClassTranslate.Translate.Lr(1711, "v " + ControlChars.CrLf + "[,]")
+            .Cols(EcolParametri.G0).Caption = "G0 " + ControlChars.CrLf + "[MPa]"
+            .Cols(EcolParametri.Ed).Caption = "ED " + ControlChars.CrLf + "[MPa]"
+            .Cols(EcolParametri.M0).Caption = "M0 " + ControlChars.CrLf + "[MPa]"
+            .Cols(EcolParametri.Ey).Caption = "EY " + ControlChars.CrLf + "[MPa]"
 
             Dim f As Integer
             For f = 1 To .Cols.Count - 1
@@ -154,11 +154,11 @@ Public Class ControlCategoriaTerreno
             If (ic = 0) Then C1FlexGrid1.Cols(ic).TextAlign = C1.Win.FlexGrid.TextAlignEnum.CenterTop
         Next
 
-        C1FlexGrid1.Cols(6).Width = 88
-        C1FlexGrid1.Cols(7).Width = 88
-        C1FlexGrid1.Cols(8).Width = 88
-        C1FlexGrid1.Cols(9).Width = 88
-        C1FlexGrid1.Cols(10).Width = 88
+        C1FlexGrid1.Cols(EcolParametri.CoeffPoisson).Width = 88
+        C1FlexGrid1.Cols(EcolParametri.G0).Width = 88
+        C1FlexGrid1.Cols(EcolParametri.Ed).Width = 88
+        C1FlexGrid1.Cols(EcolParametri.M0).Width = 88
+        C1FlexGrid1.Cols(EcolParametri.Ey).Width = 88
 
         ' Y is the depth of each layer's bottom. For example, thicknesses 2.50 and 4.00 give 2.50
         ' and 6.50.
@@ -173,20 +173,20 @@ Public Class ControlCategoriaTerreno
             ' A Spessore of Double.MaxValue marks the half-space. It is shown as ∞ and is not
             ' added to Y.
             If Strato.Spessore = Double.MaxValue Then
-                C1FlexGrid1.Item(I + 1, 1) = "∞"
+                C1FlexGrid1.Item(I + 1, EcolParametri.Profondita) = "∞"
             Else
                 Y += Strato.SpessoreCalcolato
-                C1FlexGrid1.Item(I + 1, 1) = Y.ToString("0.00")
+                C1FlexGrid1.Item(I + 1, EcolParametri.Profondita) = Y.ToString("0.00")
             End If
 
             If Strato.Spessore = Double.MaxValue Then
-                C1FlexGrid1.Item(I + 1, 2) = "∞"
+                C1FlexGrid1.Item(I + 1, EcolParametri.Spessore) = "∞"
             Else
-                C1FlexGrid1.Item(I + 1, 2) = Strato.SpessoreCalcolato.ToString("0.00")
+                C1FlexGrid1.Item(I + 1, EcolParametri.Spessore) = Strato.SpessoreCalcolato.ToString("0.00")
             End If
 
-            C1FlexGrid1.Item(I + 1, 3) = Strato.VsCalc.ToString("0.00")
-            C1FlexGrid1.Item(I + 1, 4) = Strato.Vp.ToString("0.00")
+            C1FlexGrid1.Item(I + 1, EcolParametri.Vs) = Strato.VsCalc.ToString("0.00")
+            C1FlexGrid1.Item(I + 1, EcolParametri.Vp) = Strato.Vp.ToString("0.00")
 
             ' Layers below the water table (Falda) use the saturated unit weight.
             If (Strato.Falda) Then
@@ -195,13 +195,13 @@ Public Class ControlCategoriaTerreno
                 Rho0 = Strato.PesoUnitaVolume
             End If
 
-            C1FlexGrid1.Item(I + 1, 5) = Rho0.ToString("0.00")
-            C1FlexGrid1.Item(I + 1, 6) = ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(I).Poisson.ToString("0.00")
+            C1FlexGrid1.Item(I + 1, EcolParametri.Densita) = Rho0.ToString("0.00")
+            C1FlexGrid1.Item(I + 1, EcolParametri.CoeffPoisson) = ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(I).Poisson.ToString("0.00")
             ' Divided by 1000 for the [MPa] columns, so 125000 is shown as 125.00.
-            C1FlexGrid1.Item(I + 1, 7) = Format(ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(I).DeformazioneTaglio / 1000, "0.00")
-            C1FlexGrid1.Item(I + 1, 8) = Format(ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(I).ModuloEdometrico / 1000, "0.00")
-            C1FlexGrid1.Item(I + 1, 9) = Format(ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(I).CompressibilitaVolumetica / 1000, "0.00")
-            C1FlexGrid1.Item(I + 1, 10) = Format(ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(I).ModuloYoung / 1000, "0.00")
+            C1FlexGrid1.Item(I + 1, EcolParametri.G0) = Format(ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(I).DeformazioneTaglio / 1000, "0.00")
+            C1FlexGrid1.Item(I + 1, EcolParametri.Ed) = Format(ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(I).ModuloEdometrico / 1000, "0.00")
+            C1FlexGrid1.Item(I + 1, EcolParametri.M0) = Format(ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(I).CompressibilitaVolumetica / 1000, "0.00")
+            C1FlexGrid1.Item(I + 1, EcolParametri.Ey) = Format(ModuleMain.Progetto.CategoriaSuolo.ValoriStrati(I).ModuloYoung / 1000, "0.00")
         Next
 
         'grid-2
@@ -357,7 +357,7 @@ Public Class ControlCategoriaTerreno
     ''' </summary>
     Private Function possibileTipoE() As Boolean
 
-        Dim sot As Double = ModuleMain.Progetto.CategoriaSuolo.ProfonditaPianoPosa
+        Dim ProfPianoPosa As Double = ModuleMain.Progetto.CategoriaSuolo.ProfonditaPianoPosa
         Dim Somma As Double = 0
         Dim Spess As Double = 0
         Dim flgstart As Boolean = False
@@ -381,12 +381,12 @@ Public Class ControlCategoriaTerreno
             End If
 
             'trovo la potenza sotto il piano di posa 
-            If Somma + Spesstemp > sot Then
+            If Somma + Spesstemp > ProfPianoPosa Then
                 ' The first layer that crosses the foundation depth counts only its part below
                 ' that depth, and later layers count in full. Layers wholly above leave Spess at
                 ' 0.
                 If flgstart = False Then
-                    Spess = Somma + Spesstemp - sot
+                    Spess = Somma + Spesstemp - ProfPianoPosa
                     flgstart = True
                 Else
                     Spess = Spesstemp
@@ -662,25 +662,25 @@ Public Class ControlCategoriaTerreno
             Select Case e.Col
                 Case 0
                     s = ""
-                Case 1
+                Case EcolParametri.Profondita
                     s = Dormeto.Translation.ClassTranslate.Translate.Lr(7133, "Profondità dal piano campagna") + "[m]"
-                Case 2
+                Case EcolParametri.Spessore
                     s = Dormeto.Translation.ClassTranslate.Translate.Lr(5082, "Spessore") + "[m]"
-                Case 3
+                Case EcolParametri.Vs
                     s = "Velocità delle onde di taglio Vs [m/s]"
-                Case 4
+                Case EcolParametri.Vp
                     s = "Velocità delle onde di compressione Vp [m/s]"
-                Case 5
+                Case EcolParametri.Densita
                     s = Dormeto.Translation.ClassTranslate.Translate.Lr(5090, "γ") + " [kN/m<sup>3</sup>]"
-                Case 6
+                Case EcolParametri.CoeffPoisson
                     s = Dormeto.Translation.ClassTranslate.Translate.Lr(1711, "v")
-                Case 7
+                Case EcolParametri.G0
                     s = Dormeto.Translation.ClassTranslate.Translate.Lr(5095, "Densità unità di volume") + " [kN/m<sup>3</sup>]"
-                Case 8
+                Case EcolParametri.Ed
                     s = Dormeto.Translation.ClassTranslate.Translate.Lr(5096, "Modulo Eodometrico") + " [kN/m<sup>3</sup>]"
-                Case 9
+                Case EcolParametri.M0
                     s = Dormeto.Translation.ClassTranslate.Translate.Lr(5097, "Coefficiente di Poisson") + " [kN/m<sup>3</sup>]"
-                Case 10
+                Case EcolParametri.Ey
                     s = Dormeto.Translation.ClassTranslate.Translate.Lr(5098, "Modulo di taglio a piccole deformazioni") + " [kN/m<sup>3</sup>]"
             End Select
         End If
