@@ -224,10 +224,10 @@ Public Class ClassReport
             TabOrigin = oSpettri.C1DockingTab1.SelectedIndex
             ' Each chart is captured with its tab selected. DoEvents lets the tab draw before
             ' GetImage runs.
-            oSpettri.C1DockingTab1.SelectedIndex = 0
+            oSpettri.C1DockingTab1.SelectedIndex = ControlDrawSpettri.TAB_SPETTRO
             Application.DoEvents()
             Progetto.Spettri.setImage(oSpettri.chartSpettro.GetImage, ClassSpettri.ETipoImg.ESpettro)
-            oSpettri.C1DockingTab1.SelectedIndex = 2
+            oSpettri.C1DockingTab1.SelectedIndex = ControlDrawSpettri.TAB_DISPERSIONE
             Application.DoEvents()
             Progetto.Spettri.setImage(oSpettri.chartDispersione.GetImage, ClassSpettri.ETipoImg.EPicking)
         Catch ex As Exception
@@ -248,7 +248,7 @@ Public Class ClassReport
             ' Inversion images are captured only after an elaboration has been run.
             If Progetto.Inversione IsNot Nothing AndAlso Progetto.Inversione.ElaborazioneEffettuata = True Then
                 Dim DimensionePannello As System.Drawing.Size = MDI.ControlInversione1.CDrawInversione.SplitContainer1.Size
-                Dim Sposta As Integer = MDI.ControlInversione1.CDrawInversione.SplitContainer1.SplitterDistance
+                Dim DistanzaSplitter As Integer = MDI.ControlInversione1.CDrawInversione.SplitContainer1.SplitterDistance
                 ' The capture is taken with the splitter at half the panel height. The previous
                 ' position is put back afterwards.
                 MDI.ControlInversione1.CDrawInversione.SplitContainer1.SplitterDistance = CInt(DimensionePannello.Height / 2)
@@ -260,7 +260,7 @@ Public Class ClassReport
                 If Progetto.Inversione.getImage(ClassInversion.ETipoImg.EProfilo) Is Nothing Then
                     Progetto.Inversione.setImage(MDI.ControlInversione1.CDrawInversione.chartProfilo.GetImage, ClassInversion.ETipoImg.EProfilo)
                 End If
-                MDI.ControlInversione1.CDrawInversione.SplitContainer1.SplitterDistance = Sposta
+                MDI.ControlInversione1.CDrawInversione.SplitContainer1.SplitterDistance = DistanzaSplitter
             End If
         Catch ex As Exception
         End Try
@@ -822,8 +822,7 @@ Public Class ClassReport
             End Select
             ' value goes through CType to Double, so it must be numeric or text that converts to a
             ' number.
-            Dim dou As Double = CType(value, Double)
-            Return dou.ToString(strDigit)
+            Return CType(value, Double).ToString(strDigit)
         Catch ex As Exception
             Return ""
         End Try
