@@ -178,9 +178,7 @@ Public Class ClassBarraNavigazione
 
             If X.Nome.ToUpper = A.ToUpper Then
 
-                Dim X1 As Prog = Programmi(i)
-
-                s = X1.path
+                s = X.path
 
                 Exit For
 

@@ -80,8 +80,7 @@
             Dim fmt As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter(Nothing, New System.Runtime.Serialization.StreamingContext(System.Runtime.Serialization.StreamingContextStates.Clone))
             fmt.Serialize(ms, Me)
             ms.Seek(0, System.IO.SeekOrigin.Begin)
-            Dim objectCopy As Object = fmt.Deserialize(ms)
-            Return objectCopy
+            Return fmt.Deserialize(ms)
         End Using
     End Function
 End Class
@@ -124,8 +123,7 @@ End Class
             Dim fmt As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter(Nothing, New System.Runtime.Serialization.StreamingContext(System.Runtime.Serialization.StreamingContextStates.Clone))
             fmt.Serialize(ms, Me)
             ms.Seek(0, System.IO.SeekOrigin.Begin)
-            Dim objectCopy As Object = fmt.Deserialize(ms)
-            Return objectCopy
+            Return fmt.Deserialize(ms)
         End Using
     End Function
     Public Overrides Function Equals(obj As Object) As Boolean

@@ -62,8 +62,7 @@ Public Class ClassProgetto : Implements ICloneable
             ' Serialize leaves the stream at its end, so it is rewound before deserializing.
             ms.Seek(0, System.IO.SeekOrigin.Begin)
             'deserializo ossia riapro l'oggetto  
-            Dim classDeserial As Object = formatter.Deserialize(ms)
-            Return classDeserial
+            Return formatter.Deserialize(ms)
         End Using
     End Function
     ''' <summary>

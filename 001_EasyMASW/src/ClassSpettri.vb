@@ -469,8 +469,7 @@ Public Class ClassSpettri
             Dim stream As New System.IO.MemoryStream(b)
             Dim objframework As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
             objframework = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-            Dim objimage As Image = objframework.Deserialize(stream)
-            Return objimage
+            Return objframework.Deserialize(stream)
         End If
 
     End Function
@@ -510,8 +509,6 @@ Public Class ClassSpettri
         Dim arr1() As Byte = str1.ToArray
         Dim arr2() As Byte = str2.ToArray
 
-        Dim finded As Boolean = True
-
         If UBound(arr1) <> UBound(arr2) Then
             Return False
         End If
@@ -520,7 +517,7 @@ Public Class ClassSpettri
                 Return False
             End If
         Next
-        Return finded
+        Return True
     End Function
     Public Event picking_changed(ByVal sender As Object, ByVal Picking As System.Collections.ArrayList)
     ''' <summary>

@@ -181,9 +181,9 @@ Fine:
         ' Coordinates take precedence; the zone text is searched only when either coordinate is
         ' missing.
         If Progetto.DatiGenerali.latitudine <> Single.MinValue And Progetto.DatiGenerali.longitudine <> Single.MinValue Then
-            Dim strmsgLatLng As String = "Coordinate Errate: " & Lat.ToString & " - " & Lng.ToString
+            Dim strmsgLatLng As String = "Coordinate Errate: " & Lat & " - " & Lng
             If Not WebBr Is Nothing Then
-                WebBr.Navigate(Lat.ToString, Lng.ToString, True, Nothing, False)
+                WebBr.Navigate(Lat, Lng, True, Nothing, False)
             End If
         Else
             If Progetto.DatiGenerali.Zona.Length > 0 Then
