@@ -104,7 +104,7 @@ Partial Public Class MDI
     Private Sub DormetoAI_TxtInfoKeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RibbonTextBox1.KeyPress
         Try
             ' Only Enter (character 13) triggers the check.
-            If e.KeyChar = ChrW(13) Then
+            If e.KeyChar = ControlChars.Cr Then
                 ' Trimmed and upper-cased, so the keyword matches regardless of case or
                 ' surrounding spaces.
                 Dim parola = RibbonTextBox1.Text.Trim().ToUpperInvariant()

@@ -104,14 +104,14 @@ Partial Public Class MDI
         ' questo metodo gestisce il MouseDown in modo da permettere il passaggio di 
         ' dimensioni massime o parteggiate della split window
         On Error Resume Next
-        Dim rt As Integer, lf As Integer, st As Integer, sl As Integer ' TOP
-        rt = C1Sizer1.Grid.Columns(0).Bounds.Right
-        lf = rt + C1Sizer1.SplitterWidth
+        Dim splitterLeft As Integer, splitterRight As Integer, bandTop As Integer, bandBottom As Integer
+        splitterLeft = C1Sizer1.Grid.Columns(0).Bounds.Right
+        splitterRight = splitterLeft + C1Sizer1.SplitterWidth
         ' The hit zone is a band 60 px tall around the vertical middle of the column. For a height
         ' of 400 it runs from 170 to 230, matching the bar drawn in the paint handler.
-        st = C1Sizer1.Grid.Columns(0).Bounds.Height / 2 - 30
-        sl = C1Sizer1.Grid.Columns(0).Bounds.Height / 2 + 30
-        If e.X >= rt And e.X <= lf And e.Y >= st And e.Y <= sl Then
+        bandTop = C1Sizer1.Grid.Columns(0).Bounds.Height / 2 - 30
+        bandBottom = C1Sizer1.Grid.Columns(0).Bounds.Height / 2 + 30
+        If e.X >= splitterLeft And e.X <= splitterRight And e.Y >= bandTop And e.Y <= bandBottom Then
             ' Toggles between the collapsed width and the width saved before collapsing. The
             ' splitter is turned off while collapsed so it cannot be dragged.
             If C1Sizer1.Grid.Columns(0).Bounds.Width > _msize Then
@@ -139,44 +139,42 @@ Partial Public Class MDI
         Dim thick As Integer
         Dim top As Integer
         Dim height As Integer
-        Dim width As Integer
+        Dim splitterLeft As Integer
         Dim Rct As System.Drawing.Rectangle
         Dim RB0(2) As Integer, RB1(2) As Integer
         Dim po(3) As System.Drawing.PointF
         Dim grPath As System.Drawing.Drawing2D.GraphicsPath
 
         thick = C1Sizer1.SplitterWidth
-        width = C1Sizer1.Grid.Columns(0).Bounds.Right
+        splitterLeft = C1Sizer1.Grid.Columns(0).Bounds.Right
         top = C1Sizer1.Grid.Columns(0).Bounds.Top
         height = C1Sizer1.Grid.Columns(0).Bounds.Height
-        Rct = New Drawing.Rectangle(width, top, thick, height)
+        Rct = New Drawing.Rectangle(splitterLeft, top, thick, height)
         e.Graphics.FillRectangle(Brushes.Silver, Rct)
 
         top = height / 2 - 30
 
         Dim barHeight As Integer = 60
-        Rct = New Drawing.Rectangle(width, top, thick, barHeight)
+        Rct = New Drawing.Rectangle(splitterLeft, top, thick, barHeight)
 
-        Dim rectBrush As Brush
-        rectBrush = Brushes.LightSteelBlue
-        e.Graphics.FillRectangle(rectBrush, Rct)
+        e.Graphics.FillRectangle(Brushes.LightSteelBlue, Rct)
 
         ' The triangle's tip sits at the left edge and points left while expanded. The block below
         ' flips it to point right once collapsed. Its base is 20 px tall.
-        po(0).X = width + 1
+        po(0).X = splitterLeft + 1
         po(0).Y = CInt(height / 2)
-        po(1).X = width + thick - 1
+        po(1).X = splitterLeft + thick - 1
         po(1).Y = CInt(height / 2 - 10)
-        po(2).X = width + thick - 1
+        po(2).X = splitterLeft + thick - 1
         po(2).Y = CInt(height / 2 + 10)
         po(3).X = po(0).X
         po(3).Y = po(0).Y
         If C1Sizer1.Grid.Columns(0).Bounds.Width <= _msize Then
-            po(0).X = width + thick - 1
+            po(0).X = splitterLeft + thick - 1
             po(0).Y = CInt(height / 2)
-            po(1).X = width + 1
+            po(1).X = splitterLeft + 1
             po(1).Y = CInt(height / 2 - 10)
-            po(2).X = width + 1
+            po(2).X = splitterLeft + 1
             po(2).Y = CInt(height / 2 + 10)
             po(3).X = po(0).X
             po(3).Y = po(0).Y
@@ -195,27 +193,27 @@ Partial Public Class MDI
         On Error Resume Next
         ' Tab 2 is always disabled here and in SetDescription, and it has no context when
         ' selected.
-        Me.C1DockingTab1.TabPages(2).Enabled = False
+        Me.C1DockingTab1.TabPages(ModuleEnum.EnumContesto.Filtri).Enabled = False
 
-        Me.C1DockingTab1.TabPages(3).Enabled = Not ModuleMain.Progetto Is Nothing AndAlso ModuleMain.Progetto.InputDati.TracceElaborazione.Count > 0
-        Me.C1DockingTab1.TabPages(4).Enabled = Not ModuleMain.Progetto Is Nothing AndAlso ModuleMain.Progetto.Spettri.VectorPeaking.Count > 0
+        Me.C1DockingTab1.TabPages(ModuleEnum.EnumContesto.AnalisiSpettrale).Enabled = Not ModuleMain.Progetto Is Nothing AndAlso ModuleMain.Progetto.InputDati.TracceElaborazione.Count > 0
+        Me.C1DockingTab1.TabPages(ModuleEnum.EnumContesto.Inversione).Enabled = Not ModuleMain.Progetto Is Nothing AndAlso ModuleMain.Progetto.Spettri.VectorPeaking.Count > 0
         ' When there is no project, the else branch still yields False because AndAlso stops
         ' before reading Inversione.
         If (Not ModuleMain.Progetto Is Nothing) AndAlso ModuleMain.Progetto.Inversione Is Nothing Then
-            Me.C1DockingTab1.TabPages(5).Enabled = False
+            Me.C1DockingTab1.TabPages(ModuleEnum.EnumContesto.CategoriaTerreno).Enabled = False
         Else
-            Me.C1DockingTab1.TabPages(5).Enabled = Not ModuleMain.Progetto Is Nothing AndAlso ModuleMain.Progetto.Inversione.ElaborazioneEffettuata
+            Me.C1DockingTab1.TabPages(ModuleEnum.EnumContesto.CategoriaTerreno).Enabled = Not ModuleMain.Progetto Is Nothing AndAlso ModuleMain.Progetto.Inversione.ElaborazioneEffettuata
         End If
 
         ' The ribbon buttons copy the tab state, so a tab and its button are enabled together.
-        Me.ToggleAnalisiSpettrale.Enabled = Me.C1DockingTab1.TabPages(3).Enabled
-        Me.ToggleInversione.Enabled = Me.C1DockingTab1.TabPages(4).Enabled
-        Me.ToggleCategoriaSuolo.Enabled = Me.C1DockingTab1.TabPages(5).Enabled
+        Me.ToggleAnalisiSpettrale.Enabled = Me.C1DockingTab1.TabPages(ModuleEnum.EnumContesto.AnalisiSpettrale).Enabled
+        Me.ToggleInversione.Enabled = Me.C1DockingTab1.TabPages(ModuleEnum.EnumContesto.Inversione).Enabled
+        Me.ToggleCategoriaSuolo.Enabled = Me.C1DockingTab1.TabPages(ModuleEnum.EnumContesto.CategoriaTerreno).Enabled
     End Sub
 
     Private Sub SetDescription()
         Dim defdes As String = ClassTranslate.Translate.Lr(5100, "Seleziona un menu")
-        Me.C1DockingTab1.TabPages(2).Enabled = False
+        Me.C1DockingTab1.TabPages(ModuleEnum.EnumContesto.Filtri).Enabled = False
         Select Case ContestoCorrente
             Case ModuleEnum.EnumContesto.DatiGenerali
                 defdes = ClassTranslate.Translate.Lr(5101, "Gestisci informazioni comuni alle tracce")
@@ -250,40 +248,40 @@ Partial Public Class MDI
     End Sub
 
     Private Sub C1Sizer1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles C1Sizer1.MouseMove
-        Dim rt As Integer, lf As Integer, st As Integer, sl As Integer ' TOP
-        rt = C1Sizer1.Grid.Columns(0).Bounds.Right
-        lf = rt + C1Sizer1.SplitterWidth
-        st = C1Sizer1.Grid.Columns(0).Bounds.Height / 2 - 30
-        sl = C1Sizer1.Grid.Columns(0).Bounds.Height / 2 + 30
+        Dim splitterLeft As Integer, splitterRight As Integer, bandTop As Integer, bandBottom As Integer
+        splitterLeft = C1Sizer1.Grid.Columns(0).Bounds.Right
+        splitterRight = splitterLeft + C1Sizer1.SplitterWidth
+        bandTop = C1Sizer1.Grid.Columns(0).Bounds.Height / 2 - 30
+        bandBottom = C1Sizer1.Grid.Columns(0).Bounds.Height / 2 + 30
         ' Over the arrow bar dragging is disabled so the click can toggle. Elsewhere on the
         ' splitter strip dragging is enabled again.
-        If e.X >= rt And e.X <= lf And e.Y >= st And e.Y <= sl Then
+        If e.X >= splitterLeft And e.X <= splitterRight And e.Y >= bandTop And e.Y <= bandBottom Then
             C1Sizer1.Grid.Columns(0).IsSplitter = False
-        ElseIf e.X >= rt And e.X <= lf Then
+        ElseIf e.X >= splitterLeft And e.X <= splitterRight Then
             C1Sizer1.Grid.Columns(0).IsSplitter = True
         End If
     End Sub
 
     Private Sub C1DockingTab1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles C1DockingTab1.SelectedIndexChanged
         ' Index 2 presses no button and selects no context.
-        Me.ToggleDatiGenerali.Pressed = (Me.C1DockingTab1.SelectedIndex = 0)
-        Me.ToggleTracce.Pressed = (Me.C1DockingTab1.SelectedIndex = 1)
-        Me.ToggleAnalisiSpettrale.Pressed = (Me.C1DockingTab1.SelectedIndex = 3)
-        Me.ToggleInversione.Pressed = (Me.C1DockingTab1.SelectedIndex = 4)
-        Me.ToggleCategoriaSuolo.Pressed = (Me.C1DockingTab1.SelectedIndex = 5)
+        Me.ToggleDatiGenerali.Pressed = (Me.C1DockingTab1.SelectedIndex = ModuleEnum.EnumContesto.DatiGenerali)
+        Me.ToggleTracce.Pressed = (Me.C1DockingTab1.SelectedIndex = ModuleEnum.EnumContesto.Tracce)
+        Me.ToggleAnalisiSpettrale.Pressed = (Me.C1DockingTab1.SelectedIndex = ModuleEnum.EnumContesto.AnalisiSpettrale)
+        Me.ToggleInversione.Pressed = (Me.C1DockingTab1.SelectedIndex = ModuleEnum.EnumContesto.Inversione)
+        Me.ToggleCategoriaSuolo.Pressed = (Me.C1DockingTab1.SelectedIndex = ModuleEnum.EnumContesto.CategoriaTerreno)
         Me.UseWaitCursor = True
         Me.Cursor = Cursors.WaitCursor
 
         Select Case Me.C1DockingTab1.SelectedIndex
-            Case 0
+            Case ModuleEnum.EnumContesto.DatiGenerali
                 SelezionaContesto(ModuleEnum.EnumContesto.DatiGenerali)
-            Case 1
+            Case ModuleEnum.EnumContesto.Tracce
                 SelezionaContesto(ModuleEnum.EnumContesto.Tracce)
-            Case 3
+            Case ModuleEnum.EnumContesto.AnalisiSpettrale
                 SelezionaContesto(ModuleEnum.EnumContesto.AnalisiSpettrale)
-            Case 4
+            Case ModuleEnum.EnumContesto.Inversione
                 SelezionaContesto(ModuleEnum.EnumContesto.Inversione)
-            Case 5
+            Case ModuleEnum.EnumContesto.CategoriaTerreno
                 SelezionaContesto(ModuleEnum.EnumContesto.CategoriaTerreno)
         End Select
         Me.UseWaitCursor = False

@@ -285,22 +285,22 @@ Partial Public Class MDI
             If Progetto.Spettri._FDisp IsNot Nothing AndAlso Progetto.Spettri._FDisp.Count > 1 Then
                 ' If the target tab is already selected, no tab change happens, so the context is
                 ' selected directly.
-                If C1DockingTab1.SelectedIndex = 3 Then
+                If C1DockingTab1.SelectedIndex = EnumContesto.AnalisiSpettrale Then
                     SelezionaContesto(EnumContesto.AnalisiSpettrale)
                 Else
                     ' Tab 3 is enabled first, then selected with SelectedIndexChanging detached so
                     ' that handler does not run for this switch. The handler is attached again
                     ' straight after.
-                    C1DockingTab1.TabPages(3).Enabled = True
+                    C1DockingTab1.TabPages(EnumContesto.AnalisiSpettrale).Enabled = True
                     RemoveHandler C1DockingTab1.SelectedIndexChanging, AddressOf C1DockingTab1_SelectedIndexChanging
-                    C1DockingTab1.SelectedTab = C1DockingTab1.TabPages(3)
+                    C1DockingTab1.SelectedTab = C1DockingTab1.TabPages(EnumContesto.AnalisiSpettrale)
                     AddHandler C1DockingTab1.SelectedIndexChanging, AddressOf C1DockingTab1_SelectedIndexChanging
                 End If
             Else
-                If C1DockingTab1.SelectedIndex = 1 Then
+                If C1DockingTab1.SelectedIndex = EnumContesto.Tracce Then
                     SelezionaContesto(EnumContesto.Tracce)
                 Else
-                    C1DockingTab1.SelectedIndex = 1
+                    C1DockingTab1.SelectedIndex = EnumContesto.Tracce
                 End If
             End If
             ' A thickness of zero or less is replaced by 1 in both the ribbon box and the project.
@@ -330,10 +330,10 @@ Partial Public Class MDI
             Exit Sub
         End If
 
-        If C1DockingTab1.SelectedIndex = 1 Then
+        If C1DockingTab1.SelectedIndex = EnumContesto.Tracce Then
             SelezionaContesto(EnumContesto.Tracce)
         Else
-            C1DockingTab1.SelectedIndex = 1
+            C1DockingTab1.SelectedIndex = EnumContesto.Tracce
         End If
 
         ControlTracce1.CdrawTracce.AxVDPro1.ActiveDocument.NewDocument(True)
@@ -432,7 +432,7 @@ Partial Public Class MDI
         HelpProvider1.SetShowHelp(Me, True)
 
         ' Tab 2 is hidden; the code uses index 1 for traces and index 3 for spectral analysis.
-        C1DockingTab1.TabPages(2).TabVisible = False
+        C1DockingTab1.TabPages(EnumContesto.Filtri).TabVisible = False
 
         ' Progetto must exist before LoadControlli and before the report colours below are read
         ' from it.
@@ -563,19 +563,19 @@ Partial Public Class MDI
         RecentDocument.recentDocuments.Update(Progetto.FileName)
         Me.SetLabelDescriptionDefault()
         If Progetto.Spettri._FDisp IsNot Nothing AndAlso Progetto.Spettri._FDisp.Count > 1 Then
-            If C1DockingTab1.SelectedIndex = 3 Then
+            If C1DockingTab1.SelectedIndex = EnumContesto.AnalisiSpettrale Then
                 SelezionaContesto(EnumContesto.AnalisiSpettrale)
             Else
-                C1DockingTab1.TabPages(3).Enabled = True
+                C1DockingTab1.TabPages(EnumContesto.AnalisiSpettrale).Enabled = True
                 RemoveHandler C1DockingTab1.SelectedIndexChanging, AddressOf C1DockingTab1_SelectedIndexChanging
-                C1DockingTab1.SelectedTab = C1DockingTab1.TabPages(3)
+                C1DockingTab1.SelectedTab = C1DockingTab1.TabPages(EnumContesto.AnalisiSpettrale)
                 AddHandler C1DockingTab1.SelectedIndexChanging, AddressOf C1DockingTab1_SelectedIndexChanging
             End If
         Else
-            If C1DockingTab1.SelectedIndex = 1 Then
+            If C1DockingTab1.SelectedIndex = EnumContesto.Tracce Then
                 SelezionaContesto(EnumContesto.Tracce)
             Else
-                C1DockingTab1.SelectedIndex = 1
+                C1DockingTab1.SelectedIndex = EnumContesto.Tracce
             End If
         End If
     End Sub

@@ -55,13 +55,13 @@ Partial Public Class MDI
 
         ' When page 1 is already selected, the trace context is selected directly rather than by
         ' reassigning the same index.
-        If C1DockingTab1.SelectedIndex = 1 Then
+        If C1DockingTab1.SelectedIndex = EnumContesto.Tracce Then
 
             SelezionaContesto(EnumContesto.Tracce)
 
         Else
 
-            C1DockingTab1.SelectedIndex = 1
+            C1DockingTab1.SelectedIndex = EnumContesto.Tracce
 
         End If
 
@@ -469,9 +469,7 @@ Partial Public Class MDI
 
             Case EnumContesto.Tracce
 
-                Dim cdt2d As EasyMASW.ControlDrawTracce = Me.ControlDrawTracce
-
-                cdt2d.ZoomWindow()
+                Me.ControlDrawTracce.ZoomWindow()
 
 
                 ' The window zoom is a one-shot action, so the toggle is released right away.
@@ -519,31 +517,31 @@ Partial Public Class MDI
     Private Sub ToggleDatiGenerali_Click(sender As Object, e As EventArgs) Handles ToggleDatiGenerali.Click
         ' These indices follow the page order of C1DockingTab1; RibbonButtonNuovo_Click also
         ' relies on page 1.
-        C1DockingTab1.SelectedIndex = 0
+        C1DockingTab1.SelectedIndex = EnumContesto.DatiGenerali
     End Sub
 
     Private Sub ToggleTracce_Click(sender As Object, e As EventArgs) Handles ToggleTracce.Click
 
-        C1DockingTab1.SelectedIndex = 1
+        C1DockingTab1.SelectedIndex = EnumContesto.Tracce
     End Sub
 
     Private Sub ToggleFiltri_Click(sender As Object, e As EventArgs) Handles ToggleFiltri.Click
-        C1DockingTab1.SelectedIndex = 2
+        C1DockingTab1.SelectedIndex = EnumContesto.Filtri
     End Sub
 
     Private Sub ToggleAnalisiSpettrale_Click(sender As Object, e As EventArgs) Handles ToggleAnalisiSpettrale.Click
-        C1DockingTab1.SelectedIndex = 3
+        C1DockingTab1.SelectedIndex = EnumContesto.AnalisiSpettrale
 
 
     End Sub
 
     Private Sub ToggleInversione_Click(sender As Object, e As EventArgs) Handles ToggleInversione.Click
-        C1DockingTab1.SelectedIndex = 4
+        C1DockingTab1.SelectedIndex = EnumContesto.Inversione
     End Sub
 
     Private Sub ToggleCategoriaSuolo_Click(sender As Object, e As EventArgs) Handles ToggleCategoriaSuolo.Click
 
-        C1DockingTab1.SelectedIndex = 5
+        C1DockingTab1.SelectedIndex = EnumContesto.CategoriaTerreno
 
     End Sub
 

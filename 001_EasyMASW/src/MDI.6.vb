@@ -157,7 +157,7 @@ Partial Class MDI
     End Sub
     Private Sub RibbonTextBox1_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles RibbonTextBox1.KeyPress
         ' Character 13 is Enter; the text is passed on only when the entry is confirmed.
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             ClassPub.BarraNavigazione.BarraStato_TxtInfo_KeyPress(RibbonTextBox1.Text)
         End If
     End Sub
@@ -217,8 +217,7 @@ Partial Class MDI
 
             If d.Logo IsNot Nothing Then
                 ' The logo bytes are stored as Base64 so they fit in a string collection.
-                Dim strLogo As String = Convert.ToBase64String(d.Logo)
-                My.Settings.DatiStudioTecnico.Add(strLogo)
+                My.Settings.DatiStudioTecnico.Add(Convert.ToBase64String(d.Logo))
             Else
                 My.Settings.DatiStudioTecnico.Add("")
             End If
@@ -232,8 +231,7 @@ Partial Class MDI
 
     End Sub
     Private Sub RibbonButtonHelpMini_Click(sender As System.Object, e As System.EventArgs)
-        Dim fm As Form = Me
-        ClassPub.ShowHelp(fm)
+        ClassPub.ShowHelp(Me)
     End Sub
 
 #Region "Operazioni Varie"
@@ -353,10 +351,8 @@ Partial Class MDI
         ' errors.
         On Error Resume Next
 
-        Dim mess As String = ""
-        mess = ClassTranslate.Translate.Lr(5476, "Salvare prima di inviare?")
         Dim salvato As Boolean = False
-        If MessageBox.Show(mess, Application.ProductName, MessageBoxButtons.YesNo) = DialogResult.Yes Then
+        If MessageBox.Show(ClassTranslate.Translate.Lr(5476, "Salvare prima di inviare?"), Application.ProductName, MessageBoxButtons.YesNo) = DialogResult.Yes Then
             Salva(False)
             salvato = True
         End If
@@ -406,10 +402,10 @@ Partial Class MDI
     End Sub
     ''' <summary>
     ''' Only Integer, Long, Single, Double and String values produce a line; any other type is
-    ''' dropped without notice. s2 must not be Nothing, because GetType is called on it.
+    ''' dropped without notice. valore must not be Nothing, because GetType is called on it.
     ''' </summary>
-    Private Sub Write(s1 As String, s2 As Object, ByRef wr As StreamWriter)
-        Dim t As String = s2.GetType.ToString
+    Private Sub Write(nome As String, valore As Object, ByRef wr As StreamWriter)
+        Dim t As String = valore.GetType.ToString
         If t = (GetType(Integer).ToString) OrElse
             t = (GetType(Long).ToString) OrElse
             t = (GetType(Single).ToString) OrElse
@@ -417,12 +413,12 @@ Partial Class MDI
             ' Numbers become "System.Double:Name=value", with any comma swapped for a dot so the
             ' decimal separator does not depend on culture. For example, 17,65 is written as
             ' 17.65.
-            wr.WriteLine(t & ":" & s1 & "=" & s2.ToString().Replace(",", "."))
+            wr.WriteLine(t & ":" & nome & "=" & valore.ToString().Replace(",", "."))
         ElseIf t = GetType(String).ToString Then
             ' Strings become "System.String:Name(value)System.String" with the value copied as it
             ' is. Values already turned into text with ToString, such as ProfCulmination, take
             ' this path.
-            wr.WriteLine(t & ":" & s1 & "(" + s2 + ")" & t)
+            wr.WriteLine(t & ":" & nome & "(" + valore + ")" & t)
         End If
     End Sub
     ''' <summary>
@@ -441,18 +437,18 @@ Partial Class MDI
         ' False overwrites any existing file at this path.
         Dim wr As New StreamWriter(FileName, False)
 
-        Dim pR As Single = 0
-        Dim pB As Single
-        Dim dd As ClassStratoInversione
+        Dim profondita As Single = 0
+        Dim spessore As Single
+        Dim strato As ClassStratoInversione
 
         ' The first pass sums every layer's computed thickness; the total is written as
         ' ProfCulmination.
         For i As Integer = 0 To Progetto.Inversione.Strati.Count - 1
-            pR += CType(Progetto.Inversione.Strati.Item(i), ClassStratoInversione).SpessoreCalcolato
+            profondita += CType(Progetto.Inversione.Strati.Item(i), ClassStratoInversione).SpessoreCalcolato
         Next i
         Write("OpzioniBase", "", wr)
         Write("Depth", "", wr)
-        Write("ProfCulmination", pR.ToString, wr)
+        Write("ProfCulmination", profondita.ToString, wr)
         Write("Tau", "", wr)
         Write("QFactor", "", wr)
         Write("CreepType", Progetto.DatiGenerali.DataProva.ToString("dd/MM/yyyy"), wr)
@@ -467,40 +463,40 @@ Partial Class MDI
         Write("BorderColor", ColorToLong(Color.White), wr)
         Dim num As Integer = Progetto.Inversione.Strati.Count
         Write("LenArr", CStr(num), wr)
-        ' pR is reused from here as the depth of the top of the current layer.
-        pR = 0
+        ' profondita is reused from here as the depth of the top of the current layer.
+        profondita = 0
         For i As Integer = 0 To num - 1
-            dd = CType(Progetto.Inversione.Strati.Item(i), ClassStratoInversione)
-            pB = dd.SpessoreCalcolato
+            strato = CType(Progetto.Inversione.Strati.Item(i), ClassStratoInversione)
+            spessore = strato.SpessoreCalcolato
             ' The last layer gets the depth of its top plus 10 instead of its own thickness. With
             ' thicknesses 2, 3 and 5, the z lines read 2, 3 and 15.
             If i = num - 1 Then
-                Write("z", (pR + 10).ToString, wr)
+                Write("z", (profondita + 10).ToString, wr)
             Else
-                Write("z", pB.ToString, wr)
+                Write("z", spessore.ToString, wr)
             End If
-            pR += dd.SpessoreCalcolato
+            profondita += strato.SpessoreCalcolato
 
 
-            Write("LithColor", ColorToLong(dd.Colore), wr)
-            If Not dd.Texture Is Nothing Then
+            Write("LithColor", ColorToLong(strato.Colore), wr)
+            If Not strato.Texture Is Nothing Then
                 ' The EDP refers to the texture only by this path, so the bitmap is left in the
                 ' temp folder for the file's reader.
                 Dim sFileTemp As String = IO.Path.GetTempFileName.Replace("tmp", "bmp")
-                dd.Texture.Save(sFileTemp, System.Drawing.Imaging.ImageFormat.Bmp)
+                strato.Texture.Save(sFileTemp, System.Drawing.Imaging.ImageFormat.Bmp)
                 Write("Texture", sFileTemp, wr)
             End If
 
-            Write("ProjName", dd.Descrizione, wr)
+            Write("ProjName", strato.Descrizione, wr)
             ' Multiplies by 9.80665/1000, so a weight of 1800 is written as about 17.65.
-            Write("UnitWeight", dd.PesoUnitaVolume * 0.00980665, wr)
-            Write("SatUnitWeight", dd.PesoSaturoUnitaVolume * 0.00980665, wr)
+            Write("UnitWeight", strato.PesoUnitaVolume * 0.00980665, wr)
+            Write("SatUnitWeight", strato.PesoSaturoUnitaVolume * 0.00980665, wr)
             ' CategoriaSuolo.ValoriStrati is read with the same index as Strati, so it must hold
             ' at least as many entries as there are layers.
             Write("Poisson", Progetto.CategoriaSuolo.ValoriStrati(i).Poisson, wr)
             Write("YoungMod", Progetto.CategoriaSuolo.ValoriStrati(i).ModuloYoung, wr)
             Write("OedMod", Progetto.CategoriaSuolo.ValoriStrati(i).ModuloEdometrico, wr)
-            Write("Vs", dd.VsCalc.ToString, wr)
+            Write("Vs", strato.VsCalc.ToString, wr)
 
         Next i
         wr.Close()
@@ -524,8 +520,8 @@ Partial Class MDI
     ''' </summary>
     Private Sub RibbonNumericBoxSpessoreLinee_ValueChanged(sender As System.Object, e As System.EventArgs) Handles RibbonNumericBoxSpessoreLinee.ValueChanged
         Select Case C1DockingTab1.SelectedIndex
-            Case 3 : ControlDrawSpettri.Refresh()
-            Case 4 : ControlDrawInversione.Refresh()
+            Case ModuleEnum.EnumContesto.AnalisiSpettrale : ControlDrawSpettri.Refresh()
+            Case ModuleEnum.EnumContesto.Inversione : ControlDrawInversione.Refresh()
         End Select
     End Sub
 
