@@ -832,15 +832,15 @@ Public Class HeatPickChart
     ''' gradiente (eventualmente quantizzata in numLevels fasce).</summary>
     Private Shared Function RenderHeatmap(power As Double(,), stops As Color(),
                                           numLevels As Integer) As Bitmap
-        Dim nx As Integer = power.GetLength(0)
-        Dim nz As Integer = power.GetLength(1)
+        Dim nRows As Integer = power.GetLength(0)
+        Dim nCols As Integer = power.GetLength(1)
         ' An empty matrix returns Nothing, and DrawOverlay then draws no map.
-        If nx < 1 OrElse nz < 1 Then Return Nothing
+        If nRows < 1 OrElse nCols < 1 Then Return Nothing
 
         ' estremi dei dati (ignorando eventuali NaN)
         Dim vmin As Double = Double.MaxValue, vmax As Double = Double.MinValue
-        For zi = 0 To nx - 1
-            For xi = 0 To nz - 1
+        For zi = 0 To nRows - 1
+            For xi = 0 To nCols - 1
                 Dim val As Double = power(zi, xi)
                 If Not Double.IsNaN(val) Then
                     If val < vmin Then vmin = val
@@ -871,20 +871,19 @@ Public Class HeatPickChart
         Next
 
         ' The bitmap's width is the matrix's second dimension and its height is the first, so
-        ' power(row, col) becomes pixel (col, row). The names nx and nz do not follow the usual
-        ' x/z meaning here.
-        Dim bmp As New Bitmap(nz, nx, Imaging.PixelFormat.Format32bppArgb)
+        ' power(row, col) becomes pixel (col, row).
+        Dim bmp As New Bitmap(nCols, nRows, Imaging.PixelFormat.Format32bppArgb)
         Dim bd As Imaging.BitmapData = bmp.LockBits(
-            New Rectangle(0, 0, nz, nx), Imaging.ImageLockMode.WriteOnly, Imaging.PixelFormat.Format32bppArgb)
+            New Rectangle(0, 0, nCols, nRows), Imaging.ImageLockMode.WriteOnly, Imaging.PixelFormat.Format32bppArgb)
         Try
-            Dim buf(bd.Stride * nx - 1) As Byte
-            For zi = 0 To nx - 1
+            Dim buf(bd.Stride * nRows - 1) As Byte
+            For zi = 0 To nRows - 1
                 ' le righe della matrice sono scritte dal basso verso l'alto
-                Dim zy As Integer = nx - 1 - zi
-                ' Each pixel row starts Stride bytes after the previous one. buf covers exactly nx
+                Dim zy As Integer = nRows - 1 - zi
+                ' Each pixel row starts Stride bytes after the previous one. buf covers exactly nRows
                 ' rows and is copied into the bitmap in one block.
                 Dim row As Integer = zi * bd.Stride
-                For xi = 0 To nz - 1
+                For xi = 0 To nCols - 1
                     Dim val As Double = power(zy, xi)
                     ' NaN cells take the colour of the minimum.
                     If Double.IsNaN(val) Then val = vmin
