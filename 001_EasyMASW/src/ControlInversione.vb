@@ -13,8 +13,8 @@ Public Class ControlInversione
 
     ''' <summary>
     ''' These values are the grid column indexes set in ToGrid, and column 0 holds the row number.
-    ''' BeforeEdit also uses the literal 2 for Profondita, so a reorder must change ToGrid,
-    ''' AfterEdit and BeforeEdit together.
+    ''' ToGrid, AfterEdit and BeforeEdit all refer to the columns through these members; AfterEdit
+    ''' also needs VsMin, VsInit and VsMax to stay adjacent and in that order.
     ''' </summary>
     Private Enum EColonneGriglia As Integer
 
@@ -123,27 +123,27 @@ Public Class ControlInversione
     Private Sub ImportaModelloSintetico()
         ModuleMain.Progetto.Inversione = New ClassInversion
         Dim pos As Double = 0
-        Dim bloo As ClassInversion.ClassStratoInversione
+        Dim StratoInv As ClassInversion.ClassStratoInversione
         Dim count As Integer = 0
         For Each St As ClassModelloSintetico.Strato In ModuleMain.Progetto.ModelloSintetico.Strati
-            bloo = New ClassInversion.ClassStratoInversione
-            bloo.QuotaIniziale = pos
+            StratoInv = New ClassInversion.ClassStratoInversione
+            StratoInv.QuotaIniziale = pos
             If count = ModuleMain.Progetto.ModelloSintetico.Strati.Count - 1 Then
-                bloo.Spessore = Double.MaxValue
+                StratoInv.Spessore = Double.MaxValue
             Else
-                bloo.Spessore = St.spessore
+                StratoInv.Spessore = St.spessore
             End If
-            bloo.SpessoreMin = bloo.Spessore / 2
-            bloo.SpessoreMax = bloo.Spessore * 2
-            bloo.PesoSaturoUnitaVolume = St.pesoSaturoUnitVolume
-            bloo.PesoUnitaVolume = St.pesoUnitVolume
-            bloo.Poisson = St.poisson
-            bloo.Falda = St.falda
-            bloo.VsIniziale = St.vs
-            bloo.VsMinCostraint = bloo.VsIniziale / 3
-            bloo.VsMaxCostraint = bloo.VsIniziale * 4 / 3
-            pos += bloo.Spessore
-            ModuleMain.Progetto.Inversione.Strati.Add(bloo)
+            StratoInv.SpessoreMin = StratoInv.Spessore / 2
+            StratoInv.SpessoreMax = StratoInv.Spessore * 2
+            StratoInv.PesoSaturoUnitaVolume = St.pesoSaturoUnitVolume
+            StratoInv.PesoUnitaVolume = St.pesoUnitVolume
+            StratoInv.Poisson = St.poisson
+            StratoInv.Falda = St.falda
+            StratoInv.VsIniziale = St.vs
+            StratoInv.VsMinCostraint = StratoInv.VsIniziale / 3
+            StratoInv.VsMaxCostraint = StratoInv.VsIniziale * 4 / 3
+            pos += StratoInv.Spessore
+            ModuleMain.Progetto.Inversione.Strati.Add(StratoInv)
             count += 1
         Next
     End Sub
@@ -173,47 +173,47 @@ Public Class ControlInversione
             If ModuleMain.Progetto.ModelloSintetico.Strati.Count > 0 Then
                 ImportaModelloSintetico()
             Else
-                Dim bloo As New ClassInversion.ClassStratoInversione
-                bloo.Spessore = 4
-                bloo.SpessoreMin = bloo.Spessore - 1
-                bloo.SpessoreMax = bloo.Spessore + 1
-                bloo.QuotaIniziale = 0
-                ModuleMain.Progetto.Inversione.Strati.Add(bloo)
+                Dim StratoInv As New ClassInversion.ClassStratoInversione
+                StratoInv.Spessore = 4
+                StratoInv.SpessoreMin = StratoInv.Spessore - 1
+                StratoInv.SpessoreMax = StratoInv.Spessore + 1
+                StratoInv.QuotaIniziale = 0
+                ModuleMain.Progetto.Inversione.Strati.Add(StratoInv)
 
-                bloo = New ClassInversion.ClassStratoInversione
-                bloo.Spessore = 5
-                bloo.QuotaIniziale = 3
-                bloo.SpessoreMin = bloo.Spessore - 1
-                bloo.SpessoreMax = bloo.Spessore + 1
-                ModuleMain.Progetto.Inversione.Strati.Add(bloo)
+                StratoInv = New ClassInversion.ClassStratoInversione
+                StratoInv.Spessore = 5
+                StratoInv.QuotaIniziale = 3
+                StratoInv.SpessoreMin = StratoInv.Spessore - 1
+                StratoInv.SpessoreMax = StratoInv.Spessore + 1
+                ModuleMain.Progetto.Inversione.Strati.Add(StratoInv)
 
-                bloo = New ClassInversion.ClassStratoInversione
-                bloo.Spessore = 6
-                bloo.QuotaIniziale = 6
-                bloo.SpessoreMin = bloo.Spessore - 1
-                bloo.SpessoreMax = bloo.Spessore + 1
-                ModuleMain.Progetto.Inversione.Strati.Add(bloo)
+                StratoInv = New ClassInversion.ClassStratoInversione
+                StratoInv.Spessore = 6
+                StratoInv.QuotaIniziale = 6
+                StratoInv.SpessoreMin = StratoInv.Spessore - 1
+                StratoInv.SpessoreMax = StratoInv.Spessore + 1
+                ModuleMain.Progetto.Inversione.Strati.Add(StratoInv)
 
-                bloo = New ClassInversion.ClassStratoInversione
-                bloo.Spessore = 7
-                bloo.QuotaIniziale = 10
-                bloo.SpessoreMin = bloo.Spessore - 1
-                bloo.SpessoreMax = bloo.Spessore + 1
-                ModuleMain.Progetto.Inversione.Strati.Add(bloo)
+                StratoInv = New ClassInversion.ClassStratoInversione
+                StratoInv.Spessore = 7
+                StratoInv.QuotaIniziale = 10
+                StratoInv.SpessoreMin = StratoInv.Spessore - 1
+                StratoInv.SpessoreMax = StratoInv.Spessore + 1
+                ModuleMain.Progetto.Inversione.Strati.Add(StratoInv)
 
-                bloo = New ClassInversion.ClassStratoInversione
-                bloo.Spessore = 8
-                bloo.QuotaIniziale = 14
-                bloo.SpessoreMin = bloo.Spessore - 1
-                bloo.SpessoreMax = bloo.Spessore + 1
-                ModuleMain.Progetto.Inversione.Strati.Add(bloo)
+                StratoInv = New ClassInversion.ClassStratoInversione
+                StratoInv.Spessore = 8
+                StratoInv.QuotaIniziale = 14
+                StratoInv.SpessoreMin = StratoInv.Spessore - 1
+                StratoInv.SpessoreMax = StratoInv.Spessore + 1
+                ModuleMain.Progetto.Inversione.Strati.Add(StratoInv)
 
-                bloo = New ClassInversion.ClassStratoInversione
-                bloo.Spessore = Double.MaxValue
-                bloo.QuotaIniziale = 30
-                bloo.SpessoreMin = bloo.Spessore - 1
-                bloo.SpessoreMax = bloo.Spessore + 1
-                ModuleMain.Progetto.Inversione.Strati.Add(bloo)
+                StratoInv = New ClassInversion.ClassStratoInversione
+                StratoInv.Spessore = Double.MaxValue
+                StratoInv.QuotaIniziale = 30
+                StratoInv.SpessoreMin = StratoInv.Spessore - 1
+                StratoInv.SpessoreMax = StratoInv.Spessore + 1
+                ModuleMain.Progetto.Inversione.Strati.Add(StratoInv)
 
                 ModuleMain.Progetto.Inversione.SetupInversione(ModuleMain.Progetto.Spettri.VectorPeaking)
             End If
@@ -336,156 +336,156 @@ Public Class ControlInversione
         C1FlexGridStrati_.Clear(ClearFlags.Content)
         C1FlexGridStrati_.Rows.Count = ModuleMain.Progetto.Inversione.Strati.Count + 1
         C1FlexGridStrati_.Cols.Count = 16
-        C1FlexGridStrati_(0, 1) = ClassTranslate.Translate.Lr(5069, "Descrizione")
-        C1FlexGridStrati_(0, 2) = ClassTranslate.Translate.Lr(1733, "Prof") + vbLf & ChrW(8724) & ChrW(8201) & "(m)"
-        C1FlexGridStrati_(0, 3) = ClassTranslate.Translate.Lr(2563, "Spessore") + vbLf + ClassTranslate.Translate.Lr(5070, "min.") + vbLf & ChrW(8724) & ChrW(8201) & "(m)"
-        C1FlexGridStrati_(0, 4) = ClassTranslate.Translate.Lr(2563, "Spessore") + vbLf & ChrW(8724) & ChrW(8201) & "(m)"
-        C1FlexGridStrati_(0, 5) = ClassTranslate.Translate.Lr(2563, "Spessore") + vbLf + ClassTranslate.Translate.Lr(5071, "max.") + vbLf & ChrW(8724) & ChrW(8201) & "(m)"
-        C1FlexGridStrati_(0, 6) = ClassTranslate.Translate.Lr(2563, "Spessore") + vbLf + ClassTranslate.Translate.Lr(5072, "Fisso")
+        C1FlexGridStrati_(0, EColonneGriglia.Descrizione) = ClassTranslate.Translate.Lr(5069, "Descrizione")
+        C1FlexGridStrati_(0, EColonneGriglia.Profondita) = ClassTranslate.Translate.Lr(1733, "Prof") + vbLf & ChrW(8724) & ChrW(8201) & "(m)"
+        C1FlexGridStrati_(0, EColonneGriglia.SpessoreMin) = ClassTranslate.Translate.Lr(2563, "Spessore") + vbLf + ClassTranslate.Translate.Lr(5070, "min.") + vbLf & ChrW(8724) & ChrW(8201) & "(m)"
+        C1FlexGridStrati_(0, EColonneGriglia.Spessore) = ClassTranslate.Translate.Lr(2563, "Spessore") + vbLf & ChrW(8724) & ChrW(8201) & "(m)"
+        C1FlexGridStrati_(0, EColonneGriglia.SpessoreMax) = ClassTranslate.Translate.Lr(2563, "Spessore") + vbLf + ClassTranslate.Translate.Lr(5071, "max.") + vbLf & ChrW(8724) & ChrW(8201) & "(m)"
+        C1FlexGridStrati_(0, EColonneGriglia.SpessoreLocked) = ClassTranslate.Translate.Lr(2563, "Spessore") + vbLf + ClassTranslate.Translate.Lr(5072, "Fisso")
 
-        C1FlexGridStrati_(0, 7) = ClassTranslate.Translate.Lr(1701, "Peso" & vbLf & "specifico") + ChrW(8201) & "(" & ChrW(8534) & ")"
-        C1FlexGridStrati_(0, 8) = ClassTranslate.Translate.Lr(1702, "Peso" & vbLf & "saturo") + ChrW(8201) & "(" & ChrW(8534) & ")"
-        C1FlexGridStrati_(0, 9) = ClassTranslate.Translate.Lr(505, "Falda")
-        C1FlexGridStrati_(0, 10) = ClassTranslate.Translate.Lr(1711, "Coefficiente" & vbLf & "Poisson")
-        C1FlexGridStrati_(0, 11) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5070, "min.") + ChrW(8201) & "(" & ChrW(8534) & ")"
-        C1FlexGridStrati_(0, 12) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(1969, "iniziale") + ChrW(8201) & "(" & ChrW(8534) & ")"
-        C1FlexGridStrati_(0, 13) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5071, "max.") + ChrW(8201) & "(" & ChrW(8534) & ")"
+        C1FlexGridStrati_(0, EColonneGriglia.PesoUnitVolume) = ClassTranslate.Translate.Lr(1701, "Peso" & vbLf & "specifico") + ChrW(8201) & "(" & ChrW(8534) & ")"
+        C1FlexGridStrati_(0, EColonneGriglia.PesoSaturo) = ClassTranslate.Translate.Lr(1702, "Peso" & vbLf & "saturo") + ChrW(8201) & "(" & ChrW(8534) & ")"
+        C1FlexGridStrati_(0, EColonneGriglia.Falda) = ClassTranslate.Translate.Lr(505, "Falda")
+        C1FlexGridStrati_(0, EColonneGriglia.Poisson) = ClassTranslate.Translate.Lr(1711, "Coefficiente" & vbLf & "Poisson")
+        C1FlexGridStrati_(0, EColonneGriglia.VsMin) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5070, "min.") + ChrW(8201) & "(" & ChrW(8534) & ")"
+        C1FlexGridStrati_(0, EColonneGriglia.VsInit) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(1969, "iniziale") + ChrW(8201) & "(" & ChrW(8534) & ")"
+        C1FlexGridStrati_(0, EColonneGriglia.VsMax) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5071, "max.") + ChrW(8201) & "(" & ChrW(8534) & ")"
 
-        C1FlexGridStrati_(0, 14) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5073, "crescente")
+        C1FlexGridStrati_(0, EColonneGriglia.VsCrescente) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5073, "crescente")
 
-        C1FlexGridStrati_(0, 15) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5074, "fissa")
+        C1FlexGridStrati_(0, EColonneGriglia.VsFissa) = ChrW(8201) & "Vs " + ClassTranslate.Translate.Lr(5074, "fissa")
 
         'dimensione delle colonne
-        C1FlexGridStrati_.Cols(1).Width = 100
-        C1FlexGridStrati_.Cols(1).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(1).DataType = GetType(String)
-        C1FlexGridStrati_.Cols(1).TextAlign = TextAlignEnum.LeftCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.Descrizione).Width = 100
+        C1FlexGridStrati_.Cols(EColonneGriglia.Descrizione).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.Descrizione).DataType = GetType(String)
+        C1FlexGridStrati_.Cols(EColonneGriglia.Descrizione).TextAlign = TextAlignEnum.LeftCenter
 
-        C1FlexGridStrati_.Cols(2).Width = 60
-        C1FlexGridStrati_.Cols(2).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(2).DataType = GetType(String)
-        C1FlexGridStrati_.Cols(2).TextAlign = TextAlignEnum.RightCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.Profondita).Width = 60
+        C1FlexGridStrati_.Cols(EColonneGriglia.Profondita).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.Profondita).DataType = GetType(String)
+        C1FlexGridStrati_.Cols(EColonneGriglia.Profondita).TextAlign = TextAlignEnum.RightCenter
 
-        C1FlexGridStrati_.Cols(4).Width = 60
-        C1FlexGridStrati_.Cols(4).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(4).DataType = GetType(String)
-        C1FlexGridStrati_.Cols(4).TextAlign = TextAlignEnum.RightCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.Spessore).Width = 60
+        C1FlexGridStrati_.Cols(EColonneGriglia.Spessore).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.Spessore).DataType = GetType(String)
+        C1FlexGridStrati_.Cols(EColonneGriglia.Spessore).TextAlign = TextAlignEnum.RightCenter
 
-        C1FlexGridStrati_.Cols(3).Width = 60
-        C1FlexGridStrati_.Cols(3).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(3).DataType = GetType(String)
-        C1FlexGridStrati_.Cols(3).TextAlign = TextAlignEnum.RightCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreMin).Width = 60
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreMin).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreMin).DataType = GetType(String)
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreMin).TextAlign = TextAlignEnum.RightCenter
 
-        C1FlexGridStrati_.Cols(5).Width = 60
-        C1FlexGridStrati_.Cols(5).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(5).DataType = GetType(String)
-        C1FlexGridStrati_.Cols(5).TextAlign = TextAlignEnum.RightCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreMax).Width = 60
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreMax).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreMax).DataType = GetType(String)
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreMax).TextAlign = TextAlignEnum.RightCenter
 
-        C1FlexGridStrati_.Cols(6).Width = 60
-        C1FlexGridStrati_.Cols(6).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(6).DataType = GetType(Boolean)
-        C1FlexGridStrati_.Cols(6).TextAlign = TextAlignEnum.RightCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreLocked).Width = 60
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreLocked).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreLocked).DataType = GetType(Boolean)
+        C1FlexGridStrati_.Cols(EColonneGriglia.SpessoreLocked).TextAlign = TextAlignEnum.RightCenter
 
-        C1FlexGridStrati_.Cols(7).Width = 88
-        C1FlexGridStrati_.Cols(7).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(7).DataType = GetType(String)
-        C1FlexGridStrati_.Cols(7).TextAlign = TextAlignEnum.RightCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.PesoUnitVolume).Width = 88
+        C1FlexGridStrati_.Cols(EColonneGriglia.PesoUnitVolume).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.PesoUnitVolume).DataType = GetType(String)
+        C1FlexGridStrati_.Cols(EColonneGriglia.PesoUnitVolume).TextAlign = TextAlignEnum.RightCenter
 
-        C1FlexGridStrati_.Cols(8).Width = 88
-        C1FlexGridStrati_.Cols(8).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(8).DataType = GetType(String)
-        C1FlexGridStrati_.Cols(8).TextAlign = TextAlignEnum.RightCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.PesoSaturo).Width = 88
+        C1FlexGridStrati_.Cols(EColonneGriglia.PesoSaturo).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.PesoSaturo).DataType = GetType(String)
+        C1FlexGridStrati_.Cols(EColonneGriglia.PesoSaturo).TextAlign = TextAlignEnum.RightCenter
 
-        C1FlexGridStrati_.Cols(9).Width = 50
-        C1FlexGridStrati_.Cols(9).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(9).DataType = GetType(Boolean)
+        C1FlexGridStrati_.Cols(EColonneGriglia.Falda).Width = 50
+        C1FlexGridStrati_.Cols(EColonneGriglia.Falda).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.Falda).DataType = GetType(Boolean)
 
-        C1FlexGridStrati_.Cols(10).Width = 75
-        C1FlexGridStrati_.Cols(10).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(10).DataType = GetType(String)
-        C1FlexGridStrati_.Cols(10).TextAlign = TextAlignEnum.RightCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.Poisson).Width = 75
+        C1FlexGridStrati_.Cols(EColonneGriglia.Poisson).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.Poisson).DataType = GetType(String)
+        C1FlexGridStrati_.Cols(EColonneGriglia.Poisson).TextAlign = TextAlignEnum.RightCenter
 
-        C1FlexGridStrati_.Cols(11).Width = 68
-        C1FlexGridStrati_.Cols(11).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(11).DataType = GetType(String)
-        C1FlexGridStrati_.Cols(11).TextAlign = TextAlignEnum.RightCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsMin).Width = 68
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsMin).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsMin).DataType = GetType(String)
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsMin).TextAlign = TextAlignEnum.RightCenter
 
-        C1FlexGridStrati_.Cols(12).Width = 68
-        C1FlexGridStrati_.Cols(12).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(12).DataType = GetType(String)
-        C1FlexGridStrati_.Cols(12).TextAlign = TextAlignEnum.RightCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsInit).Width = 68
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsInit).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsInit).DataType = GetType(String)
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsInit).TextAlign = TextAlignEnum.RightCenter
 
-        C1FlexGridStrati_.Cols(13).Width = 68
-        C1FlexGridStrati_.Cols(13).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(13).DataType = GetType(String)
-        C1FlexGridStrati_.Cols(13).TextAlign = TextAlignEnum.RightCenter
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsMax).Width = 68
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsMax).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsMax).DataType = GetType(String)
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsMax).TextAlign = TextAlignEnum.RightCenter
 
-        C1FlexGridStrati_.Cols(14).Width = 75
-        C1FlexGridStrati_.Cols(14).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(14).DataType = GetType(Boolean)
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsCrescente).Width = 75
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsCrescente).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsCrescente).DataType = GetType(Boolean)
 
-        C1FlexGridStrati_.Cols(15).Width = 50
-        C1FlexGridStrati_.Cols(15).TextAlignFixed = TextAlignEnum.CenterTop
-        C1FlexGridStrati_.Cols(15).DataType = GetType(Boolean)
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsFissa).Width = 50
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsFissa).TextAlignFixed = TextAlignEnum.CenterTop
+        C1FlexGridStrati_.Cols(EColonneGriglia.VsFissa).DataType = GetType(Boolean)
 
         Dim Strato As ClassInversion.ClassStratoInversione
         Dim Prof As Double = 0
         For I As Integer = 0 To ModuleMain.Progetto.Inversione.Strati.Count - 1
             Strato = ModuleMain.Progetto.Inversione.Strati(I)
             C1FlexGridStrati_(I + 1, 0) = (I + 1).ToString
-            C1FlexGridStrati_(I + 1, 1) = Strato.Descrizione
+            C1FlexGridStrati_(I + 1, EColonneGriglia.Descrizione) = Strato.Descrizione
             ' A layer whose Spessore is Double.MaxValue is the half-space. It shows the marker and
             ' does not add to the running depth. Example: thicknesses 4 and 5 show depths 4 and 9.
             If Strato.Spessore = Double.MaxValue Then
-                C1FlexGridStrati_(I + 1, 2) = ChrW(8734)
+                C1FlexGridStrati_(I + 1, EColonneGriglia.Profondita) = ChrW(8734)
             Else
                 Prof += Strato.Spessore
-                C1FlexGridStrati_(I + 1, 2) = Prof.ToString("#,##0")
+                C1FlexGridStrati_(I + 1, EColonneGriglia.Profondita) = Prof.ToString("#,##0")
             End If
 
             If Strato.Spessore = Double.MaxValue Then
-                C1FlexGridStrati_(I + 1, 4) = ChrW(8734)
+                C1FlexGridStrati_(I + 1, EColonneGriglia.Spessore) = ChrW(8734)
             Else
-                C1FlexGridStrati_(I + 1, 4) = Strato.Spessore
+                C1FlexGridStrati_(I + 1, EColonneGriglia.Spessore) = Strato.Spessore
             End If
 
             ' The thickness bounds are shown as " - " for the half-space and for a layer whose
             ' thickness is fixed.
             If Strato.Spessore = Double.MaxValue Or Strato.SpessoreLocked Then
-                C1FlexGridStrati_(I + 1, 3) = " - "
+                C1FlexGridStrati_(I + 1, EColonneGriglia.SpessoreMin) = " - "
             Else
-                C1FlexGridStrati_(I + 1, 3) = Strato.SpessoreMin
+                C1FlexGridStrati_(I + 1, EColonneGriglia.SpessoreMin) = Strato.SpessoreMin
             End If
 
             If Strato.Spessore = Double.MaxValue Or Strato.SpessoreLocked Then
-                C1FlexGridStrati_(I + 1, 5) = " - "
+                C1FlexGridStrati_(I + 1, EColonneGriglia.SpessoreMax) = " - "
             Else
-                C1FlexGridStrati_(I + 1, 5) = Strato.SpessoreMax
+                C1FlexGridStrati_(I + 1, EColonneGriglia.SpessoreMax) = Strato.SpessoreMax
             End If
 
-            C1FlexGridStrati_(I + 1, 6) = Strato.SpessoreLocked
-            C1FlexGridStrati_(I + 1, 7) = Strato.PesoUnitaVolume.ToString("#,##0")
-            C1FlexGridStrati_(I + 1, 8) = Strato.PesoSaturoUnitaVolume.ToString("#,##0")
-            C1FlexGridStrati_(I + 1, 9) = Strato.Falda
-            C1FlexGridStrati_(I + 1, 10) = Strato.Poisson
+            C1FlexGridStrati_(I + 1, EColonneGriglia.SpessoreLocked) = Strato.SpessoreLocked
+            C1FlexGridStrati_(I + 1, EColonneGriglia.PesoUnitVolume) = Strato.PesoUnitaVolume.ToString("#,##0")
+            C1FlexGridStrati_(I + 1, EColonneGriglia.PesoSaturo) = Strato.PesoSaturoUnitaVolume.ToString("#,##0")
+            C1FlexGridStrati_(I + 1, EColonneGriglia.Falda) = Strato.Falda
+            C1FlexGridStrati_(I + 1, EColonneGriglia.Poisson) = Strato.Poisson
 
             ' A layer with Vs fixed (Locked) shows " - " for both Vs bounds.
             If Strato.Locked Then
-                C1FlexGridStrati_(I + 1, 11) = " - "
+                C1FlexGridStrati_(I + 1, EColonneGriglia.VsMin) = " - "
             Else
-                C1FlexGridStrati_(I + 1, 11) = Strato.VsMinCostraint.ToString("#,##0")
+                C1FlexGridStrati_(I + 1, EColonneGriglia.VsMin) = Strato.VsMinCostraint.ToString("#,##0")
             End If
 
-            C1FlexGridStrati_(I + 1, 12) = Strato.VsIniziale.ToString("#,##0")
+            C1FlexGridStrati_(I + 1, EColonneGriglia.VsInit) = Strato.VsIniziale.ToString("#,##0")
 
             If Strato.Locked Then
-                C1FlexGridStrati_(I + 1, 13) = " - "
+                C1FlexGridStrati_(I + 1, EColonneGriglia.VsMax) = " - "
             Else
-                C1FlexGridStrati_(I + 1, 13) = Strato.VsMaxCostraint.ToString("#,##0")
+                C1FlexGridStrati_(I + 1, EColonneGriglia.VsMax) = Strato.VsMaxCostraint.ToString("#,##0")
             End If
 
-            C1FlexGridStrati_(I + 1, 14) = Strato.VSCrescente
-            C1FlexGridStrati_(I + 1, 15) = Strato.Locked
+            C1FlexGridStrati_(I + 1, EColonneGriglia.VsCrescente) = Strato.VSCrescente
+            C1FlexGridStrati_(I + 1, EColonneGriglia.VsFissa) = Strato.Locked
 
         Next
 
@@ -605,10 +605,10 @@ Public Class ControlInversione
                     End If
                 ' The minimum thickness is never stored below 1 m.
                 Case EColonneGriglia.SpessoreMin
-                    Dim flmax As Double = Valr(C1FlexGridStrati_(C1FlexGridStrati_.Row, C1FlexGridStrati_.Col))
-                    If flmax < 1 Then flmax = 1
+                    Dim spessoreMin As Double = Valr(C1FlexGridStrati_(C1FlexGridStrati_.Row, C1FlexGridStrati_.Col))
+                    If spessoreMin < 1 Then spessoreMin = 1
                     If C1FlexGridStrati_.Row <> C1FlexGridStrati_.Rows.Count - 1 Then
-                        ModuleMain.Progetto.Inversione.Strati(C1FlexGridStrati_.Row - 1).SpessoreMin = flmax
+                        ModuleMain.Progetto.Inversione.Strati(C1FlexGridStrati_.Row - 1).SpessoreMin = spessoreMin
                         ResetAnalisi()
                         ToGrid()
                     Else
@@ -888,7 +888,7 @@ Public Class ControlInversione
     End Sub
 
     ''' <summary>
-    ''' Column 2 (depth) is computed and never editable. The Vs bounds are read-only while VsFissa
+    ''' The depth column is computed and never editable. The Vs bounds are read-only while VsFissa
     ''' is checked. VsCrescente is not editable on the first layer. SpessoreLocked is not editable
     ''' on the half-space row.
     ''' </summary>
@@ -896,7 +896,7 @@ Public Class ControlInversione
         ' If the VsFissa cell fails CBool, that statement is skipped and e.Cancel keeps its
         ' earlier value.
         On Error Resume Next
-        If e.Col = 2 Then
+        If e.Col = EColonneGriglia.Profondita Then
             e.Cancel = True
             Exit Sub
         End If
@@ -956,7 +956,7 @@ Public Class ControlInversione
         CDrawInversione.Refresh()
 
         If ModuleMain.Progetto.Inversione.ElaborazioneEffettuata Then
-            MDI.C1DockingTab1.TabPages(5).Enabled = True
+            MDI.C1DockingTab1.TabPages(ModuleEnum.EnumContesto.CategoriaTerreno).Enabled = True
         End If
 
         RadioTutti.Enabled = True
@@ -976,20 +976,20 @@ Public Class ControlInversione
     ''' </summary>
     Private Sub ButtonVisualizzaAndamentoErrore_click(sender As System.Object, e As System.EventArgs) Handles ButtonVisualizzaAndamentoErrore.Click
         Dim titolo As String = ""
-        Dim titoloxasse As String = ""
-        Dim titolo_Y As String = ""
+        Dim titoloAsseY As String = ""
+        Dim titoloAsseX As String = ""
 
         If ModuleMain.Progetto.Inversione.getTipoOrdinamentoAttuale = ClassInversion.EnumTipoOrdinamento.ETipoFattoreDisadattamento Then
             titolo = ClassTranslate.Translate.Lr(5076, "Ordinamento in funzione del fattore di disadattamento")
-            titoloxasse = ClassTranslate.Translate.Lr(5077, "Fattore di disadattamento")
-            titolo_Y = ClassTranslate.Translate.Lr(5127, "Numero di soluzioni")
+            titoloAsseY = ClassTranslate.Translate.Lr(5077, "Fattore di disadattamento")
+            titoloAsseX = ClassTranslate.Translate.Lr(5127, "Numero di soluzioni")
         Else
             titolo = ClassTranslate.Translate.Lr(5078, "Ordinamento in funzione dell'errore percentuale")
-            titoloxasse = ClassTranslate.Translate.Lr(5079, "Errore percentuale")
-            titolo_Y = ClassTranslate.Translate.Lr(5127, "Numero di soluzioni")
+            titoloAsseY = ClassTranslate.Translate.Lr(5079, "Errore percentuale")
+            titoloAsseX = ClassTranslate.Translate.Lr(5127, "Numero di soluzioni")
         End If
 
-        Dim F As New FormAndamentoErrore(titolo, titolo_Y, titoloxasse)
+        Dim F As New FormAndamentoErrore(titolo, titoloAsseX, titoloAsseY)
         F.StartPosition = FormStartPosition.CenterParent
 
         Dim s As ClassInversion.StructSoluzione
@@ -1114,18 +1114,18 @@ Public Class ControlInversione
         If Vel Is Nothing Then Exit Sub
         contatore = 0
 
-        Dim vm As Double = 0
+        Dim fPrimoPick As Double = 0
         If ModuleMain.Progetto.Spettri.VectorPeaking.Count > 0 Then
             Dim x As ClassSpettri.NodePick = ModuleMain.Progetto.Spettri.VectorPeaking.Item(0)
-            vm = x.x
+            fPrimoPick = x.x
         End If
 
         ' Only frequencies at or above the x of the first picked node are kept, and pos ends at
-        ' their count minus one. Example: vm 10 on 5, 10, 20, 50 keeps 10, 20, 50, so pos is 2.
-        ' With no picked nodes vm stays 0 and every frequency is kept.
+        ' their count minus one. Example: fPrimoPick 10 on 5, 10, 20, 50 keeps 10, 20, 50, so pos is 2.
+        ' With no picked nodes fPrimoPick stays 0 and every frequency is kept.
         Dim pos As Integer = -1
         For I As Integer = 0 To UBound(vettfreq)
-            If vettfreq(I) >= vm Then pos += 1
+            If vettfreq(I) >= fPrimoPick Then pos += 1
         Next
 
         ' V has one row per kept frequency and one column per mode, matching the second dimension
@@ -1136,7 +1136,7 @@ Public Class ControlInversione
         For J As Integer = 0 To UBound(Vel, 2)
             contatore = 0
             For I As Integer = 0 To UBound(vettfreq)
-                If vettfreq(I) >= vm Then
+                If vettfreq(I) >= fPrimoPick Then
                     f(contatore) = vettfreq(I)
                     V(contatore, J) = Vel(I, J)
                     contatore += 1
@@ -1267,9 +1267,9 @@ Public Class ControlInversione
     Private Sub C1CommandAddStrato_Click(sender As Object, e As ClickEventArgs) Handles CmdAggiungiStrato.Click
         Dim rw As Integer = C1FlexGridStrati_.Row
         If rw <= 0 Then Exit Sub
-        Dim bloo As Double
-        bloo = InputBox(ClassTranslate.Translate.Lr(5082, "Spessore dello strato") & " (m)", Application.ProductName, 3)
-        ModuleMain.Progetto.Inversione.AddStrato(bloo, rw - 1)
+        Dim Spessore As Double
+        Spessore = InputBox(ClassTranslate.Translate.Lr(5082, "Spessore dello strato") & " (m)", Application.ProductName, 3)
+        ModuleMain.Progetto.Inversione.AddStrato(Spessore, rw - 1)
         ModuleMain.Progetto.Inversione.SetupInversione(ModuleMain.Progetto.Spettri.VectorPeaking)
         TextBoxNumStrati.Text = ModuleMain.Progetto.Inversione.Strati.Count
         ToGrid()
@@ -1328,10 +1328,10 @@ Public Class ControlInversione
         Dim str As String = Clipboard.GetText.Trim
         Dim separatore() As String = {vbCrLf}
         Dim ColonneStringa() As String
-        Dim ColonneStratoInversion As ArrayList
+        Dim StratiIncollati As ArrayList
 
         Righe = str.Split(separatore, StringSplitOptions.None)
-        ColonneStratoInversion = New ArrayList
+        StratiIncollati = New ArrayList
 
         Dim Strato As ClassInversion.ClassStratoInversione
         ModuleMain.Progetto.Inversione.Strati = New ArrayList
@@ -1343,7 +1343,7 @@ Public Class ControlInversione
             Else
                 ' Each layer starts where the previous one ends: example tops 0 and 4 with a
                 ' thickness of 4 give the next top 4 + 4 = 8.
-                Strato.QuotaIniziale = CType(ColonneStratoInversion(Riga - 1), ClassInversion.ClassStratoInversione).QuotaIniziale + CType(ColonneStratoInversion(Riga - 1), ClassInversion.ClassStratoInversione).Spessore
+                Strato.QuotaIniziale = CType(StratiIncollati(Riga - 1), ClassInversion.ClassStratoInversione).QuotaIniziale + CType(StratiIncollati(Riga - 1), ClassInversion.ClassStratoInversione).Spessore
             End If
             Strato.Descrizione = Convert.ToString(ColonneStringa(0)).Trim
             Strato.Spessore = Convert.ToDouble(ColonneStringa(1))
@@ -1361,12 +1361,12 @@ Public Class ControlInversione
             If Riga = UBound(Righe) Then
                 Strato.Spessore = Double.MaxValue
             End If
-            ColonneStratoInversion.Add(Strato)
+            StratiIncollati.Add(Strato)
 
         Next
 
-        ModuleMain.Progetto.Inversione.Strati = ColonneStratoInversion
-        TextBoxNumStrati.Text = ColonneStratoInversion.Count
+        ModuleMain.Progetto.Inversione.Strati = StratiIncollati
+        TextBoxNumStrati.Text = StratiIncollati.Count
 
         ToGrid()
         ResetAnalisi()
@@ -1529,12 +1529,12 @@ Public Class ControlInversione
     Private Sub C1FlexGridRis_CellButtonClick(sender As Object, e As RowColEventArgs) Handles C1FlexGridRis.CellButtonClick
         Try
             Dim Strato As ClassInversion.ClassStratoInversione = ModuleMain.Progetto.Inversione.Strati(e.Row - 1)
-            Dim FormDisegnoPolygon As New DialogColoreRetino(Strato.Colore, Strato.Texture, Strato.IsTexture)
-            FormDisegnoPolygon.ShowDialog(Me)
-            Strato.Texture = FormDisegnoPolygon.ImmagineSelezionata
-            Strato.Colore = FormDisegnoPolygon.ColoreSelezionato
-            Strato.IsTexture = FormDisegnoPolygon.TipoScelta = DialogColoreRetino.EnumScelta.Texture
-            FormDisegnoPolygon.Dispose()
+            Dim dialogoColore As New DialogColoreRetino(Strato.Colore, Strato.Texture, Strato.IsTexture)
+            dialogoColore.ShowDialog(Me)
+            Strato.Texture = dialogoColore.ImmagineSelezionata
+            Strato.Colore = dialogoColore.ColoreSelezionato
+            Strato.IsTexture = dialogoColore.TipoScelta = DialogColoreRetino.EnumScelta.Texture
+            dialogoColore.Dispose()
 
             Dim cellstyle As C1.Win.FlexGrid.CellStyle
             cellstyle = C1FlexGridRis.Styles("style_colore_2d_" & e.Row.ToString())
