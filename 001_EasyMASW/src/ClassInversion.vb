@@ -24,7 +24,6 @@ Public Class ClassInversion
         ' Other names of the two analyses.
         EStandard = EProfessional
         EClassic = ESemplificata
-        Menu = EProfessional
     End Enum
 
     Public Sub setImage(Img As Image, Tipo As ETipoImg)

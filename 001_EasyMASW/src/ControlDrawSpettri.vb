@@ -493,37 +493,37 @@ Partial Public Class ControlDrawSpettri
         C1Command41.Checked = False
         C1Command42.Checked = False
 
-        Dim begin As Integer = 100
+        Dim nLivelli As Integer = 100
         ' Dispatch goes by the designer Name. A renamed command falls through with 100 levels and
         ' no item checked.
         Select Case DirectCast(sender, C1Command).Name
             Case "C1Command35"
-                begin = 5
+                nLivelli = 5
                 C1Command35.Checked = True
             Case "C1Command36"
                 C1Command36.Checked = True
-                begin = 10
+                nLivelli = 10
             Case "C1Command37"
                 C1Command37.Checked = True
-                begin = 20
+                nLivelli = 20
             Case "C1Command38"
                 C1Command38.Checked = True
-                begin = 30
+                nLivelli = 30
             Case "C1Command39"
                 C1Command39.Checked = True
-                begin = 40
+                nLivelli = 40
             Case "C1Command40"
                 C1Command40.Checked = True
-                begin = 50
+                nLivelli = 50
             Case "C1Command41"
                 C1Command41.Checked = True
-                begin = 75
+                nLivelli = 75
             Case "C1Command42"
                 C1Command42.Checked = True
-                begin = 100
+                nLivelli = 100
         End Select
-        Me._nLevels = begin
-        Me.chartSpettro.NumLevels = begin
+        Me._nLevels = nLivelli
+        Me.chartSpettro.NumLevels = nLivelli
     End Sub
 
     ''' <summary>
@@ -554,7 +554,7 @@ Partial Public Class ControlDrawSpettri
 
         ' Hides the tab at index 2, the TAB_DISPERSIONE page; tab 1 is already hidden in the
         ' designer.
-        Me.C1DockingTab1.TabPages(2).TabVisible = False
+        Me.C1DockingTab1.TabPages(TAB_DISPERSIONE).TabVisible = False
         Translation.ClassTranslate.Translate().translateControls(Me.Controls)
         ' Puts both charts in velocity mode with the default range before any data arrives.
         ClearChart(0)
@@ -791,11 +791,10 @@ Partial Public Class ControlDrawSpettri
             If iselgriglia <> -1 Then
                 'finestra attiva
                 .Select(iselgriglia, 0, iselgriglia, .Cols.Count - 1)
-                Dim r As Integer = Integer.Parse(iselgriglia)
                 Dim firstrowvisible As Integer = .Rows.Fixed + .Rows.Frozen
                 ' The offset is passed negated so the selected row is scrolled to the top, below
                 ' fixed and frozen rows.
-                Dim yFirstVisibleFromTop = .Rows(r).Top - .Rows(firstrowvisible).Top
+                Dim yFirstVisibleFromTop = .Rows(iselgriglia).Top - .Rows(firstrowvisible).Top
                 .ScrollPosition = New Point(0, -yFirstVisibleFromTop)
             End If
         End With
@@ -1117,7 +1116,7 @@ Partial Public Class ControlDrawSpettri
         If Tipo = Edisegno.Dis2D Then
             GraficoAttivo = chartDispersione
         Else
-            If C1DockingTab1.SelectedIndex = 2 Then
+            If C1DockingTab1.SelectedIndex = TAB_DISPERSIONE Then
                 GraficoAttivo = chartDispersione
             Else
                 GraficoAttivo = chartSpettro
@@ -1310,13 +1309,13 @@ Partial Public Class ControlDrawSpettri
             ' and dividing by 2.5 gives 12 m. Requiring f > 0 and v > 0 keeps the division away
             ' from zero.
             If fx > 0 And vy > 0 Then
-                Dim tempPI As Double = vy / fx
+                Dim lunghezzaOnda As Double = vy / fx
                 ' A factor of zero or less is replaced in the project, not only here, so later
                 ' reads also see 2.5.
                 If Progetto.ProfonfitaIndagineFattore <= 0 Then Progetto.ProfonfitaIndagineFattore = 2.5
-                Dim tempz As Double = tempPI / Progetto.ProfonfitaIndagineFattore
-                strprofindg = "; Profondita = v/" + tempPI.ToString("0.") + "/" & Progetto.ProfonfitaIndagineFattore
-                strprofindg = strprofindg + " = " & tempz.ToString("0.") + "m"
+                Dim profondita As Double = lunghezzaOnda / Progetto.ProfonfitaIndagineFattore
+                strprofindg = "; Profondita = v/" + lunghezzaOnda.ToString("0.") + "/" & Progetto.ProfonfitaIndagineFattore
+                strprofindg = strprofindg + " = " & profondita.ToString("0.") + "m"
             End If
 
             Me.chartSpettro.SetCursorInfo(True,

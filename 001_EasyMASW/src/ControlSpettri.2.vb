@@ -344,7 +344,7 @@ Partial Public Class ControlSpettri
         ' The grid is filled only in the professional analysis; the simplified one has its own
         ' grid and leaves this one untouched.
         Select Case ClassInversion.TipoElaborazione
-            Case EasyMASW.ClassInversion.ETipoElaborazione.Menu
+            Case EasyMASW.ClassInversion.ETipoElaborazione.EProfessional
             Case Else
                 Exit Sub
         End Select

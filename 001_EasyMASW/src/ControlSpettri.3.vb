@@ -87,7 +87,7 @@ Partial Public Class ControlSpettri
                 ' affect the trend.
                 Regression.Polinomial(FDispOK, VDispOK, grado)
                 Coeffs = Regression.PolinomialCoeffs
-                Dim PunitoY As Double = 0
+                Dim PuntoY As Double = 0
                 Dim index As Integer = 0
 
                 ' The full curve, excluded points included, is stored on the project before the
@@ -102,18 +102,18 @@ Partial Public Class ControlSpettri
 
                 index = 0
                 For I As Integer = 0 To UBound(FDisp)
-                    PunitoY = 0
+                    PuntoY = 0
                     For J As Integer = 0 To UBound(Coeffs)
                         ' Coeffs(J) multiplies FDisp(I)^J, so Coeffs(0) is the constant term. For
                         ' example, coefficients {2, 3} at 4 Hz give 2 + 3*4 = 14.
-                        PunitoY += Coeffs(J) * Math.Pow(FDisp(I), J)
+                        PuntoY += Coeffs(J) * Math.Pow(FDisp(I), J)
                     Next
                     ' The trend is drawn only inside the frequency span of the included points,
                     ' and only where it does not exceed Vmax. There is no lower velocity cut.
-                    If FDisp(I) >= Fmin_incluso And FDisp(I) <= Fmax_incluso And PunitoY <= ModuleMain.Progetto.Spettri.Vmax Then
+                    If FDisp(I) >= Fmin_incluso And FDisp(I) <= Fmax_incluso And PuntoY <= ModuleMain.Progetto.Spettri.Vmax Then
                         ReDim Preserve FDispTendenza(index), VDispTendenza(index)
                         FDispTendenza(index) = FDisp(I)
-                        VDispTendenza(index) = PunitoY
+                        VDispTendenza(index) = PuntoY
                         index += 1
                     End If
                 Next

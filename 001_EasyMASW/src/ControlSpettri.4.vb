@@ -397,9 +397,9 @@ Partial Public Class ControlSpettri
     ''' </summary>
     Public Sub ManageToggle(ByVal sender As Object, ByVal e As EventArgs)
         Dim isVista3D As Boolean = CDrawSpettri.C1DockingTab1.SelectedIndex = 1
-        Dim isVistaPeaking As Boolean = CDrawSpettri.C1DockingTab1.SelectedIndex = 0
+        Dim isVistaPeaking As Boolean = CDrawSpettri.C1DockingTab1.SelectedIndex = ControlDrawSpettri.TAB_SPETTRO
 
-        EasyMASW.MDI.RibbonGroupDisegno2D.Enabled = CDrawSpettri.C1DockingTab1.SelectedIndex = 2
+        EasyMASW.MDI.RibbonGroupDisegno2D.Enabled = CDrawSpettri.C1DockingTab1.SelectedIndex = ControlDrawSpettri.TAB_DISPERSIONE
 
         MDI.Button3D.Enabled = isVista3D
         MDI.ButtonXY.Enabled = isVista3D
@@ -506,7 +506,7 @@ Partial Public Class ControlSpettri
     Private Sub C1FlexGridModelloSintetico_AfterEdit(sender As Object, e As C1.Win.FlexGrid.RowColEventArgs) Handles C1FlexGridModelloSintetico.AfterEdit
         If _dblClick Then Exit Sub
 
-        Dim spesso As Double
+        Dim valore As Double
         MDI.Cursor = Cursors.WaitCursor
 
         ' Editing the row past the last layer appends a new default layer. More than three layers
@@ -524,40 +524,40 @@ Partial Public Class ControlSpettri
             Progetto.ModelloSintetico.addStrato(1800, 1800, 1, prof, 0.3, 0)
 
         End If
-        spesso = ClassPub.Valr(C1FlexGridModelloSintetico(e.Row, e.Col))
+        valore = ClassPub.Valr(C1FlexGridModelloSintetico(e.Row, e.Col))
         Select Case e.Col
             Case 2
                 ' The last two grid rows accept any thickness, including zero. Other rows change
                 ' only for a positive value.
                 If e.Row >= C1FlexGridModelloSintetico.Rows.Count - 2 Then
-                    Progetto.ModelloSintetico.Strati(e.Row - 1).spessore = spesso
+                    Progetto.ModelloSintetico.Strati(e.Row - 1).spessore = valore
                 Else
-                    If spesso > 0 Then
-                        Progetto.ModelloSintetico.Strati(e.Row - 1).spessore = spesso
+                    If valore > 0 Then
+                        Progetto.ModelloSintetico.Strati(e.Row - 1).spessore = valore
                     End If
                 End If
             Case 3
-                If spesso > 0 Then
-                    Progetto.ModelloSintetico.Strati(e.Row - 1).pesoUnitVolume = spesso
+                If valore > 0 Then
+                    Progetto.ModelloSintetico.Strati(e.Row - 1).pesoUnitVolume = valore
                 End If
             Case 4
-                If spesso > 0 Then
-                    Progetto.ModelloSintetico.Strati(e.Row - 1).pesoSaturoUnitVolume = spesso
+                If valore > 0 Then
+                    Progetto.ModelloSintetico.Strati(e.Row - 1).pesoSaturoUnitVolume = valore
                 End If
             Case 5
                 ' The water-table column is stored as the raw cell value, without the positive
                 ' check.
                 Progetto.ModelloSintetico.Strati(e.Row - 1).falda = C1FlexGridModelloSintetico(e.Row, e.Col)
             Case 6
-                If spesso > 0 Then
-                    Progetto.ModelloSintetico.Strati(e.Row - 1).vs = spesso
+                If valore > 0 Then
+                    Progetto.ModelloSintetico.Strati(e.Row - 1).vs = valore
                 End If
 
             Case 7
                 ' Poisson's ratio is accepted only strictly between 0 and 0.49. Other values leave
                 ' the layer unchanged.
-                If spesso > 0 And spesso < 0.49 Then
-                    Progetto.ModelloSintetico.Strati(e.Row - 1).poisson = spesso
+                If valore > 0 And valore < 0.49 Then
+                    Progetto.ModelloSintetico.Strati(e.Row - 1).poisson = valore
                 End If
             Case 1
         End Select
@@ -610,7 +610,7 @@ Partial Public Class ControlSpettri
             CDrawSpettri.CheckBoxModelloSintetico.Checked = True
             CDrawSpettri.RefreshOverlaysSpettro()
             ' The curve is drawn on the spectrum tab, so that tab is brought forward.
-            If CDrawSpettri.C1DockingTab1.SelectedIndex <> 0 Then CDrawSpettri.C1DockingTab1.SelectedIndex = 0
+            If CDrawSpettri.C1DockingTab1.SelectedIndex <> ControlDrawSpettri.TAB_SPETTRO Then CDrawSpettri.C1DockingTab1.SelectedIndex = ControlDrawSpettri.TAB_SPETTRO
             MDI.Cursor = Cursors.Default
         End If
     End Sub
@@ -635,7 +635,7 @@ Partial Public Class ControlSpettri
             If Not CDrawSpettri Is Nothing Then
 
                 ' Tab 2 is shown only while this group is expanded.
-                CDrawSpettri.C1DockingTab1.TabPages(2).TabVisible = False
+                CDrawSpettri.C1DockingTab1.TabPages(ControlDrawSpettri.TAB_DISPERSIONE).TabVisible = False
             End If
         Else
 
@@ -646,7 +646,7 @@ Partial Public Class ControlSpettri
                 EasyMASW.MDI.ButtonEspandi.Pressed = False
             End If
             If Not CDrawSpettri Is Nothing Then
-                CDrawSpettri.C1DockingTab1.TabPages(2).TabVisible = True
+                CDrawSpettri.C1DockingTab1.TabPages(ControlDrawSpettri.TAB_DISPERSIONE).TabVisible = True
             End If
         End If
     End Sub
