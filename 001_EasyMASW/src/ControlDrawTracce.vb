@@ -664,7 +664,7 @@ Public Class ControlDrawTracce
         Dim vpin(1) As Object
         Dim ydelta As Single
         ydelta = 0.05
-        Dim daf As Boolean = True
+        Dim primaEtichetta As Boolean = True
 
         With Cad
             ' A label every 0.1 s, two grid steps. The first keeps its position; later ones are
@@ -672,8 +672,8 @@ Public Class ControlDrawTracce
             Do While ybase < tempt
                 mp = .dwPrint(ybase.ToString, P1(0) + 0.2 * ScalaAnnotazioni + xTempAmp, -ybase * yScala + xmax, le, 0, .ForeColor)
                 'ridimensiono la riga 
-                mp.InsertPoint.y = mp.InsertPoint.y - .TextHeight(mp.Font.Size) * If(daf, 0.0, 0.5)
-                daf = False
+                mp.InsertPoint.y = mp.InsertPoint.y - .TextHeight(mp.Font.Size) * If(primaEtichetta, 0.0, 0.5)
+                primaEtichetta = False
                 ybase = ybase + (2 * ydelta)
             Loop
             ' The unit label sits at the record length, lowered by one text height.
@@ -713,8 +713,8 @@ Public Class ControlDrawTracce
         Dim y As Single = 0.0
         Dim P1(0 To 1) As Double
 
-        Dim versori As New List(Of Double)
-        Dim list2 As New List(Of Double)
+        Dim ascisse As New List(Of Double)
+        Dim ordinate As New List(Of Double)
 
         For i As Integer = 0 To 6
             P1(0) = 0
@@ -726,17 +726,17 @@ Public Class ControlDrawTracce
         Dim h As Double = 0.1 * ScalaAnnotazioni
 
 
-        versori.Add(-lb + dx)
-        list2.Add(h + y)
-        versori.Add(lb + dx)
-        list2.Add(h + y)
-        versori.Add(lb + dx)
-        list2.Add(-h + y)
-        versori.Add(-lb + dx)
-        list2.Add(-h + y)
+        ascisse.Add(-lb + dx)
+        ordinate.Add(h + y)
+        ascisse.Add(lb + dx)
+        ordinate.Add(h + y)
+        ascisse.Add(lb + dx)
+        ordinate.Add(-h + y)
+        ascisse.Add(-lb + dx)
+        ordinate.Add(-h + y)
 
 
-        Cad.dwPolyGon(versori.ToArray, list2.ToArray, versori.Count, Cad.ForeColor, Color.FromArgb(255, 0, 0), "")
+        Cad.dwPolyGon(ascisse.ToArray, ordinate.ToArray, ascisse.Count, Cad.ForeColor, Color.FromArgb(255, 0, 0), "")
         Dim p() As Double = New Double(1) {}
         p(0) = -lb
         p(1) = h
@@ -760,8 +760,8 @@ Public Class ControlDrawTracce
         Cad.SetAsDefaultCad()
         If Progetto.InputDati.TracceElaborazione.Count = 0 Then Exit Sub
 
-        Dim daf As Double
-        daf = 0
+        Dim altezzaTesto As Double
+        altezzaTesto = 0
         Dim desc1 As String = ""
         ' This concatenation only tests whether any of the five text fields is filled; if all are
         ' empty no header is drawn, even though a date exists.
@@ -790,14 +790,14 @@ Public Class ControlDrawTracce
 
             Dim hstringa As Single = 1.0
 
-            daf = Cad.FontDefault.Size * ScalaAnnotazioni
-            hstringa = Cad.TextHeight(daf)
+            altezzaTesto = Cad.FontDefault.Size * ScalaAnnotazioni
+            hstringa = Cad.TextHeight(altezzaTesto)
             ' Lines stack downward one text height at a time from y 0; the first sits at minus one
             ' text height.
             If (Progetto.DatiGenerali.Committente.Length > 0) Then
                 p(1) -= hstringa
                 desc1 = ClassTranslate.Translate.Lr(2716, "Committente") + ": " + Progetto.DatiGenerali.Committente
-                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = daf})
+                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = altezzaTesto})
                 mp.Last.InsertPoint.x = CSng(p(0))
                 mp.Last.InsertPoint.y = CSng(p(1))
                 AggiornaMaxMin(Cad, mp.Last, SunMaxx, SunMinX, SunMaxy, SunMinY)
@@ -807,7 +807,7 @@ Public Class ControlDrawTracce
             If Progetto.DatiGenerali.Cantiere.Length > 0 Then
                 p(1) -= hstringa
                 desc1 = ClassTranslate.Translate.Lr(2717, "Cantiere") + ": " + Progetto.DatiGenerali.Cantiere
-                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = daf})
+                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = altezzaTesto})
                 mp.Last.InsertPoint.x = CSng(p(0))
                 mp.Last.InsertPoint.y = CSng(p(1))
                 AggiornaMaxMin(Cad, mp.Last, SunMaxx, SunMinX, SunMaxy, SunMinY)
@@ -818,7 +818,7 @@ Public Class ControlDrawTracce
             If Progetto.DatiGenerali.Localita.Length > 0 Then
                 p(1) -= hstringa
                 desc1 = ClassTranslate.Translate.Lr(2718, "Località") + ": " + Progetto.DatiGenerali.Localita
-                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = daf})
+                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = altezzaTesto})
                 mp.Last.InsertPoint.x = CSng(p(0))
                 mp.Last.InsertPoint.y = CSng(p(1))
                 AggiornaMaxMin(Cad, mp.Last, SunMaxx, SunMinX, SunMaxy, SunMinY)
@@ -828,7 +828,7 @@ Public Class ControlDrawTracce
             If Progetto.DatiGenerali.Operatore.Length > 0 Then
                 p(1) -= hstringa
                 desc1 = ClassTranslate.Translate.Lr(2719, "Operatore") + ": " + Progetto.DatiGenerali.Operatore
-                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = daf})
+                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = altezzaTesto})
                 mp.Last.InsertPoint.x = CSng(p(0))
                 mp.Last.InsertPoint.y = CSng(p(1))
                 AggiornaMaxMin(Cad, mp.Last, SunMaxx, SunMinX, SunMaxy, SunMinY)
@@ -839,7 +839,7 @@ Public Class ControlDrawTracce
             If Progetto.DatiGenerali.Responsabile.Length > 0 Then
                 p(1) -= hstringa
                 desc1 = ClassTranslate.Translate.Lr(2720, "Responsabile") + ": " + Progetto.DatiGenerali.Responsabile
-                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = daf})
+                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = altezzaTesto})
                 mp.Last.InsertPoint.x = CSng(p(0))
                 mp.Last.InsertPoint.y = CSng(p(1))
                 AggiornaMaxMin(Cad, mp.Last, SunMaxx, SunMinX, SunMaxy, SunMinY)
@@ -849,7 +849,7 @@ Public Class ControlDrawTracce
 
             p(1) -= hstringa
             desc1 = ClassTranslate.Translate.Lr(2722, "Data") + ": " + Progetto.DatiGenerali.DataProva.ToString("dd/MM/yyyy")
-            mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = daf})
+            mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = altezzaTesto})
             mp.Last.InsertPoint.x = CSng(p(0))
             mp.Last.InsertPoint.y = CSng(p(1))
             AggiornaMaxMin(Cad, mp.Last, SunMaxx, SunMinX, SunMaxy, SunMinY)
@@ -860,7 +860,7 @@ Public Class ControlDrawTracce
                 p(1) -= hstringa
                 desc1 = ClassTranslate.Translate.Lr(2723, "Latitudine") + ": " + Progetto.DatiGenerali.latitudine.ToString("N6") + ClassTranslate.Translate.Lr(2724, "Logitudine") + ": " + Progetto.DatiGenerali.longitudine.ToString("N6") + "°"
 
-                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = daf})
+                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = altezzaTesto})
                 mp.Last.InsertPoint.x = CSng(p(0))
                 mp.Last.InsertPoint.y = CSng(p(1))
                 AggiornaMaxMin(Cad, mp.Last, SunMaxx, SunMinX, SunMaxy, SunMinY)
@@ -868,7 +868,7 @@ Public Class ControlDrawTracce
             ElseIf Progetto.DatiGenerali.Zona.Length > 0 Then
                 p(1) -= hstringa
                 desc1 = ClassTranslate.Translate.Lr(2721, "Zona") + ": " + Progetto.DatiGenerali.Zona
-                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = daf})
+                mp.Add(New Dormeto.xDirectCad.DormeToCad.Objects.GCadText With {.Text = desc1, .Height = altezzaTesto})
                 mp.Last.InsertPoint.x = CSng(p(0))
                 mp.Last.InsertPoint.y = CSng(p(1))
                 AggiornaMaxMin(Cad, mp.Last, SunMaxx, SunMinX, SunMaxy, SunMinY)

@@ -266,7 +266,7 @@ Public Class ControlTracce
         TextBoxDistanzaSorgente.Text = CStr(Dati.DistanzaSorgenteGeofono)
         TextBoxInterdistanza.Text = CStr(Dati.InterdistanzaGeofoni)
         CheckBoxInvertiTracce.Checked = Dati.TracceInvertite
-        If CdrawTracce IsNot Nothing Then NumericAmplificazione.Value = CDec(Math.Max(NumericAmplificazione.Minimum, Math.Min(NumericAmplificazione.Maximum, CDec(CdrawTracce.AmplificazioneTracce))))
+        If CdrawTracce IsNot Nothing Then NumericAmplificazione.Value = Math.Max(NumericAmplificazione.Minimum, Math.Min(NumericAmplificazione.Maximum, CDec(CdrawTracce.AmplificazioneTracce)))
         DisabilitaEventi = False
     End Sub
 

@@ -168,21 +168,21 @@ Public Class DialogColoreRetino
 
             _Scelta = EnumScelta.Ecol
 
-            Dim Ecol As New ColorDialog
+            Dim dialogoColore As New ColorDialog
 
             ' Cancelling the picker leaves both the colour and the preview unchanged.
-            If Ecol.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If dialogoColore.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                 TipoScelta = EnumScelta.Ecol
 
                 ' Kept so that toggling the radios later redraws the swatch in this colour.
-                _ColScelto = Ecol.Color
+                _ColScelto = dialogoColore.Color
 
                 Dim bm As New Bitmap(PictureBox1.Width, PictureBox1.Height)
 
                 Dim g As Graphics = Graphics.FromImage(bm)
 
-                Dim myBrush As New SolidBrush(Ecol.Color)
+                Dim myBrush As New SolidBrush(dialogoColore.Color)
 
                 g.FillRectangle(myBrush, 0, 0, PictureBox1.Width, PictureBox1.Height)
 

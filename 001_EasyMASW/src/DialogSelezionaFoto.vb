@@ -55,11 +55,8 @@ Public Class DialogSelezionaFoto
 
             End If
 
-            Dim photo As Bitmap
-
             ' creo un oggetto bitmap a partire dalla foto
-            photo = New Bitmap(ofpic.FileName)
-            Me.Image = photo
+            Me.Image = New Bitmap(ofpic.FileName)
             Me.PictureBox1.Image = CType(Image.Clone(), System.Drawing.Image)
         End If
     End Sub

@@ -95,16 +95,16 @@ Public Class FormEstrazioneAscii
         ' give 1001 rows and 4 columns.
         C1FlexGrid1.Rows.Count = CType(ArrayTracce(0), ArrayList).Count + 1
         C1FlexGrid1.Cols.Count = ArrayTracce.Count + 1
-        Dim tracca As ArrayList
+        Dim traccia As ArrayList
         For c = 0 To ArrayTracce.Count - 1
             C1FlexGrid1(0, c + 1) = "ْ" & c + 1
             C1FlexGrid1.Cols(c + 1).TextAlignFixed = C1.Win.FlexGrid.TextAlignEnum.CenterCenter
             C1FlexGrid1.Cols(c + 1).TextAlign = C1.Win.FlexGrid.TextAlignEnum.RightCenter
         Next
         For c = 0 To ArrayTracce.Count - 1
-            tracca = ArrayTracce(c)
-            For r = 0 To tracca.Count - 1
-                C1FlexGrid1(r + 1, c + 1) = CDbl(tracca(r)).ToString("ࡱ")
+            traccia = ArrayTracce(c)
+            For r = 0 To traccia.Count - 1
+                C1FlexGrid1(r + 1, c + 1) = CDbl(traccia(r)).ToString("ࡱ")
             Next
         Next
     End Sub
