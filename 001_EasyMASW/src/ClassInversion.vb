@@ -323,8 +323,8 @@ Public Class ClassInversion
         If Strati.Count = 1 Then
             DirectCast(Strati.Item(0), ClassStratoInversione).QuotaIniziale = 0
         Else
-            ' Each QuotaIniziale is rebuilt as the previous layer's top plus its thickness,
-            ' starting from layer 0's stored value.
+            ' Layer 0 starts at 0; each other QuotaIniziale is rebuilt as the previous layer's top plus its thickness.
+            DirectCast(Strati.Item(0), ClassStratoInversione).QuotaIniziale = 0
             For ii = 1 To Strati.Count - 1
                 DirectCast(Strati.Item(ii), ClassStratoInversione).QuotaIniziale = DirectCast(Strati.Item(ii - 1), ClassStratoInversione).QuotaIniziale + DirectCast(Strati.Item(ii - 1), ClassStratoInversione).Spessore
             Next
@@ -1271,9 +1271,9 @@ Public Class ClassInversion
 
             xmlID.InnerText = ""
             xmlnome.InnerText = Me.Descrizione
-            ' Exports the computed thickness as Single. Single.MaxValue is written as 0.
+            ' Exports the computed thickness as Single. The half-space's Double.MaxValue is written as 0.
             Dim Spess As Single = CSng(Me.SpessoreCalcolato)
-            If Spess = Single.MaxValue Then Spess = 0
+            If Me.SpessoreCalcolato = Double.MaxValue Then Spess = 0
             xmlValSpessore.InnerText = Spess
             xmlSimbolo.InnerText = "Vseg"
             xmlParent.InnerText = ""

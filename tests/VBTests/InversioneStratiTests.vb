@@ -1,4 +1,7 @@
+Imports System.IO
 Imports System.Reflection
+Imports System.Windows.Forms
+Imports System.Xml
 Imports C1.Win.FlexGrid
 Imports EasyMASW
 Imports Xunit
@@ -83,6 +86,35 @@ Public Class InversioneStratiTests
         Modifica(pannello, 1, 15, False)
         Assert.False(s.Locked)
         Assert.Equal({120.0.ToString("#,##0"), 1500.0.ToString("#,##0")}, {CStr(pannello.C1FlexGridStrati_(1, 11)), CStr(pannello.C1FlexGridStrati_(1, 13))})
+    End Sub
+
+    ''' <summary>Deleting the first of 0-3 m, 3-7 m and the half-space leaves tops at 0 and 4 m.</summary>
+    <Fact>
+    Public Sub GrigliaStrati_EliminaPrimoStrato_RicalcolaLeQuote()
+        Dim strati() As ClassInversion.ClassStratoInversione = {NuovoStrato(3, 150), NuovoStrato(4, 250), NuovoStrato(Double.MaxValue, 400)}
+        strati(1).QuotaIniziale = 3
+        strati(2).QuotaIniziale = 7
+        NuovoProgetto(strati)
+        Dim pannello As New ControlInversione()
+        pannello.SetControlDrawInversione(New ControlDrawInversione())
+        pannello.ToGrid()
+
+        pannello.C1FlexGridStrati_.Select(1, 1, 1, 1)
+        Evento(pannello, "C1FlexGridStrati_KeyDown", New KeyEventArgs(Keys.Delete))
+        Assert.Equal({0.0, 4.0}, {strati(1).QuotaIniziale, strati(2).QuotaIniziale})
+        Assert.Equal(2, ModuleMain.Progetto.Inversione.Strati.Count)
+    End Sub
+
+    ''' <summary>The XML export writes one Layer a layer; the half-space's thickness is written as 0.</summary>
+    <Fact>
+    Public Sub EsportaXml_SemispazioConSpessore0()
+        NuovoProgetto(NuovoStrato(5, 180), NuovoStrato(Double.MaxValue, 400))
+        Dim f As String = Path.Combine(Path.GetTempPath(), "VBTests_" & Guid.NewGuid().ToString("N") & ".xml")
+        Assert.True(ModuleMain.Progetto.XmlExport(f))
+        Dim doc As New XmlDocument()
+        doc.Load(f)
+        Dim valori = doc.SelectNodes("/newDataSet/strati/Layer/Value").Cast(Of XmlNode)().Select(Function(n) n.InnerText)
+        Assert.Equal({"5", "0"}, valori)
     End Sub
 
     ''' <summary>5 m at 180 m/s over 400 m/s resonates first at 180 / (4 * 5) = 9 Hz.</summary>

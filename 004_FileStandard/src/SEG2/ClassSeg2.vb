@@ -570,6 +570,8 @@ Namespace SEG2
                 Else
                     Tracce = CType(info.GetValue("Tracce", GetType(List(Of ClassTracciaSeg2))), List(Of ClassTracciaSeg2))
                 End If
+                byte0 = info.GetByte("byte0")
+                byte1 = info.GetByte("byte1")
 
                 version = info.GetInt16("version")
                 TracePointerSize = info.GetInt16("TracePointerSize")
