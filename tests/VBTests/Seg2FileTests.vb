@@ -31,22 +31,16 @@ Public Class Seg2FileTests
         Assert.Equal(New Double() {1, -2.5, 1000.25, 0}, back.Tracce(0).Samples)
     End Sub
 
-    ' A saved project and ClassInputDati.Clone take the ClassSeg2 through serialization; the NUL
+    ' ClassInputDati.Clone (as a saved project) takes the ClassSeg2 through serialization; the NUL
     ' terminators are those of a recorded file.
     <Fact>
     Public Sub A_ClassSeg2_copied_through_serialization_writes_a_file_that_Estrai_reads()
         Dim seg As New ClassSeg2()
         seg.StringTerminator = New Byte() {0, 0}
-        Written(seg)
-        Dim copy As ClassSeg2
-        Using ms As New MemoryStream()
-            Dim bf As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-            bf.Serialize(ms, seg)
-            ms.Position = 0
-            copy = CType(bf.Deserialize(ms), ClassSeg2)
-        End Using
-        Dim f As String = Path.Combine(Path.GetTempPath(), "VBTests_" & Guid.NewGuid().ToString("N") & ".sg2")
-        Assert.True(copy.ToFile(f))
+        Dim f As String = Written(seg)
+        Dim dati As New EasyMASW.ClassInputDati()
+        dati.Seg2Info = seg
+        Assert.True(CType(dati.Clone(), EasyMASW.ClassInputDati).Seg2Info.ToFile(f))
         Dim back As New ClassSeg2()
         Assert.True(back.Estrai(f))
         Assert.Equal(New Double() {1, -2.5, 1000.25, 0}, back.Tracce(0).Samples)
