@@ -31,12 +31,11 @@ Public Class Seg2FileTests
         Assert.Equal(New Double() {1, -2.5, 1000.25, 0}, back.Tracce(0).Samples)
     End Sub
 
-    ' ClassInputDati.Clone (as a saved project) takes the ClassSeg2 through serialization; the NUL
-    ' terminators are those of a recorded file.
+    ' ClassInputDati.Clone (as a saved project) takes the ClassSeg2 and its traces through
+    ' serialization; the traces keep New's LF terminators, as the header does.
     <Fact>
     Public Sub A_ClassSeg2_copied_through_serialization_writes_a_file_that_Estrai_reads()
         Dim seg As New ClassSeg2()
-        seg.StringTerminator = New Byte() {0, 0}
         Dim f As String = Written(seg)
         Dim dati As New EasyMASW.ClassInputDati()
         dati.Seg2Info = seg

@@ -635,6 +635,10 @@ Public Class ClassTracciaSeg2
             STATIC_CORRECTIONS = info.GetString("STATIC_CORRECTIONS")
             TRACE_TYPE = info.GetString("TRACE_TYPE")
             NOTE = info.GetString("NOTE")
+            SizeOfStringTerminator = info.GetByte("SizeOfStringTerminator")
+            StringTerminator = info.GetValue("StringTerminator", GetType(Object))
+            SizeOfLineTerminator = info.GetByte("SizeOfLineTerminator")
+            LineTerminator = info.GetValue("LineTerminator", GetType(Object))
         Catch ex As Exception
         End Try
     End Sub
