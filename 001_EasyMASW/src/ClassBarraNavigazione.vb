@@ -122,14 +122,14 @@ Public Class ClassBarraNavigazione
 
                 Process.Start(Application.StartupPath & "\Geotec32.exe")
 
-            Case "Geotec.txt", "Geotec.dat"
+            Case "GEOTEC.TXT", "GEOTEC.DAT"
 
                 Process.Start("notepad.exe", Application.StartupPath & "\Geotec.dat")
 
-            Case "EasyDrive", "Geodwg.NET100", "Easy Drive", "EasyDxfEng", "Easy D-xf", "Easy DxfEng", "DxfEng",
-                 "Image To DxfEng", "Easy Rappresenta", "EASY RAppresenta",
-                 "EasyGeopening", "Easy Geopening", "EasyVSM", "EasySpt", "EasyLiq", "EasyMacro", "VS30",
-                 "MsHear", "EasyCL-DP", "EasyCL-c#", "CalcLIQ", "Easy Geopedology","GeotecData"
+            Case "EASYDRIVE", "GEODWG.NET100", "EASY DRIVE", "EASYDXFENG", "EASY D-XF", "EASY DXFENG", "DXFENG",
+                 "IMAGE TO DXFENG", "EASY RAPPRESENTA",
+                 "EASYGEOPENING", "EASY GEOPENING", "EASYVSM", "EASYSPT", "EASYLIQ", "EASYMACRO", "VS30",
+                 "MSHEAR", "EASYCL-DP", "EASYCL-C#", "CALCLIQ", "EASY GEOPEDOLOGY", "GEOTECDATA"
 
                 If BarraStato_ExcuteProgramm(B) = 1 Then B = ""
             Case Else
@@ -188,9 +188,10 @@ Public Class ClassBarraNavigazione
 
         ' s stays "" when no name matched, so nothing starts and the result is 0.
         If File.Exists(s) Then
+            Err.Clear()
             Process.Start(s)
 
-            BarraStato_ExcuteProgramm = 1
+            If Err.Number = 0 Then BarraStato_ExcuteProgramm = 1
         End If
 
     End Function
