@@ -234,9 +234,9 @@ Public Class ClassCategoriaSuolo
                         ' matches no row.
                         If Valore >= Tc(i).vs30.Min And Valore < Tc(i).vs30.Max Then
                             c = Tc(i).Categoria
-                            ' C and D are downgraded to E whenever the substrate is seismic or
-                            ' lies shallower than 30 m; Tc(4) must stay the E row in both tables.
-                            If Substratosismico Or Profsubstrato < 30 Then
+                            ' C and D are downgraded to E only when a seismic substrate lies
+                            ' shallower than 30 m; Tc(4) must stay the E row in both tables.
+                            If Substratosismico And Profsubstrato < 30 Then
                                 c = Tc(4).Categoria
                             End If
                         End If
@@ -244,7 +244,7 @@ Public Class ClassCategoriaSuolo
                         If Valore > Tc(i).vs30.Min And Valore < Tc(i).vs30.Max Then
                             c = Tc(i).Categoria
 
-                            If Substratosismico Or Profsubstrato < 30 Then
+                            If Substratosismico And Profsubstrato < 30 Then
                                 c = Tc(4).Categoria
                             End If
                         End If
