@@ -53,25 +53,26 @@ Imports System.IO
         Try
             Dim PercorsoFile As String = PercorsoFileColori()
             If File.Exists(PercorsoFile) Then
-                Dim file As New StreamReader(PercorsoFile)
-                Me._coloreBasso = Color.FromArgb(file.ReadLine)
-                Me._coloreAlto = Color.FromArgb(file.ReadLine)
-                ReDim _coloreModi(9)
-                Me._coloreModi(0) = Color.FromArgb(file.ReadLine)
-                Me._coloreModi(1) = Color.FromArgb(file.ReadLine)
-                Me._coloreModi(2) = Color.FromArgb(file.ReadLine)
-                Me._coloreModi(3) = Color.FromArgb(file.ReadLine)
-                Me._coloreModi(4) = Color.FromArgb(file.ReadLine)
-                For i As Integer = 5 To UBound(Me._coloreModi)
-                    Me._coloreModi(i) = Color.FromArgb(file.ReadLine)
-                Next
-                Me._colorePuntiInclusiRegressione = Color.FromArgb(file.ReadLine)
-                Me._colorePuntiEsclusiRegressione = Color.FromArgb(file.ReadLine)
-                Me._ColoreRegressione = Color.FromArgb(file.ReadLine)
+                Using file As New StreamReader(PercorsoFile)
+                    Me._coloreBasso = Color.FromArgb(file.ReadLine)
+                    Me._coloreAlto = Color.FromArgb(file.ReadLine)
+                    ReDim _coloreModi(9)
+                    Me._coloreModi(0) = Color.FromArgb(file.ReadLine)
+                    Me._coloreModi(1) = Color.FromArgb(file.ReadLine)
+                    Me._coloreModi(2) = Color.FromArgb(file.ReadLine)
+                    Me._coloreModi(3) = Color.FromArgb(file.ReadLine)
+                    Me._coloreModi(4) = Color.FromArgb(file.ReadLine)
+                    For i As Integer = 5 To UBound(Me._coloreModi)
+                        Me._coloreModi(i) = Color.FromArgb(file.ReadLine)
+                    Next
+                    Me._colorePuntiInclusiRegressione = Color.FromArgb(file.ReadLine)
+                    Me._colorePuntiEsclusiRegressione = Color.FromArgb(file.ReadLine)
+                    Me._ColoreRegressione = Color.FromArgb(file.ReadLine)
 
-                Me._TipoColorazione = file.ReadLine
+                    Me._TipoColorazione = file.ReadLine
 
-                file.Close()
+                    file.Close()
+                End Using
             End If
         Catch ex As Exception
 
@@ -115,7 +116,7 @@ Imports System.IO
             file.WriteLine(CInt(Me._TipoColorazione).ToString)
             file.Close()
         Catch ex As Exception
-
+            Return False
         End Try
         Return True
     End Function
