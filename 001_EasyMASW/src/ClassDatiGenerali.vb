@@ -32,6 +32,10 @@
         Return CType(bf.Deserialize(ms), Image)
     End Function
     Public Sub setImage(Img As Image)
+        If Img Is Nothing Then
+            Image = Nothing
+            Exit Sub
+        End If
         Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
         Dim ms As New System.IO.MemoryStream
         bf.Serialize(ms, Img)
@@ -65,12 +69,23 @@
         If Me.latitudine <> ht.latitudine Then Return False
         If Me.longitudine <> ht.longitudine Then Return False
         If Me.DataProva <> ht.DataProva Then Return False
+        If Me.Altitudine <> ht.Altitudine Then Return False
+        If Not StessiByte(Me.Image, ht.Image) Then Return False
         If Me.DidascaliaImmagine <> ht.DidascaliaImmagine Then Return False
         If Me.AllegaFoto <> ht.AllegaFoto Then Return False
         If Me.DescrizioneProva <> ht.DescrizioneProva Then Return False
         If Me.OggettiDisegno.Count <> ht.OggettiDisegno.Count Then Return False
         For i As Integer = 0 To Me.OggettiDisegno.Count - 1
             If Me.OggettiDisegno(i).GetType.ToString <> ht.OggettiDisegno(i).GetType.ToString Then Return False
+        Next
+        Return True
+    End Function
+
+    Private Shared Function StessiByte(a() As Byte, b() As Byte) As Boolean
+        If a Is Nothing OrElse b Is Nothing Then Return a Is b
+        If a.Length <> b.Length Then Return False
+        For i As Integer = 0 To a.Length - 1
+            If a(i) <> b(i) Then Return False
         Next
         Return True
     End Function

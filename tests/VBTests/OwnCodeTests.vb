@@ -6,7 +6,7 @@ Imports Xunit
 
 ''' <summary>
 ''' Tests of 001's own code that the other parts rest on: the licence gate, number reading, the
-''' regression degree of the spectrum panel and the recent-files list.
+''' regression degree of the spectrum panel, the recent-files list and the general-data panel.
 ''' </summary>
 <Collection("ModuleMain.Progetto")>
 Public Class OwnCodeTests
@@ -94,6 +94,31 @@ Public Class OwnCodeTests
         RecentDocument.InitializeRecentDocumentList(New C1.Win.Ribbon.RibbonItemCollection(), Nothing)
 
         Assert.Equal({files(0), files(2)}, RecentDocument.RecentFile.Cast(Of String)().ToArray())
+    End Sub
+
+    ' The altitude and the photo set in the general-data panel are still there when the panel is
+    ' closed, as a save closes it, and opened again.
+    <Fact>
+    Public Sub DatiGeneraliKeepAltitudeAndPhotoAcrossCloseAndOpen()
+        Dim main As MDI = EasyMASW.My.MyProject.Forms.MDI
+        If main.ControlWebBrowser Is Nothing Then main.ControlWebBrowser = New Dormeto.WebBrowser.GSControlWebBrowser()
+        ClassPub.Aggiornamenti = New Class_Aggiornamenti_SenzaClickOnce("easymasw_64", "Easy_Masw", 34)
+        ModuleMain.Progetto = New ClassProgetto()
+        ModuleMain.ProgettoSalvato = New ClassProgetto()
+        Using finestra As New Windows.Forms.Form()
+            Dim pannello As New ControlDatiGenerali(New Dormeto.WebBrowser.GSControlWebBrowser())
+            finestra.Controls.Add(pannello)
+            finestra.Show()
+            pannello.Open()
+            ModuleMain.Progetto.DatiGenerali.Altitudine = 120
+            pannello.Close(True)
+            pannello.Open()
+            Assert.Equal(120.0F, ModuleMain.Progetto.DatiGenerali.Altitudine)
+            ModuleMain.Progetto.DatiGenerali.setImage(New Drawing.Bitmap(4, 4))
+            pannello.Close(True)
+            pannello.Open()
+            Assert.NotNull(ModuleMain.Progetto.DatiGenerali.getImage())
+        End Using
     End Sub
 
 End Class
