@@ -269,8 +269,7 @@ Public Class ClassEnumType
     End Function
 
     ''' <summary>
-    ''' Reverse of GetTipoProvaName for five members only: DinamicaContinua, DinamicaForo, Sismica,
-    ''' Statica and Altro. Any other string, the names of MASW and HVSR included, leaves R at
+    ''' Reverse of GetTipoProvaName for every member. Any other string leaves R at
     ''' DinamicaContinua, so the result alone does not show whether the name matched.
     ''' </summary>
     Shared Function GetEnumTipoProvaByName(ByVal S As String) As EnumTipoProva
@@ -289,6 +288,10 @@ Public Class ClassEnumType
                 R = EnumTipoProva.Statica
             Case GetTipoProvaName(EnumTipoProva.Altro)
                 R = EnumTipoProva.Altro
+            Case GetTipoProvaName(EnumTipoProva.MASW)
+                R = EnumTipoProva.MASW
+            Case GetTipoProvaName(EnumTipoProva.HVSR)
+                R = EnumTipoProva.HVSR
         End Select
         Return R
 
