@@ -364,21 +364,28 @@ Public Class ClassInputDati
 
             Dim ContenitoreFile As String = System.IO.Path.GetTempFileName
 
-            Using myStream As New FileStream(ContenitoreFile, FileMode.Create)
+            Try
+                Using myStream As New FileStream(ContenitoreFile, FileMode.Create)
 
 
-                Dim binaryFormatter As New BinaryFormatter(Nothing, New System.Runtime.Serialization.StreamingContext(System.Runtime.Serialization.StreamingContextStates.Clone))
-                binaryFormatter.Serialize(myStream, Me)
+                    Dim binaryFormatter As New BinaryFormatter(Nothing, New System.Runtime.Serialization.StreamingContext(System.Runtime.Serialization.StreamingContextStates.Clone))
+                    binaryFormatter.Serialize(myStream, Me)
 
-                myStream.Seek(0, SeekOrigin.Begin)
-                Dim MyRet As Object = binaryFormatter.Deserialize(myStream)
+                    myStream.Seek(0, SeekOrigin.Begin)
+                    Dim MyRet As Object = binaryFormatter.Deserialize(myStream)
+                    Try
+                        myStream.Close()
+                        System.IO.File.Delete(ContenitoreFile)
+                    Catch exx As Exception
+                    End Try
+                    Return MyRet
+                End Using
+            Finally
                 Try
-                    myStream.Close()
                     System.IO.File.Delete(ContenitoreFile)
-                Catch exx As Exception
+                Catch exDel As Exception
                 End Try
-                Return MyRet
-            End Using
+            End Try
         End Try
 
     End Function
