@@ -231,9 +231,9 @@ Public Class ClassProgetto : Implements ICloneable
         parm_LIMITI_SX_FALDA.InnerText = _DatiGenerali.Cantiere + "|" + _DatiGenerali.Committente + "|" + _DatiGenerali.Operatore + "|" + _DatiGenerali.Responsabile
         parm_TIPO_PROVA.InnerText = 5  'eventualmente da definire in maschera dati generali
         Try
-            ' The category is read from ModuleMain.Progetto, not from this instance. Any exception
+            ' The category is read from this instance. Any exception
             ' while reading it writes a single space.
-            parm_CATEGORIA_DI_SUOLO.InnerText = ModuleMain.Progetto.CategoriaSuolo.CategoriaSuolo
+            parm_CATEGORIA_DI_SUOLO.InnerText = Me.CategoriaSuolo.CategoriaSuolo
         Catch
             parm_CATEGORIA_DI_SUOLO.InnerText = " "
         End Try
