@@ -149,6 +149,7 @@ Public Class ClassReport
                     Immaginelogo = New Bitmap(100, 100)
                     Dim g As Graphics = Graphics.FromImage(Immaginelogo)
                     g.Clear(Color.White)
+                    g.Dispose()
                 End If
                 CStampa.FindAndReplaceImage(ah.ej(16588), Immaginelogo, PercentualeScala) 'INSERISCO IL LOGO DELLA SOCIETA
             Catch ex As Exception
@@ -536,7 +537,7 @@ Public Class ClassReport
                 If K = .Inversione.Strati.Count - 1 Then Dati2(K + 1, 3) = ah.ej(1158)
 
                 If Strato.Falda Then
-                    Dati2(K + 1, 4) = FormatString(Strato.PesoUnitaVolume, 1)
+                    Dati2(K + 1, 4) = FormatString(Strato.PesoSaturoUnitaVolume, 1)
                     tabAlign(K + 1, 4) = ClassPrintReport.EnumAlign.eaRight
                 Else
                     Dati2(K + 1, 4) = FormatString(Strato.PesoUnitaVolume, 1)
@@ -591,7 +592,9 @@ Public Class ClassReport
             ' the image is skipped.
             Dim NomeFile As String = MDI.ControlInversione1.CDrawInversione.salvaVectorDraw("")
             If NomeFile.Length > 0 Then
-                Dim ImgVector As Bitmap = New Bitmap(NomeFile)
+                Dim BmpFile As Bitmap = New Bitmap(NomeFile)
+                Dim ImgVector As Bitmap = New Bitmap(BmpFile)
+                BmpFile.Dispose()
                 If ImgVector IsNot Nothing Then
                     CStampa.Write(ah.ej(29231), ClassPrintReport.EnumAlign.eaCenter, False, False, "")
                     CStampa.AddImage(ImgVector)
