@@ -519,6 +519,7 @@ Public Class ClassSpettri
         Next
         Return True
     End Function
+    <NonSerialized()>
     Public Event picking_changed(ByVal sender As Object, ByVal Picking As System.Collections.ArrayList)
     ''' <summary>
     ''' Lets code that edits VectorPeaking directly raise the same event SortVectroPeaking raises.
