@@ -18,6 +18,7 @@ Public Class ClassUndoRedo
     Public Event Change(ByVal sender As Object, ByVal e As UndoRedoEventArgs)
     Public Sub Add(ByVal obj)
         _StatiPassati.Push(obj.Clone)
+        _StatiFuturi.Clear()
 
         RaiseEvent Change(Me, New UndoRedoEventArgs(_StatiPassati.Count > 0, _StatiFuturi.Count > 0))
 

@@ -69,6 +69,11 @@ Public Class ControlTracceTests
         Assert.Equal(Inizio, Ordine())
         P.ButtonRedo.PerformClick()
         Assert.Equal({Inizio(1), Inizio(0), Inizio(2)}, Ordine())
+
+        ' A new step after an undo leaves nothing to redo.
+        Lista.SelectedIndex = 0
+        P.ButtonGiu.PerformClick()
+        Assert.False(P.ButtonRedo.Enabled)
     End Sub
 
     ''' <summary>
