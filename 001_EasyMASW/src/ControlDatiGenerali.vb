@@ -59,6 +59,7 @@ Public Class ControlDatiGenerali
             End If
             'foto
             Imm = Progetto.DatiGenerali.getImage()
+            PictureBox1.Image = Nothing
             If Not Imm Is Nothing Then
                 If Progetto.DatiGenerali.AllegaFoto Then
                     PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
@@ -74,6 +75,7 @@ Public Class ControlDatiGenerali
         ' change when Close compares the two copies.
         ProgettoSalvato.DatiGenerali = CType(Progetto.DatiGenerali.Clone(), ClassDatiGenerali)
 
+        RemoveHandler WebBr.InfoCoordinate, AddressOf ControlWebBrowser1_InfoCoordinate
         AddHandler WebBr.InfoCoordinate, AddressOf ControlWebBrowser1_InfoCoordinate
     End Sub
 
@@ -294,6 +296,7 @@ Fine:
             Else
                 CheckBoxAllegaFoto.Checked = False
             End If
+            DFoto.Dispose()
         End If
     End Sub
 
