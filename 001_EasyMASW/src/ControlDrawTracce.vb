@@ -38,6 +38,7 @@ Public Class ControlDrawTracce
             Return _SelezionaParteUtileSegnale
         End Get
         Set(ByVal value As Boolean)
+            If value AndAlso Not _SelezionaParteUtileSegnale Then _polySegnaleUtile = Nothing
             _SelezionaParteUtileSegnale = value
         End Set
     End Property
@@ -162,7 +163,9 @@ Public Class ControlDrawTracce
     ''' </summary>
     Private Function salvaVectorDraw(Optional ByVal fileName As String = "") As Boolean
         Try
-            AxVDPro1.GetBitmapCurrentView(1920, 1080).Save(fileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            Using bmp As Image = AxVDPro1.GetBitmapCurrentView(1920, 1080)
+                bmp.Save(fileName, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -170,7 +173,7 @@ Public Class ControlDrawTracce
     End Function
     ''' <summary>
     ''' Renders the current view to a JPEG in the temp folder and reads it back; returns Nothing if
-    ''' loading fails. The clone gives the caller an image separate from the bitmap read from the
+    ''' loading fails. The copy gives the caller an image separate from the bitmap read from the
     ''' file.
     ''' </summary>
     Public Function GetImage() As Image
@@ -179,8 +182,9 @@ Public Class ControlDrawTracce
             salvaVectorDraw(pathname)
 
 
-            Dim imm As Image = New Bitmap(pathname)
-            Return imm.Clone
+            Using imm As Image = New Bitmap(pathname)
+                Return New Bitmap(imm)
+            End Using
 
         Catch ex As Exception
             Return Nothing
@@ -254,7 +258,7 @@ Public Class ControlDrawTracce
         If (po11 IsNot Nothing And po12 IsNot Nothing And po21 IsNot Nothing And po22 IsNot Nothing) Then
 
 
-            Dim v1(po11.Vertex.Length, 1) As Double
+            Dim v1(po11.Vertex.Length - 1, 1) As Double
             Dim i As Integer = 0
             Dim p1 As Dormeto.xDirectCad.DormeToCad.Objects.GCadPoint
             For Each p1 In po11.Vertex
@@ -262,7 +266,7 @@ Public Class ControlDrawTracce
                 v1(i, 1) = p1.y
                 i = i + 1
             Next
-            Dim v2(po21.Vertex.Length, 1) As Double
+            Dim v2(po21.Vertex.Length - 1, 1) As Double
 
             i = 0
             For Each p1 In po21.Vertex
@@ -281,6 +285,8 @@ Public Class ControlDrawTracce
             exdistance = exdistance * loadsx
             For i = 0 To UBound(v1)
                 v1(i, 0) = v1(i, 0) - exdistance
+            Next
+            For i = 0 To UBound(v2)
                 v2(i, 0) = v2(i, 0) + exdistance
             Next
             Do While (po11.VertexCount > 0)
@@ -296,7 +302,7 @@ Public Class ControlDrawTracce
                 po21.AddVertex(v2(i, 0), v2(i, 1), 0)
             Next
 
-            v1 = New Double(po12.Vertex.Length, 1) {}
+            v1 = New Double(po12.Vertex.Length - 1, 1) {}
             i = 0
 
             For Each p1 In po12.Vertex
@@ -305,7 +311,7 @@ Public Class ControlDrawTracce
                 i = i + 1
             Next
 
-            v2 = New Double(po22.Vertex.Length, 1) {}
+            v2 = New Double(po22.Vertex.Length - 1, 1) {}
             i = 0
 
             For Each p1 In po22.Vertex
@@ -316,6 +322,8 @@ Public Class ControlDrawTracce
 
             For i = 0 To UBound(v1)
                 v1(i, 0) = v1(i, 0) - exdistance
+            Next
+            For i = 0 To UBound(v2)
                 v2(i, 0) = v2(i, 0) + exdistance
             Next
             Do While (po12.VertexCount > 0)
@@ -399,7 +407,8 @@ Public Class ControlDrawTracce
                 Dp = Progetto.InputDati.DistanzaSorgenteGeofono
                 Dim loadsx As Integer = 1
                 'alimento la barra del progresso
-                If Progressbar IsNot Nothing Then Progressbar.Visible = Tr.Count
+                If Progressbar IsNot Nothing Then Progressbar.Maximum = Tr.Count
+                If Progressbar IsNot Nothing Then Progressbar.Visible = True
                 Dim passo As Double = (Tr.Count + 2)
                 Dim cont As Integer = 0
                 For Each TZ As ClassInputDati.ClassTraccia In Tr
@@ -517,8 +526,8 @@ Public Class ControlDrawTracce
                                     j = j + 1
                                 Next
                                 Cad.dwPolyLine(vlinex, vliney, vlinex.Length, Cad.ForeColor).Label = CStr(TZ.ID) & "_TR"
-                                ReDim vlinex(0 To trace2.Length)
-                                ReDim vliney(0 To trace2.Length)
+                                ReDim vlinex(0 To trace2.Length - 1)
+                                ReDim vliney(0 To trace2.Length - 1)
                                 j = 0
                                 For Each obj As Object In trace2
                                     vlinex(j) = CDbl(obj(0))
@@ -1109,7 +1118,7 @@ Public Class ControlDrawTracce
 
         Dim xi As Single = 0
         Dim intercontatore As Integer = 0
-        ' xi advances one spacing for every trace, selected or not, starting at 0.
+        ' xi advances one spacing for every selected trace, starting at 0.
         For Each t As ClassInputDati.ClassTraccia In Progetto.InputDati.TracceElaborazione
             intercontatore = 0
             Dim maxt1 As Single = 0
@@ -1147,7 +1156,7 @@ Public Class ControlDrawTracce
                 t.Ritaglio.MaxTime = maxt1
             End If
 
-            xi += Progetto.InputDati.InterdistanzaGeofoni
+            If t.Selected Then xi += Progetto.InputDati.InterdistanzaGeofoni
         Next
     End Sub
     ''' <summary>
@@ -1337,7 +1346,7 @@ Public Class ControlDrawTracce
         End If
 
         Dim temp As Dormeto.xDirectCad.DormeToCad.Objects.GCadObjBase = AxVDPro1.ActiveDocument.GetEntityFromPoint(e.X, e.Y, Dormeto.xDirectCad.DormeToCad.Objects.ClassEnum.EnumObjectType.VDRAW_Serie)
-        If Not (temp Is Nothing) AndAlso temp.Label = "TR" Then
+        If Not (temp Is Nothing) AndAlso temp.Label IsNot Nothing AndAlso temp.Label.EndsWith("_TR") Then
             AxVDPro1.Cursor = System.Windows.Forms.Cursors.Hand
         Else
             AxVDPro1.Cursor = System.Windows.Forms.Cursors.Cross
