@@ -124,6 +124,8 @@ Partial Public Class ControlSpettri
         Progetto.Spettri = ProgettoSalvato.Spettri.Clone()
 
         If (Progetto.Spettri Is Nothing) Then
+            DisabilitaEventiCombo = False
+            MyBase.ResumeLayout()
             Exit Sub
         End If
 
