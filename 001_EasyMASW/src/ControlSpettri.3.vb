@@ -212,7 +212,7 @@ Partial Public Class ControlSpettri
     End Sub
 
     Private Sub TextBoxVmin_Validated(sender As Object, e As EventArgs) Handles TextBoxVmin.Validated
-        If ClassPub.Valr(TextBoxVmin.Text) <= 1 Then TextBoxVmin.Text = 1
+        If ClassPub.Valr(TextBoxVmin.Text) <= 1 AndAlso (ComboTipoAnalisi.SelectedIndex = 0 Or ComboTipoAnalisi.SelectedIndex = 1) Then TextBoxVmin.Text = 1
     End Sub
 
     Private Sub TextBoxDv_Validated(sender As Object, e As EventArgs) Handles TextBoxDv.Validated
@@ -528,10 +528,11 @@ Partial Public Class ControlSpettri
 
 
                 ' On each bin, the slot about to be filled is reset to zero. It takes the FFT
-                ' value only when the bin frequency lies in [Fmin, Fmax].
+                ' value only when the bin frequency lies in [Fmin, Fmax] and the row has a slot
+                ' left; a bin past nfest, when the bounds hold one bin more, is dropped.
                 If conta <= UBound(MappaFK(0)) Then MappaFK(tp)(conta) = New Complex.Complex(0, 0)
 
-                If Fcorrente >= Fmin And Fcorrente <= Fmax Then
+                If Fcorrente >= Fmin And Fcorrente <= Fmax And conta <= UBound(MappaFK(tp)) Then
 
                     MappaFK(tp)(conta) = MappaFFT(tp)(k)
                     conta += 1

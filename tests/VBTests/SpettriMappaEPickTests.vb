@@ -75,7 +75,8 @@ Public Class SpettriMappaEPickTests
     End Sub
 
     ' The f-k map: at 40 Hz (above the old 39.9 Hz cut) its ridge is drawn at k = 2πf / v(f), and the
-    ' chart spans the full 5-50 Hz.
+    ' chart spans the full 5-50 Hz, and 30-50 Hz, where the bounds hold one bin more than their
+    ' span in bins rounds to.
     <Fact>
     Public Sub MappaFK_LaCrestaStaANumeroDOnda2PiFSuV()
         Dim pannello = Calcolato()
@@ -100,6 +101,10 @@ Public Class SpettriMappaEPickTests
             Assert.Equal(f, fMin + (jf + 0.5) * (fMax - fMin) / mappa(0).Length, .df)
             Assert.Equal(2 * Math.PI * f / (150 + 1500 / f), kMin + cresta * passoK, passoK / 2)
         End With
+        CType(Privato(pannello, GetType(ControlSpettri), "_TextBoxFreqMin"), C1.Win.InputPanel.InputTextBox).Text = "30"
+        GetType(ControlSpettri).GetMethod("InputButton1_Click", BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(pannello, New Object() {Nothing, EventArgs.Empty})
+        Assert.Equal(50, CDbl(Privato(disegno, GetType(ControlDrawSpettri), "_specFMax")), 0)
         pannello.FindForm().Dispose()
     End Sub
 
