@@ -10,8 +10,9 @@ Partial Public Class ControlSpettri
     ''' velocity window [ymin, ymax] around its predicted value.
     ''' </summary>
     Private Sub IndividuaAutomaticamente()
-        ' Any exception ends the run with no message. Picks added so far stay in VectorPeaking,
-        ' and notify_change is not called.
+        ' Any exception ends the run with a message, and the picks held before the run are put
+        ' back.
+        Dim precedenti As Collections.ArrayList = Nothing
         Try
             Dim Npunti As Integer = ClassPub.Valr(TextBoxNPunti.Text)
             ' Without a fitted polynomial the method returns before VectorPeaking is replaced, so
@@ -19,6 +20,7 @@ Partial Public Class ControlSpettri
             If Progetto.Spettri.Regression Is Nothing Then Exit Sub
             If Progetto.Spettri.Regression.PolinomialCoeffs Is Nothing Then Exit Sub
             ' All previous picks are discarded here, whatever their mode.
+            precedenti = Progetto.Spettri.VectorPeaking
             Progetto.Spettri.VectorPeaking = New Collections.ArrayList
             Dim Fmin As Single
             Dim Fmax As Single
@@ -105,10 +107,10 @@ Partial Public Class ControlSpettri
                     ' remaining iterations add nothing.
                     fx = fx + df
 
-                    ' The cut-off reads Vmax from ProgettoSalvato, not from Progetto. Points at or
+                    ' The cut-off reads Vmax from Progetto. Points at or
                     ' above it are left out, but they still advance fx and can still update the
                     ' reference.
-                    If ypre.y < ProgettoSalvato.Spettri.Vmax Then
+                    If ypre.y < Progetto.Spettri.Vmax Then
                         Progetto.Spettri.VectorPeaking.Add(ypre)
                     End If
 
@@ -126,7 +128,11 @@ Partial Public Class ControlSpettri
             Progetto.Spettri.notify_change()
             EasyMASW.MDI.SetLabelDescriptionDefault()
         Catch ex As Exception
-
+            If Not precedenti Is Nothing Then
+                Progetto.Spettri.VectorPeaking = precedenti
+                Progetto.Spettri.notify_change()
+            End If
+            MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -184,13 +190,12 @@ Partial Public Class ControlSpettri
         Dim istr As String = Clipboard.GetText.Trim
         Dim ra1 As String() = istr.Split(vbCrLf)
 
-        ' Pasting replaces every pick of every mode, and the list is cleared before any line is
-        ' parsed.
-        Progetto.Spettri.VectorPeaking.Clear()
+        Dim nuovi As New Collections.ArrayList
 
         For i As Integer = 0 To UBound(ra1)
             ' Each clipboard line is tab-separated: frequency, velocity and an optional mode.
             Dim ra() As String = ra1(i).Split(vbTab)
+            If UBound(ra) < 1 Then Continue For
             Dim node As New ClassSpettri.NodePick
             node.x = ClassPub.Valr(ra(0))
             node.y = ClassPub.Valr(ra(1))
@@ -207,8 +212,15 @@ Partial Public Class ControlSpettri
                 End If
             End If
 
-            Progetto.Spettri.VectorPeaking.Add(node)
+            nuovi.Add(node)
 
+        Next
+        If nuovi.Count = 0 Then Exit Sub
+        ' Pasting replaces every pick of every mode, and the list is cleared after the lines are
+        ' parsed.
+        Progetto.Spettri.VectorPeaking.Clear()
+        For Each n As ClassSpettri.NodePick In nuovi
+            Progetto.Spettri.VectorPeaking.Add(n)
         Next
         Progetto.Spettri.notify_change()
 
