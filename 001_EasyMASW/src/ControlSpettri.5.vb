@@ -155,7 +155,7 @@ Partial Public Class ControlSpettri
     Private Sub C1FlexGridPeakSemplice_KeyDown(sender As Object, e As KeyEventArgs) Handles C1FlexGridPeakSemplice.KeyDown
         Select Case e.KeyCode
             Case Keys.Delete 'Canc
-                With C1FlexGridPeak
+                With C1FlexGridPeakSemplice
                     If .Row > 0 Then
                         ' Grid row minus one is taken as the list index, which holds only while
                         ' the grid rows follow the order of VectorPeaking.
@@ -171,7 +171,7 @@ Partial Public Class ControlSpettri
     End Sub
 
     Private Sub C1FlexGridPeakSemplice_MouseEnter(sender As Object, e As EventArgs) Handles C1FlexGridPeakSemplice.MouseEnter
-        C1FlexGridPeak.Cursor = MDI.Cursor
+        C1FlexGridPeakSemplice.Cursor = MDI.Cursor
     End Sub
 
     Private Sub InputTextNumeroModiVis_MouseEnter(sender As Object, e As EventArgs) Handles InputTextNumeroModiVis.MouseEnter
