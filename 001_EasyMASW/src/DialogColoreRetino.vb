@@ -109,12 +109,14 @@ Public Class DialogColoreRetino
 
             ' Disegno un quadrato bianco sull'immagine
             g.FillRectangle(myBrush, 0, 0, PictureBox1.Width, PictureBox1.Height)
+            myBrush.Dispose()
+            g.Dispose()
 
             ' assegno l'immagine alla picturebox1
-            PictureBox1.Image = bm
+            ImpostaAnteprima(bm)
 
         Else
-            PictureBox1.Image = _image
+            ImpostaAnteprima(_image)
             PictureBox1.SizeMode = PictureBoxSizeMode.StretchImage
         End If
 
@@ -134,10 +136,18 @@ Public Class DialogColoreRetino
 
         ' Disegno un quadrato sull'immagine
         g.FillRectangle(myBrush, 0, 0, PictureBox1.Width, PictureBox1.Height)
+        myBrush.Dispose()
+        g.Dispose()
 
         ' assegno l'immagine alla picturebox1
-        PictureBox1.Image = bm
+        ImpostaAnteprima(bm)
 
+    End Sub
+
+    Private Sub ImpostaAnteprima(ByVal nuova As Image)
+        Dim vecchia As Image = PictureBox1.Image
+        PictureBox1.Image = nuova
+        If vecchia IsNot Nothing AndAlso vecchia IsNot nuova AndAlso vecchia IsNot _image Then vecchia.Dispose()
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles C1Button2.Click
@@ -185,8 +195,10 @@ Public Class DialogColoreRetino
                 Dim myBrush As New SolidBrush(dialogoColore.Color)
 
                 g.FillRectangle(myBrush, 0, 0, PictureBox1.Width, PictureBox1.Height)
+                myBrush.Dispose()
+                g.Dispose()
 
-                PictureBox1.Image = bm
+                ImpostaAnteprima(bm)
 
             End If
 
