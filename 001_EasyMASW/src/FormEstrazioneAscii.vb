@@ -38,10 +38,11 @@ Public Class FormEstrazioneAscii
             row = sr.ReadLine
             ListBox1.Items.Add(row)
         End While
+        sr.Close()
         ' The handler is detached so that the initial selection does not write back into
         ' indicePrimaRiga and the text box.
         RemoveHandler ListBox1.SelectedIndexChanged, AddressOf ListBox1_SelectedIndexChanged
-        ListBox1.SelectedIndex = indicePrimaRiga - 1
+        If ListBox1.Items.Count > 0 Then ListBox1.SelectedIndex = indicePrimaRiga - 1
         AddHandler ListBox1.SelectedIndexChanged, AddressOf ListBox1_SelectedIndexChanged
     End Sub
 
@@ -75,7 +76,10 @@ Public Class FormEstrazioneAscii
                 Next
             End If
         Loop
+        sr.Close()
 
+        ' An empty file, or one with no line from the chosen row on, gives no traces.
+        If Tracce Is Nothing Then Exit Sub
         For i As Integer = 0 To Tracce.Count - 1
             ArrayTracce.Add(Tracce(i))
         Next
