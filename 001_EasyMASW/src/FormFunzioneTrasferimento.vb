@@ -10,7 +10,9 @@ Public Class FormFunzioneTrasferimento
     End Sub
 
     Private Sub FormFunzioneTrasferimento_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ModuleMain.Progetto.FunzioneTrasferimento.Image = DirectCast(chartFunzione.GetImage().Clone(), Bitmap)
+        Using immagineChart = chartFunzione.GetImage()
+            ModuleMain.Progetto.FunzioneTrasferimento.Image = DirectCast(immagineChart.Clone(), Bitmap)
+        End Using
     End Sub
 
     Private Sub FormFunzioneTrasferimento_Load(sender As Object, e As EventArgs) Handles Me.Load
@@ -127,6 +129,7 @@ Public Class FormFunzioneTrasferimento
                 Disegna()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -137,6 +140,7 @@ Public Class FormFunzioneTrasferimento
                 Disegna()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
