@@ -445,15 +445,12 @@ Public Class HeatPickChart
         If _heat IsNot Nothing Then
             Dim p1 = fc.DataToPoint(New PointF(CSng(_fMin), CSng(_vMax)))
             Dim p2 = fc.DataToPoint(New PointF(CSng(_fMax), CSng(_vMin)))
-            ' Min and Max rebuild a valid rectangle from the two domain corners, whichever screen
-            ' direction they map to.
-            Dim imgPlot As RectangleF = RectangleF.FromLTRB(Math.Min(p1.X, p2.X),
-                                                             Math.Min(p1.Y, p2.Y),
-                                                             Math.Max(p1.X, p2.X),
-                                                             Math.Max(p1.Y, p2.Y))
+            ' The three destination corners (top-left, top-right, bottom-left of the bitmap) follow
+            ' the screen direction of each axis, so a reversed axis flips the map with it.
+            Dim imgPts As PointF() = {p1, New PointF(p2.X, p1.Y), New PointF(p1.X, p2.Y)}
             g.InterpolationMode = InterpolationMode.HighQualityBicubic
             g.PixelOffsetMode = PixelOffsetMode.Half
-            g.DrawImage(_heat, imgPlot)
+            g.DrawImage(_heat, imgPts)
         End If
 
         ' -- reticolo a passo fisso sul dominio (_fMin/_fMax, _vMin/_vMax) --
@@ -511,6 +508,7 @@ Public Class HeatPickChart
 
         g.SmoothingMode = sm
         g.Clip = clip
+        clip.Dispose()
 
         RaiseEvent AfterRender(g, plot)
     End Sub
