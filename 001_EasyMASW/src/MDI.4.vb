@@ -266,7 +266,7 @@ Partial Public Class MDI
             Dim ris As DialogResult = ChiediSalvataggioFileEsteso(Nothing)
 
             If ris = DialogResult.Yes Then
-                Salva(False)
+                If Salva(False) = DialogResult.Cancel Then Exit Sub
             ElseIf ris = DialogResult.Cancel Then
                 Exit Sub
             End If
