@@ -57,6 +57,9 @@ Partial Class MDI
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Cursor = Cursors.Default
+            UseWaitCursor = False
         End Try
     End Sub
     Private Sub Exit_click(sender As System.Object, e As System.EventArgs)
@@ -436,70 +439,73 @@ Partial Class MDI
 
         ' False overwrites any existing file at this path.
         Dim wr As New StreamWriter(FileName, False)
+        Try
 
-        Dim profondita As Single = 0
-        Dim spessore As Single
-        Dim strato As ClassStratoInversione
+            Dim profondita As Single = 0
+            Dim spessore As Single
+            Dim strato As ClassStratoInversione
 
-        ' The first pass sums every layer's computed thickness; the total is written as
-        ' ProfCulmination.
-        For i As Integer = 0 To Progetto.Inversione.Strati.Count - 1
-            profondita += CType(Progetto.Inversione.Strati.Item(i), ClassStratoInversione).SpessoreCalcolato
-        Next i
-        Write("OpzioniBase", "", wr)
-        Write("Depth", "", wr)
-        Write("ProfCulmination", profondita.ToString, wr)
-        Write("Tau", "", wr)
-        Write("QFactor", "", wr)
-        Write("CreepType", Progetto.DatiGenerali.DataProva.ToString("dd/MM/yyyy"), wr)
-        Write("CreepEndPhaseDate", "", wr)
-        Write("GWLevelDepth", "", wr)
-        Write("Coord", Progetto.DatiGenerali.latitudine.ToString & ";" & Progetto.DatiGenerali.longitudine.ToString & ";" & Progetto.DatiGenerali.Altitudine.ToString, wr)
-        Write("Prelim", "", wr)
-        Write("FEMAClass", "", wr)
-        Write(";", ";", wr)
-        Write("Float", "", wr)
-        Write("Correlation", "", wr)
-        Write("BorderColor", ColorToLong(Color.White), wr)
-        Dim num As Integer = Progetto.Inversione.Strati.Count
-        Write("LenArr", CStr(num), wr)
-        ' profondita is reused from here as the depth of the top of the current layer.
-        profondita = 0
-        For i As Integer = 0 To num - 1
-            strato = CType(Progetto.Inversione.Strati.Item(i), ClassStratoInversione)
-            spessore = strato.SpessoreCalcolato
-            ' The last layer gets the depth of its top plus 10 instead of its own thickness. With
-            ' thicknesses 2, 3 and 5, the z lines read 2, 3 and 15.
-            If i = num - 1 Then
-                Write("z", (profondita + 10).ToString, wr)
-            Else
-                Write("z", spessore.ToString, wr)
-            End If
-            profondita += strato.SpessoreCalcolato
+            ' The first pass sums every layer's computed thickness; the total is written as
+            ' ProfCulmination.
+            For i As Integer = 0 To Progetto.Inversione.Strati.Count - 1
+                profondita += CType(Progetto.Inversione.Strati.Item(i), ClassStratoInversione).SpessoreCalcolato
+            Next i
+            Write("OpzioniBase", "", wr)
+            Write("Depth", "", wr)
+            Write("ProfCulmination", profondita.ToString, wr)
+            Write("Tau", "", wr)
+            Write("QFactor", "", wr)
+            Write("CreepType", Progetto.DatiGenerali.DataProva.ToString("dd/MM/yyyy"), wr)
+            Write("CreepEndPhaseDate", "", wr)
+            Write("GWLevelDepth", "", wr)
+            Write("Coord", Progetto.DatiGenerali.latitudine.ToString & ";" & Progetto.DatiGenerali.longitudine.ToString & ";" & Progetto.DatiGenerali.Altitudine.ToString, wr)
+            Write("Prelim", "", wr)
+            Write("FEMAClass", "", wr)
+            Write(";", ";", wr)
+            Write("Float", "", wr)
+            Write("Correlation", "", wr)
+            Write("BorderColor", ColorToLong(Color.White), wr)
+            Dim num As Integer = Progetto.Inversione.Strati.Count
+            Write("LenArr", CStr(num), wr)
+            ' profondita is reused from here as the depth of the top of the current layer.
+            profondita = 0
+            For i As Integer = 0 To num - 1
+                strato = CType(Progetto.Inversione.Strati.Item(i), ClassStratoInversione)
+                spessore = strato.SpessoreCalcolato
+                ' The last layer gets the depth of its top plus 10 instead of its own thickness. With
+                ' thicknesses 2, 3 and 5, the z lines read 2, 3 and 15.
+                If i = num - 1 Then
+                    Write("z", (profondita + 10).ToString, wr)
+                Else
+                    Write("z", spessore.ToString, wr)
+                End If
+                profondita += strato.SpessoreCalcolato
 
 
-            Write("LithColor", ColorToLong(strato.Colore), wr)
-            If Not strato.Texture Is Nothing Then
-                ' The EDP refers to the texture only by this path, so the bitmap is left in the
-                ' temp folder for the file's reader.
-                Dim sFileTemp As String = IO.Path.GetTempFileName.Replace("tmp", "bmp")
-                strato.Texture.Save(sFileTemp, System.Drawing.Imaging.ImageFormat.Bmp)
-                Write("Texture", sFileTemp, wr)
-            End If
+                Write("LithColor", ColorToLong(strato.Colore), wr)
+                If Not strato.Texture Is Nothing Then
+                    ' The EDP refers to the texture only by this path, so the bitmap is left in the
+                    ' temp folder for the file's reader.
+                    Dim sFileTemp As String = IO.Path.GetTempFileName.Replace("tmp", "bmp")
+                    strato.Texture.Save(sFileTemp, System.Drawing.Imaging.ImageFormat.Bmp)
+                    Write("Texture", sFileTemp, wr)
+                End If
 
-            Write("ProjName", strato.Descrizione, wr)
-            ' Multiplies by 9.80665/1000, so a weight of 1800 is written as about 17.65.
-            Write("UnitWeight", strato.PesoUnitaVolume * 0.00980665, wr)
-            Write("SatUnitWeight", strato.PesoSaturoUnitaVolume * 0.00980665, wr)
-            ' CategoriaSuolo.ValoriStrati is read with the same index as Strati, so it must hold
-            ' at least as many entries as there are layers.
-            Write("Poisson", Progetto.CategoriaSuolo.ValoriStrati(i).Poisson, wr)
-            Write("YoungMod", Progetto.CategoriaSuolo.ValoriStrati(i).ModuloYoung, wr)
-            Write("OedMod", Progetto.CategoriaSuolo.ValoriStrati(i).ModuloEdometrico, wr)
-            Write("Vs", strato.VsCalc.ToString, wr)
+                Write("ProjName", strato.Descrizione, wr)
+                ' Multiplies by 9.80665/1000, so a weight of 1800 is written as about 17.65.
+                Write("UnitWeight", strato.PesoUnitaVolume * 0.00980665, wr)
+                Write("SatUnitWeight", strato.PesoSaturoUnitaVolume * 0.00980665, wr)
+                ' CategoriaSuolo.ValoriStrati is read with the same index as Strati, so it must hold
+                ' at least as many entries as there are layers.
+                Write("Poisson", Progetto.CategoriaSuolo.ValoriStrati(i).Poisson, wr)
+                Write("YoungMod", Progetto.CategoriaSuolo.ValoriStrati(i).ModuloYoung, wr)
+                Write("OedMod", Progetto.CategoriaSuolo.ValoriStrati(i).ModuloEdometrico, wr)
+                Write("Vs", strato.VsCalc.ToString, wr)
 
-        Next i
-        wr.Close()
+            Next i
+        Finally
+            wr.Close()
+        End Try
 
     End Sub
 #End Region
