@@ -7,7 +7,9 @@ Module ModuleSerial
     Public Function ImgFromBytes(ByVal b() As Byte) As Bitmap
         If b Is Nothing OrElse b.Length = 0 Then Return Nothing
         Using ms As New MemoryStream(b)
-            Return New Bitmap(Image.FromStream(ms))
+            Using img As Image = Image.FromStream(ms)
+                Return New Bitmap(img)
+            End Using
         End Using
     End Function
 
@@ -33,8 +35,8 @@ Module ModuleSerial
                 Return CType(bf.Deserialize(ms), T)
             End Using
         Catch ex As Exception
-            ' in caso di errore restituisce l'oggetto originale
-            Return obj
+            ' in caso di errore rilancia l'eccezione
+            Throw
         End Try
     End Function
 End Module
