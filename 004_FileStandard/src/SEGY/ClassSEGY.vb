@@ -194,41 +194,44 @@ Namespace SEGY
         ''' </summary>
         Public Sub Estrai(ByVal Fname As String)
             Dim FS As IO.FileStream = IO.File.Open(Fname, IO.FileMode.Open, IO.FileAccess.Read)
-            Dim BR As New IO.BinaryReader(FS)
-            Dim TX(0 To 3199) As Byte
-            ' Read may return fewer than 3200 bytes on a short file; the remaining bytes stay
-            ' zero and decode as NUL characters.
-            BR.Read(TX, 0, 3200)
-            ' ASCIIEncoding maps every byte above 127 to "?", one character per byte, so an
-            ' EBCDIC text header comes out mostly as question marks.
-            Dim encoding As New ASCIIEncoding
-            Dim OUTS As String = encoding.GetString(TX, 0, TX.Count)
-            Dim TS As String = ""
-            Dim i, K, R As Integer
-            ' With one character per byte OUTS is always 3200 characters long, so this loop
-            ' fills exactly 40 rows of 80.
-            While K < OUTS.Length
-                TS = ""
-                For i = 0 To 79
-                    TS &= OUTS(K)
-                    K += 1
-                Next i
+            Try
+                Dim BR As New IO.BinaryReader(FS)
+                Dim TX(0 To 3199) As Byte
+                ' Read may return fewer than 3200 bytes on a short file; the remaining bytes stay
+                ' zero and decode as NUL characters.
+                BR.Read(TX, 0, 3200)
+                ' Latin-1 maps every byte to exactly one character, so any text header, EBCDIC
+                ' included, is kept byte for byte and ToFile writes the same bytes back.
+                Dim encoding As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)
+                Dim OUTS As String = encoding.GetString(TX, 0, TX.Count)
+                Dim TS As String = ""
+                Dim i, K, R As Integer
+                ' With one character per byte OUTS is always 3200 characters long, so this loop
+                ' fills exactly 40 rows of 80.
+                While K < OUTS.Length
+                    TS = ""
+                    For i = 0 To 79
+                        TS &= OUTS(K)
+                        K += 1
+                    Next i
 
-                TextualFileHeader(R) = TS
-                R += 1
-            End While
-            ' The reader is now at byte 3200, where the binary header begins.
-            Header = New ClassHeaderFileSEGY(BR)
-            Tracce = New List(Of ClassTracciaSEGY)
-            ' Traces are read back to back from byte 3600, whatever NumberOf3200byte holds,
-            ' until the position equals the file length.
-            While (BR.BaseStream.Position <> BR.BaseStream.Length)
-                ' Each trace gets the header's sample format code, so a wrong code there
-                ' misreads every trace.
-                Dim traccia As New ClassTracciaSEGY(BR, Header.DataSampleFormatCode)
-                Tracce.Add(traccia)
-            End While
-            FS.Close()
+                    TextualFileHeader(R) = TS
+                    R += 1
+                End While
+                ' The reader is now at byte 3200, where the binary header begins.
+                Header = New ClassHeaderFileSEGY(BR)
+                Tracce = New List(Of ClassTracciaSEGY)
+                ' Traces are read back to back from byte 3600, whatever NumberOf3200byte holds,
+                ' until the position equals the file length.
+                While (BR.BaseStream.Position <> BR.BaseStream.Length)
+                    ' Each trace gets the header's sample format code, so a wrong code there
+                    ' misreads every trace.
+                    Dim traccia As New ClassTracciaSEGY(BR, Header.DataSampleFormatCode)
+                    Tracce.Add(traccia)
+                End While
+            Finally
+                FS.Close()
+            End Try
         End Sub
         ''' <summary>
         ''' Write the DAta in SEGY file
@@ -236,27 +239,30 @@ Namespace SEGY
         Public Sub ToFile(ByVal Fname As String)
             ' FileMode.Create truncates an existing file.
             Dim FS As IO.FileStream = IO.File.Open(Fname, IO.FileMode.Create)
-            Dim BW As New IO.BinaryWriter(FS)
-            Dim EC As New ASCIIEncoding
-            Dim K As Integer
-            ' Each of the 40 rows must be exactly 80 ASCII characters for the binary header to
-            ' start at byte 3200; row lengths are not checked, and a Nothing row makes
-            ' GetBytes throw. Non-ASCII characters become "?" at one byte each, so they do not
-            ' change the length.
-            For K = 0 To 39
-                BW.Write(EC.GetBytes(TextualFileHeader(K)))
+            Try
+                Dim BW As New IO.BinaryWriter(FS)
+                Dim EC As System.Text.Encoding = System.Text.Encoding.GetEncoding(28591)
+                Dim K As Integer
+                ' Each of the 40 rows must be exactly 80 characters for the binary header to
+                ' start at byte 3200; row lengths are not checked, and a Nothing row makes
+                ' GetBytes throw. Characters outside Latin-1 become "?" at one byte each, so they
+                ' do not change the length.
+                For K = 0 To 39
+                    BW.Write(EC.GetBytes(TextualFileHeader(K)))
 
 
-            Next
-            ' The order is text header, binary header, traces, the same order Estrai reads
-            ' them.
-            Header.ToFile(BW)
-            ' Traces are written in list order. The binary header is written as held and is
-            ' not updated from Tracce.Count.
-            For K = 0 To Tracce.Count - 1
-                Tracce(K).ToFile(BW)
-            Next
-            FS.Close()
+                Next
+                ' The order is text header, binary header, traces, the same order Estrai reads
+                ' them.
+                Header.ToFile(BW)
+                ' Traces are written in list order. The binary header is written as held and is
+                ' not updated from Tracce.Count.
+                For K = 0 To Tracce.Count - 1
+                    Tracce(K).ToFile(BW)
+                Next
+            Finally
+                FS.Close()
+            End Try
         End Sub
     End Class
 
