@@ -46,114 +46,117 @@ Namespace SEG1
         ''' dropping one call shifts every later field.
         ''' </summary>
         Sub Estrai(ByVal fname As String)
-            Dim fs As FileStream = IO.File.Open(fname, FileMode.Open)
+            Dim fs As FileStream = IO.File.Open(fname, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
             Dim br As BinaryReader = New BinaryReader(fs)
-            FileNumber = getString(br)
-            JobNumber = getString(br)
-            DateS = getString(br)
-            ' The date line is read as five two-digit fields: month, day, year, hour, minute, e.g.
-            ' "0315240930". A line shorter than ten characters throws, as does any value Date
-            ' rejects.
-            Dim month As Integer = CInt(DateS.Chars(0) & DateS.Chars(1))
-            Dim day As Integer = CInt(DateS.Chars(2) & DateS.Chars(3))
-            Dim YEAR As Integer = CInt(DateS.Chars(4) & DateS.Chars(5))
-            Dim H As Integer = CInt(DateS.Chars(6) & DateS.Chars(7))
-            Dim M As Integer = CInt(DateS.Chars(8) & DateS.Chars(9))
-            DateD = New Date(YEAR, month, day, H, M, 0)
-            OperatorNome = getString(br)
-            ManufacturerCode = getString(br)
-            Recordname = getString(br)
-            HeaderType = getString(br)
-            DataFormat = getString(br)
-            InstrumentModel = getString(br)
-            InstrumentSoftware = getString(br)
-            Operation1 = getString(br)
-            Operation2 = getString(br)
-            Operation3 = getString(br)
-            Operation4 = getString(br)
-            NumberOcChannels = CInt(getString(br))
-            ' The upper bound matters because the trace loop counter chN is Int16 and a larger
-            ' count would overflow it.
-            If NumberOcChannels < 0 OrElse NumberOcChannels > Int16.MaxValue Then
-                Throw New InvalidDataException("Invalid number of channels in file header.")
-            End If
-            ' Spaces are removed so "1 - 12" also counts as normal order.
-            Dim Tn As String = getString(br).Trim.Replace(" ", "")
-            If Tn = "1-12" Then
-                NormalReverse = True
-            Else
-                NormalReverse = False
-            End If
-            NumberOfSamples = CType(getString(br), Integer)
-            If NumberOfSamples < 0 Then
-                Throw New InvalidDataException("Invalid number of samples in file header.")
-            End If
-            SampleRate = ValR(getString(br))
-            DelayTime = ValR(getString(br))
-            HiPassAnalog = getString(br)
-            LowPassAnalog = getString(br)
-            AnalogNotchFilter = getString(br)
-            ShotLocation = getString(br)
-            ShotOffset = getString(br)
-            GeophoneArraynote = getString(br)
-            Dim NewInstrume(6) As String
-            Dim i, TI As Integer
-
-            ' Each channel has seven header lines; they are read only to move past them, and each
-            ' channel overwrites the values of the one before.
-            For i = 1 To NumberOcChannels
-                NewInstrume(0) = getString(br)
-                NewInstrume(1) = getString(br)
-                NewInstrume(2) = getString(br)
-                NewInstrume(3) = getString(br)
-                NewInstrume(4) = getString(br)
-                NewInstrume(5) = getString(br)
-                NewInstrume(6) = getString(br)
-            Next
-            Dim position As Integer = br.BaseStream.Position
-            ' Trace data begins just after the first two consecutive bytes of value 3.
-            For TI = position To br.BaseStream.Length - 1
-                If br.ReadByte = 3 AndAlso br.ReadByte = 3 Then
-                    Exit For
+            Try
+                FileNumber = getString(br)
+                JobNumber = getString(br)
+                DateS = getString(br)
+                ' The date line is read as five two-digit fields: month, day, year, hour, minute, e.g.
+                ' "0315240930". A line shorter than ten characters throws, as does any value Date
+                ' rejects.
+                Dim month As Integer = CInt(DateS.Chars(0) & DateS.Chars(1))
+                Dim day As Integer = CInt(DateS.Chars(2) & DateS.Chars(3))
+                Dim YEAR As Integer = CInt(DateS.Chars(4) & DateS.Chars(5))
+                Dim H As Integer = CInt(DateS.Chars(6) & DateS.Chars(7))
+                Dim M As Integer = CInt(DateS.Chars(8) & DateS.Chars(9))
+                DateD = New Date(System.Globalization.CultureInfo.InvariantCulture.Calendar.ToFourDigitYear(YEAR), month, day, H, M, 0)
+                OperatorNome = getString(br)
+                ManufacturerCode = getString(br)
+                Recordname = getString(br)
+                HeaderType = getString(br)
+                DataFormat = getString(br)
+                InstrumentModel = getString(br)
+                InstrumentSoftware = getString(br)
+                Operation1 = getString(br)
+                Operation2 = getString(br)
+                Operation3 = getString(br)
+                Operation4 = getString(br)
+                NumberOcChannels = CInt(getString(br))
+                ' The upper bound matters because the trace loop counter chN is Int16 and a larger
+                ' count would overflow it.
+                If NumberOcChannels < 0 OrElse NumberOcChannels > Int16.MaxValue Then
+                    Throw New InvalidDataException("Invalid number of channels in file header.")
                 End If
+                ' Spaces are removed so "1 - 12" also counts as normal order.
+                Dim Tn As String = getString(br).Trim.Replace(" ", "")
+                If Tn = "1-12" Then
+                    NormalReverse = True
+                Else
+                    NormalReverse = False
+                End If
+                NumberOfSamples = CType(getString(br), Integer)
+                If NumberOfSamples < 0 Then
+                    Throw New InvalidDataException("Invalid number of samples in file header.")
+                End If
+                SampleRate = ValR(getString(br))
+                DelayTime = ValR(getString(br))
+                HiPassAnalog = getString(br)
+                LowPassAnalog = getString(br)
+                AnalogNotchFilter = getString(br)
+                ShotLocation = getString(br)
+                ShotOffset = getString(br)
+                GeophoneArraynote = getString(br)
+                Dim NewInstrume(6) As String
+                Dim i, TI As Integer
 
-            Next
-
-
-            ' Samples are packed in groups of four: four 16-bit values plus two exponent bytes, 10
-            ' bytes in all. E.g. 1001 samples make 251 groups, so 2510 bytes per trace.
-            Dim bytesPerTrace As Long = ((CLng(NumberOfSamples) + 3) \ 4) * 10
-            If bytesPerTrace * NumberOcChannels > br.BaseStream.Length - br.BaseStream.Position Then
-                Throw New InvalidDataException("Trace data is shorter than declared in file header.")
-            End If
-
-            Dim chN As Int16
-            Dim chI As Integer
-            Dim s1, s2, s3, s4 As Single
-            Dim TempTraccia As SEG2.ClassTracciaSeg2
-
-            For chN = 1 To NumberOcChannels
-
-                TempTraccia = New SEG2.ClassTracciaSeg2
-                ' E.g. 250 in the header becomes 0.25.
-                TempTraccia.SAMPLE_INTERVAL = ValR(SampleRate) / 1000
-                ReDim TempTraccia.Samples(0 To NumberOfSamples - 1)
-                ' A partial last group still consumes its 10 bytes; the values past
-                ' NumberOfSamples are dropped.
-                For chI = 0 To NumberOfSamples - 1 Step 4
-                    get20BitFloat(br, s1, s2, s3, s4)
-                    TempTraccia.Samples(chI) = s1
-                    If chI + 1 < NumberOfSamples Then TempTraccia.Samples(chI + 1) = s2
-                    If chI + 2 < NumberOfSamples Then TempTraccia.Samples(chI + 2) = s3
-                    If chI + 3 < NumberOfSamples Then TempTraccia.Samples(chI + 3) = s4
+                ' Each channel has seven header lines; they are read only to move past them, and each
+                ' channel overwrites the values of the one before.
+                For i = 1 To NumberOcChannels
+                    NewInstrume(0) = getString(br)
+                    NewInstrume(1) = getString(br)
+                    NewInstrume(2) = getString(br)
+                    NewInstrume(3) = getString(br)
+                    NewInstrume(4) = getString(br)
+                    NewInstrume(5) = getString(br)
+                    NewInstrume(6) = getString(br)
+                Next
+                Dim position As Integer = br.BaseStream.Position
+                ' Trace data begins just after the first two consecutive bytes of value 3.
+                For TI = position To br.BaseStream.Length - 1
+                    If br.ReadByte = 3 AndAlso br.ReadByte = 3 Then
+                        Exit For
+                    End If
 
                 Next
-                Tracce.Add(TempTraccia)
 
 
-            Next chN
-            br.Close()
-            fs.Close()
+                ' Samples are packed in groups of four: four 16-bit values plus two exponent bytes, 10
+                ' bytes in all. E.g. 1001 samples make 251 groups, so 2510 bytes per trace.
+                Dim bytesPerTrace As Long = ((CLng(NumberOfSamples) + 3) \ 4) * 10
+                If bytesPerTrace * NumberOcChannels > br.BaseStream.Length - br.BaseStream.Position Then
+                    Throw New InvalidDataException("Trace data is shorter than declared in file header.")
+                End If
+
+                Dim chN As Int16
+                Dim chI As Integer
+                Dim s1, s2, s3, s4 As Single
+                Dim TempTraccia As SEG2.ClassTracciaSeg2
+
+                For chN = 1 To NumberOcChannels
+
+                    TempTraccia = New SEG2.ClassTracciaSeg2
+                    ' E.g. 250 in the header becomes 0.25.
+                    TempTraccia.SAMPLE_INTERVAL = ValR(SampleRate) / 1000
+                    ReDim TempTraccia.Samples(0 To NumberOfSamples - 1)
+                    ' A partial last group still consumes its 10 bytes; the values past
+                    ' NumberOfSamples are dropped.
+                    For chI = 0 To NumberOfSamples - 1 Step 4
+                        get20BitFloat(br, s1, s2, s3, s4)
+                        TempTraccia.Samples(chI) = s1
+                        If chI + 1 < NumberOfSamples Then TempTraccia.Samples(chI + 1) = s2
+                        If chI + 2 < NumberOfSamples Then TempTraccia.Samples(chI + 2) = s3
+                        If chI + 3 < NumberOfSamples Then TempTraccia.Samples(chI + 3) = s4
+
+                    Next
+                    Tracce.Add(TempTraccia)
+
+
+                Next chN
+            Finally
+                br.Close()
+                fs.Close()
+            End Try
 
         End Sub
         Private Function get20BitFloat(ByVal br As BinaryReader, ByRef v1 As Single, ByRef v2 As Single, ByRef v3 As Single, ByRef v4 As Single) As Single
