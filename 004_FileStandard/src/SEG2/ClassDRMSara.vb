@@ -99,31 +99,33 @@ Namespace SEG2
     End Sub
 
     Sub Estrai(fname As String)
-      Dim b As New IO.BinaryReader(IO.File.Open(fname, IO.FileMode.Open))
-      Dim s As String = ""
-      byteDati = Math.Max(0L, b.BaseStream.Length - &HC350)
+      Using b As New IO.BinaryReader(IO.File.Open(fname, IO.FileMode.Open, IO.FileAccess.Read))
+        Dim s As String = ""
+        byteDati = Math.Max(0L, b.BaseStream.Length - &HC350)
 
-      Tracce = New List(Of ClassTracciaSeg2)
-      Do While b.BaseStream.Position <> b.BaseStream.Length
-        s = ""
-        Do While b.BaseStream.Position < &HC350
-          Dim c As Byte = b.ReadSByte
-          If c = 13 Then
-            c = b.ReadSByte
-            SetInfo(s)
-            s = ""
-          Else
-            s &= Chr(c)
-          End If
-        Loop
-        For i As Integer = 0 To Tracce.Count - 1
-          For n As Integer = 0 To Tracce(i).NumberOfSamples - 1
-            Tracce(i).Samples(n) = b.ReadInt32
+        Tracce = New List(Of ClassTracciaSeg2)
+        Do While b.BaseStream.Position <> b.BaseStream.Length
+          s = ""
+          Do While b.BaseStream.Position < &HC350
+            Dim c As Byte = b.ReadByte
+            If c = 13 Then
+              c = b.ReadByte
+              SetInfo(s)
+              s = ""
+            Else
+              s &= Chr(c)
+            End If
+          Loop
+          Dim p As Long = b.BaseStream.Position
+          For i As Integer = 0 To Tracce.Count - 1
+            For n As Integer = 0 To Tracce(i).NumberOfSamples - 1
+              Tracce(i).Samples(n) = b.ReadInt32
+            Next
           Next
-        Next
-      Loop
+          If b.BaseStream.Position = p Then Exit Do
+        Loop
 
-      b.Close()
+      End Using
     End Sub
   End Class
 
