@@ -372,6 +372,10 @@ Namespace SEGY
 
                     Case 3
                         U.WriteInt16(Me.Samples(i), wr)
+                    Case 4
+                        U.WriteInt32(Me.Samples(i), wr)
+                    Case 5
+                        U.WriteSingle(Me.Samples(i), wr)
                 End Select
 
             Next
