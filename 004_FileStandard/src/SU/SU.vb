@@ -13,14 +13,17 @@ Namespace SU
 
         Public Sub New(ByVal Fname As String)
             Dim FileStream As System.IO.FileStream = File.Open(Fname, FileMode.Open, FileAccess.Read)
-            'create a Binary Reader
-            Dim BReader As System.IO.BinaryReader = New System.IO.BinaryReader(FileStream)
-            Tracce = New List(Of ClassTracciaSU)
-            Do While BReader.BaseStream.Position() < BReader.BaseStream.Length()
-                Dim Traccia As ClassTracciaSU = New ClassTracciaSU(BReader)
-                Me.Tracce.Add(Traccia)
-            Loop
-            FileStream.Close()
+            Try
+                'create a Binary Reader
+                Dim BReader As System.IO.BinaryReader = New System.IO.BinaryReader(FileStream)
+                Tracce = New List(Of ClassTracciaSU)
+                Do While BReader.BaseStream.Position() < BReader.BaseStream.Length()
+                    Dim Traccia As ClassTracciaSU = New ClassTracciaSU(BReader)
+                    Me.Tracce.Add(Traccia)
+                Loop
+            Finally
+                FileStream.Close()
+            End Try
         End Sub
 
 
