@@ -97,269 +97,274 @@ Namespace SEG2
 
         Public Function Estrai(Fname As String) As Boolean
             Dim Flussofile As New BinaryReader(File.Open(Fname, FileMode.Open, FileAccess.Read))
-            Dim Pointer As Long = 0
-            Dim k As Integer
+            Try
+                Dim Pointer As Long = 0
+                Dim k As Integer
 
-            byte0 = Flussofile.ReadByte()
-            byte1 = Flussofile.ReadByte()
-            Dim c0 As String = Hex(byte0)
-            Dim c1 As String = Hex(byte1)
+                byte0 = Flussofile.ReadByte()
+                byte1 = Flussofile.ReadByte()
+                Dim c0 As String = Hex(byte0)
+                Dim c1 As String = Hex(byte1)
 
-            If c0 & c1 <> "553A" Then
-                Flussofile.Close()
-                Return False
-            End If
-            If c0 = "55" Then
-            ElseIf c0 = "3A" Then
-            End If
-            version = Flussofile.ReadInt16
-            TracePointerSize = Flussofile.ReadInt16
-            numeroTracce = Flussofile.ReadInt16
-            SizeOfStringTerminator = Flussofile.ReadByte
-            StringTerminator = Flussofile.ReadBytes(2)
-            SizeOfLineTerminator = Flussofile.ReadByte
-            LineTerminator = Flussofile.ReadBytes(2)
-
-            reserver = Flussofile.ReadBytes(reserver.Count)
-
-            ReDim PointersSubblock(numeroTracce - 1)
-            Pointer = 32 + TracePointerSize
-
-            For j As Integer = 0 To numeroTracce - 1
-                PointersSubblock(j) = Flussofile.ReadInt32
-            Next
-            Flussofile.BaseStream.Position = Pointer
-            Dim stringa As String = ""
-            Dim bite() As Byte = Flussofile.ReadBytes(CheckCount(Flussofile, PointersSubblock(0) - Pointer))
-            Dim chiudi As Boolean
-            stringa = ""
-            chiudi = False
-            For i As Integer = 2 To bite.Length - 1
-                stringa &= Chr(bite(i))
-                If SizeOfStringTerminator = 1 Then
-                    If bite(i) = StringTerminator(0) Then
-                        i += 2
-                        SetInfo(stringa)
-                        chiudi = True
-                        stringa = ""
-                    End If
-
-                ElseIf bite(i) = StringTerminator(1) And bite(i - 1) = StringTerminator(0) Then
-                    i += 2
-                    SetInfo(stringa)
-                    stringa = ""
-                    chiudi = True
-
+                If c0 & c1 <> "553A" Then
+                    Return False
                 End If
-            Next
-            If chiudi = False Then
-                Dim Index As Integer = 0
-                Dim L As Int16 = BitConverter.ToInt16(bite, 0)
-                Dim s As String = System.Text.Encoding.ASCII.GetString(bite, Index + 2, L - 2 - 1)
-                Index += L
-                SetInfo(s)
-                While Index < bite.Length
-                    L = BitConverter.ToInt16(bite, Index)
-                    If L = 0 Then Exit While
-                    s = System.Text.Encoding.ASCII.GetString(bite, Index + 2, L - 2 - 1)
-                    Index += L
-                    SetInfo(s)
-                End While
+                If c0 = "55" Then
+                ElseIf c0 = "3A" Then
+                End If
+                version = Flussofile.ReadInt16
+                TracePointerSize = Flussofile.ReadInt16
+                numeroTracce = Flussofile.ReadInt16
+                SizeOfStringTerminator = Flussofile.ReadByte
+                StringTerminator = Flussofile.ReadBytes(2)
+                SizeOfLineTerminator = Flussofile.ReadByte
+                LineTerminator = Flussofile.ReadBytes(2)
 
-            End If
-            Tracce = New List(Of ClassTracciaSeg2)
+                reserver = Flussofile.ReadBytes(reserver.Count)
 
-            For i As Integer = 0 To numeroTracce - 1
-                Flussofile.BaseStream.Position = PointersSubblock(i)
+                ReDim PointersSubblock(numeroTracce - 1)
+                Pointer = 32 + TracePointerSize
 
-                Dim Traccia As New ClassTracciaSeg2(SizeOfStringTerminator, StringTerminator, SizeOfLineTerminator, LineTerminator)
-                Traccia.byte0 = Flussofile.ReadByte
-                Traccia.byte1 = Flussofile.ReadByte
-                Traccia.SizeOfBlock = Flussofile.ReadInt16
-                Traccia.SizeOfDataBlock = Flussofile.ReadInt32
-                Traccia.NumberOfSamples = Flussofile.ReadInt32
-                Traccia.DataFormatCode = Flussofile.ReadByte
-
-                Dim dataformat As Integer = 0
-
-                Select Case Traccia.DataFormatCode
-                    Case "1" : dataformat = 1             'short_integer Fixed-point 2-byte integers. IEEE Standard format.(1)
-                    Case "2" : dataformat = 2             'long_integer Fixed-point 4-size integers. IEEE Standard format.(1)
-                    Case "3" : dataformat = 3             'bigger number is 1024
-                    Case "4" : dataformat = 4            'fp_integer. 4-byte floating-point values.(1) IEEE Standard format.(2)
-                    Case "5" : dataformat = 5            'double IEEE Standard format of above.(2)
-                End Select
-
-                Traccia.Reserved = Flussofile.ReadBytes(Traccia.Reserved.Count)
-
-                'Byte letti fino ad ora = sizeBlock
-                bite = New Byte(0) {}
-                bite = Flussofile.ReadBytes(CheckCount(Flussofile, Traccia.SizeOfBlock - 32))
-
+                For j As Integer = 0 To numeroTracce - 1
+                    PointersSubblock(j) = Flussofile.ReadInt32
+                Next
+                Flussofile.BaseStream.Position = Pointer
+                Dim stringa As String = ""
+                Dim bite() As Byte = Flussofile.ReadBytes(CheckCount(Flussofile, PointersSubblock(0) - Pointer))
+                Dim chiudi As Boolean
                 stringa = ""
                 chiudi = False
-
-                For j As Integer = 3 To bite.Length - 1
-                    stringa &= Chr(bite(j))
+                For i As Integer = 2 To bite.Length - 1
+                    stringa &= Chr(bite(i))
                     If SizeOfStringTerminator = 1 Then
-                        If bite(j) = StringTerminator(0) Then
-                            j += 2
-                            Traccia.SetInfo(stringa)
-                            stringa = ""
+                        If bite(i) = StringTerminator(0) Then
+                            i += 2
+                            SetInfo(stringa)
                             chiudi = True
+                            stringa = ""
                         End If
-                    Else
-                        Try
-                            If j - 1 >= 0 Then
-                                If bite(j) = StringTerminator(1) And bite(j - 1) = StringTerminator(0) Then
-                                    j += 2
-                                    Traccia.SetInfo(stringa)
-                                    stringa = ""
-                                    chiudi = True
-                                End If
-                            End If
-                        Catch ex As Exception
-                        End Try
+
+                    ElseIf bite(i) = StringTerminator(1) And bite(i - 1) = StringTerminator(0) Then
+                        i += 2
+                        SetInfo(stringa)
+                        stringa = ""
+                        chiudi = True
+
                     End If
                 Next
                 If chiudi = False Then
                     Dim Index As Integer = 0
-                    If bite(0) = 0 Then Index = 1
-                    Dim L As Int16 = BitConverter.ToInt16(bite, Index)
+                    Dim L As Int16 = BitConverter.ToInt16(bite, 0)
                     Dim s As String = System.Text.Encoding.ASCII.GetString(bite, Index + 2, L - 2 - 1)
                     Index += L
-                    Traccia.SetInfo(s)
-                    Try
-                        While Index < bite.Length
-                            L = BitConverter.ToInt16(bite, Index)
-                            If L = 0 Then Exit While
-                            s = System.Text.Encoding.ASCII.GetString(bite, Index + 2, L - 2 - 1)
-                            Index += L
-                            Traccia.SetInfo(s)
-                        End While
-                    Catch ex As Exception
-                    End Try
+                    SetInfo(s)
+                    While Index < bite.Length
+                        L = BitConverter.ToInt16(bite, Index)
+                        If L = 0 Then Exit While
+                        s = System.Text.Encoding.ASCII.GetString(bite, Index + 2, L - 2 - 1)
+                        Index += L
+                        SetInfo(s)
+                    End While
 
                 End If
+                Tracce = New List(Of ClassTracciaSeg2)
 
+                For i As Integer = 0 To numeroTracce - 1
+                    Flussofile.BaseStream.Position = PointersSubblock(i)
 
-                Flussofile.BaseStream.Position = PointersSubblock(i) + Traccia.SizeOfBlock
-                ReDim Traccia.Samples(CheckCount(Flussofile, Traccia.NumberOfSamples) - 1)
+                    Dim Traccia As New ClassTracciaSeg2(SizeOfStringTerminator, StringTerminator, SizeOfLineTerminator, LineTerminator)
+                    Traccia.byte0 = Flussofile.ReadByte
+                    Traccia.byte1 = Flussofile.ReadByte
+                    Traccia.SizeOfBlock = Flussofile.ReadInt16
+                    Traccia.SizeOfDataBlock = Flussofile.ReadInt32
+                    Traccia.NumberOfSamples = Flussofile.ReadInt32
+                    Traccia.DataFormatCode = Flussofile.ReadByte
 
-                'legge Byte array e li mette in samples
-                k = 0
-                For j As Integer = 0 To Traccia.NumberOfSamples - 1
-                    k += 1
-                    Select Case dataformat
-                        Case 1
-                            Dim s As Int16
-                            s = Flussofile.ReadInt16
-                            Traccia.Samples(j) = s
-                        Case 2
-                            Dim s As Int32
-                            s = Flussofile.ReadInt32
-                            Traccia.Samples(j) = s
-                        Case 3
-                            Dim bitsImpByte As BitArray
-                            Dim bitsMantByte As BitArray
-                            Dim punto(15) As Boolean
-                            bitsImpByte = New BitArray(New Byte() {Flussofile.ReadByte})
-                            bitsMantByte = New BitArray(New Byte() {Flussofile.ReadByte})
-                            If bitsMantByte.Count > 0 Then
-                                For t As Int32 = 0 To 8 - 1
-                                    punto(t) = bitsMantByte(t)
-                                Next
+                    Dim dataformat As Integer = 0
+
+                    Select Case Traccia.DataFormatCode
+                        Case "1" : dataformat = 1             'short_integer Fixed-point 2-byte integers. IEEE Standard format.(1)
+                        Case "2" : dataformat = 2             'long_integer Fixed-point 4-size integers. IEEE Standard format.(1)
+                        Case "3" : dataformat = 3             'bigger number is 1024
+                        Case "4" : dataformat = 4            'fp_integer. 4-byte floating-point values.(1) IEEE Standard format.(2)
+                        Case "5" : dataformat = 5            'double IEEE Standard format of above.(2)
+                    End Select
+
+                    Traccia.Reserved = Flussofile.ReadBytes(Traccia.Reserved.Count)
+
+                    'Byte letti fino ad ora = sizeBlock
+                    bite = New Byte(0) {}
+                    bite = Flussofile.ReadBytes(CheckCount(Flussofile, Traccia.SizeOfBlock - 32))
+
+                    stringa = ""
+                    chiudi = False
+
+                    For j As Integer = 3 To bite.Length - 1
+                        stringa &= Chr(bite(j))
+                        If SizeOfStringTerminator = 1 Then
+                            If bite(j) = StringTerminator(0) Then
+                                j += 2
+                                Traccia.SetInfo(stringa)
+                                stringa = ""
+                                chiudi = True
                             End If
-                            If bitsImpByte.Count > 0 Then
-                                For t As Int32 = 8 To 16 - 1
-                                    punto(t) = bitsImpByte(t - 8)
-                                Next
-                            End If
-                            Dim i1, i2, i3, i4 As Double
-                            i1 = 2 ^ (CInt(punto(11)) * 8 + CInt(punto(10)) * 4 + CInt(punto(9)) * 2 + CInt(punto(8)) * 1)
-                            i2 = 2 ^ (CInt(punto(15)) * 8 + CInt(punto(14)) * 4 + CInt(punto(13)) * 2 + CInt(punto(12)) * 1)
-                            i3 = 2 ^ (CInt(punto(3)) * 8 + CInt(punto(2)) * 4 + CInt(punto(1)) * 2 + CInt(punto(0)) * 1)
-                            i4 = 2 ^ (CInt(punto(7)) * 8 + CInt(punto(6)) * 4 + CInt(punto(5)) * 2 + CInt(punto(4)) * 1)
-                            For t As Integer = 1 To 4
-                                Dim mantissa(7) As Boolean
-                                Dim esponente(7) As Boolean
+                        Else
+                            Try
+                                If j - 1 >= 0 Then
+                                    If bite(j) = StringTerminator(1) And bite(j - 1) = StringTerminator(0) Then
+                                        j += 2
+                                        Traccia.SetInfo(stringa)
+                                        stringa = ""
+                                        chiudi = True
+                                    End If
+                                End If
+                            Catch ex As Exception
+                            End Try
+                        End If
+                    Next
+                    If chiudi = False Then
+                        Dim Index As Integer = 0
+                        If bite(0) = 0 Then Index = 1
+                        Dim L As Int16 = BitConverter.ToInt16(bite, Index)
+                        Dim s As String = System.Text.Encoding.ASCII.GetString(bite, Index + 2, L - 2 - 1)
+                        Index += L
+                        Traccia.SetInfo(s)
+                        Try
+                            While Index < bite.Length
+                                L = BitConverter.ToInt16(bite, Index)
+                                If L = 0 Then Exit While
+                                s = System.Text.Encoding.ASCII.GetString(bite, Index + 2, L - 2 - 1)
+                                Index += L
+                                Traccia.SetInfo(s)
+                            End While
+                        Catch ex As Exception
+                        End Try
+
+                    End If
+
+
+                    Flussofile.BaseStream.Position = PointersSubblock(i) + Traccia.SizeOfBlock
+                    ReDim Traccia.Samples(CheckCount(Flussofile, Traccia.NumberOfSamples) - 1)
+
+                    'legge Byte array e li mette in samples
+                    k = 0
+                    For j As Integer = 0 To Traccia.NumberOfSamples - 1
+                        k += 1
+                        Select Case dataformat
+                            Case 1
+                                Dim s As Int16
+                                s = Flussofile.ReadInt16
+                                Traccia.Samples(j) = s
+                            Case 2
+                                Dim s As Int32
+                                s = Flussofile.ReadInt32
+                                Traccia.Samples(j) = s
+                            Case 3
+                                Dim bitsImpByte As BitArray
+                                Dim bitsMantByte As BitArray
+                                Dim punto(15) As Boolean
                                 bitsImpByte = New BitArray(New Byte() {Flussofile.ReadByte})
                                 bitsMantByte = New BitArray(New Byte() {Flussofile.ReadByte})
                                 If bitsMantByte.Count > 0 Then
-                                    For t1 As Int32 = 0 To 7
-                                        mantissa(t1) = bitsMantByte(t1)
+                                    For t As Int32 = 0 To 8 - 1
+                                        punto(t) = bitsMantByte(t)
                                     Next
                                 End If
                                 If bitsImpByte.Count > 0 Then
-                                    For t1 As Int32 = 0 To 7
-                                        esponente(t1) = bitsImpByte(t1)
+                                    For t As Int32 = 8 To 16 - 1
+                                        punto(t) = bitsImpByte(t - 8)
                                     Next
                                 End If
-                                Dim segno As Boolean = mantissa(7)
-                                Dim c As Double = CInt(mantissa(7)) * (-(2 ^ (15)) + 1) + CInt(mantissa(6)) * 2 ^ (14) + CInt(mantissa(5)) * 2 ^ (13) + CInt(mantissa(4)) * 2 ^ (12) + CInt(mantissa(3)) * 2 ^ (11) + CInt(mantissa(2)) * 2 ^ (10) + CInt(mantissa(1)) * 2 ^ (9) + CInt(mantissa(0)) * 2 ^ (8) + CInt(esponente(7)) * 2 ^ (7) + CInt(esponente(6)) * 2 ^ (6) + CInt(esponente(5)) * 2 ^ (5) + CInt(esponente(4)) * 2 ^ (4) + CInt(esponente(3)) * 2 ^ (3) + CInt(esponente(2)) * 2 ^ (2) + CInt(esponente(1)) * 2 ^ (1) + CInt(esponente(0)) * 2 ^ (0)
-                                Dim empirical As Double = 1
-                                Select Case t
-                                    Case 1 : empirical = i1
-                                    Case 2 : empirical = i2
-                                    Case 3 : empirical = i3
-                                    Case 4 : empirical = i4
-                                End Select
-                                Traccia.Samples(j) = c * empirical * -1  'valore moltiplicato per il valore empirico
-                                j += 1
-                            Next
-                            j -= 1
-                        Case 4
-                            Dim s As Single
-                            s = Flussofile.ReadSingle
-                            Traccia.Samples(j) = s
-                        Case 5
-                            Dim s As Double
-                            s = Flussofile.ReadDouble
-                            Traccia.Samples(j) = s
-                    End Select
-                Next j
+                                Dim i1, i2, i3, i4 As Double
+                                i1 = 2 ^ (CInt(punto(11)) * 8 + CInt(punto(10)) * 4 + CInt(punto(9)) * 2 + CInt(punto(8)) * 1)
+                                i2 = 2 ^ (CInt(punto(15)) * 8 + CInt(punto(14)) * 4 + CInt(punto(13)) * 2 + CInt(punto(12)) * 1)
+                                i3 = 2 ^ (CInt(punto(3)) * 8 + CInt(punto(2)) * 4 + CInt(punto(1)) * 2 + CInt(punto(0)) * 1)
+                                i4 = 2 ^ (CInt(punto(7)) * 8 + CInt(punto(6)) * 4 + CInt(punto(5)) * 2 + CInt(punto(4)) * 1)
+                                For t As Integer = 1 To 4
+                                    Dim mantissa(7) As Boolean
+                                    Dim esponente(7) As Boolean
+                                    bitsImpByte = New BitArray(New Byte() {Flussofile.ReadByte})
+                                    bitsMantByte = New BitArray(New Byte() {Flussofile.ReadByte})
+                                    If bitsMantByte.Count > 0 Then
+                                        For t1 As Int32 = 0 To 7
+                                            mantissa(t1) = bitsMantByte(t1)
+                                        Next
+                                    End If
+                                    If bitsImpByte.Count > 0 Then
+                                        For t1 As Int32 = 0 To 7
+                                            esponente(t1) = bitsImpByte(t1)
+                                        Next
+                                    End If
+                                    Dim segno As Boolean = mantissa(7)
+                                    Dim c As Double = CInt(mantissa(7)) * (-(2 ^ (15)) + 1) + CInt(mantissa(6)) * 2 ^ (14) + CInt(mantissa(5)) * 2 ^ (13) + CInt(mantissa(4)) * 2 ^ (12) + CInt(mantissa(3)) * 2 ^ (11) + CInt(mantissa(2)) * 2 ^ (10) + CInt(mantissa(1)) * 2 ^ (9) + CInt(mantissa(0)) * 2 ^ (8) + CInt(esponente(7)) * 2 ^ (7) + CInt(esponente(6)) * 2 ^ (6) + CInt(esponente(5)) * 2 ^ (5) + CInt(esponente(4)) * 2 ^ (4) + CInt(esponente(3)) * 2 ^ (3) + CInt(esponente(2)) * 2 ^ (2) + CInt(esponente(1)) * 2 ^ (1) + CInt(esponente(0)) * 2 ^ (0)
+                                    Dim empirical As Double = 1
+                                    Select Case t
+                                        Case 1 : empirical = i1
+                                        Case 2 : empirical = i2
+                                        Case 3 : empirical = i3
+                                        Case 4 : empirical = i4
+                                    End Select
+                                    Traccia.Samples(j) = c * empirical * -1  'valore moltiplicato per il valore empirico
+                                    j += 1
+                                Next
+                                j -= 1
+                            Case 4
+                                Dim s As Single
+                                s = Flussofile.ReadSingle
+                                Traccia.Samples(j) = s
+                            Case 5
+                                Dim s As Double
+                                s = Flussofile.ReadDouble
+                                Traccia.Samples(j) = s
+                        End Select
+                    Next j
 
-                Tracce.Add(Traccia)
-            Next i
-            Flussofile.Close()
-            Return True
+                    Tracce.Add(Traccia)
+                Next i
+                Return True
+            Finally
+                Flussofile.Close()
+            End Try
         End Function
 
         Public Function ToFile(Fname As String) As Boolean
             Dim Scrittura As New BinaryWriter(File.Open(Fname, FileMode.Create))
-            Scrittura.Write(byte0)
-            Scrittura.Write(byte1)
+            Try
+                Scrittura.Write(byte0)
+                Scrittura.Write(byte1)
 
-            Scrittura.Write(version)
-            Scrittura.Write(Convert.ToInt16(Tracce.Count * 4))
-            Scrittura.Write(Convert.ToInt16(Tracce.Count))
-            Scrittura.Write(SizeOfStringTerminator)
-            Scrittura.Write(StringTerminator)
-            Scrittura.Write(SizeOfLineTerminator)
-            Scrittura.Write(LineTerminator)
-            Scrittura.Write(reserver)
-            Dim bytearray(Tracce.Count - 1) As Object
+                Scrittura.Write(version)
+                Scrittura.Write(Convert.ToInt16(Tracce.Count * 4))
+                Scrittura.Write(Convert.ToInt16(Tracce.Count))
+                Scrittura.Write(SizeOfStringTerminator)
+                Scrittura.Write(StringTerminator)
+                Scrittura.Write(SizeOfLineTerminator)
+                Scrittura.Write(LineTerminator)
+                Scrittura.Write(reserver)
+                Dim bytearray(Tracce.Count - 1) As Object
 
-            For j As Integer = 0 To Tracce.Count - 1
-                bytearray(j) = Tracce.Item(j).getByteTraccia
-            Next
-
-
-            Dim Pointer As Integer = 32
-            Dim d() As Byte = getHeaderByte()
-            Pointer = Pointer + (Tracce.Count * 4) + d.Count
-
-            For i As Integer = 0 To bytearray.Count - 1
-                Scrittura.Write(Pointer)
-                Pointer += UBound(bytearray(i)) + 1
-            Next
-            Scrittura.Write(d)
+                For j As Integer = 0 To Tracce.Count - 1
+                    bytearray(j) = Tracce.Item(j).getByteTraccia
+                Next
 
 
-            For i As Integer = 0 To bytearray.Count - 1
-                Scrittura.Write(bytearray(i))
-            Next
-            Scrittura.Close()
+                Dim Pointer As Integer = 32
+                Dim d() As Byte = getHeaderByte()
+                Pointer = Pointer + (Tracce.Count * 4) + d.Count
+
+                For i As Integer = 0 To bytearray.Count - 1
+                    Scrittura.Write(Pointer)
+                    Pointer += UBound(bytearray(i)) + 1
+                Next
+                Scrittura.Write(d)
+
+
+                For i As Integer = 0 To bytearray.Count - 1
+                    Scrittura.Write(bytearray(i))
+                Next
+            Finally
+                Scrittura.Close()
+            End Try
             Return True
 
         End Function
