@@ -407,8 +407,10 @@ Public Class ControlDrawTracce
                 Dp = Progetto.InputDati.DistanzaSorgenteGeofono
                 Dim loadsx As Integer = 1
                 'alimento la barra del progresso
-                If Progressbar IsNot Nothing Then Progressbar.Maximum = Tr.Count
-                If Progressbar IsNot Nothing Then Progressbar.Visible = True
+                If Progressbar IsNot Nothing Then
+                    Progressbar.Maximum = Tr.Count
+                    Progressbar.Visible = True
+                End If
                 Dim passo As Double = (Tr.Count + 2)
                 Dim cont As Integer = 0
                 For Each TZ As ClassInputDati.ClassTraccia In Tr
