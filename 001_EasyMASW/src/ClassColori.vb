@@ -70,8 +70,6 @@ Imports System.IO
                     Me._ColoreRegressione = Color.FromArgb(file.ReadLine)
 
                     Me._TipoColorazione = file.ReadLine
-
-                    file.Close()
                 End Using
             End If
         Catch ex As Exception

@@ -83,11 +83,7 @@
 
     Private Shared Function StessiByte(a() As Byte, b() As Byte) As Boolean
         If a Is Nothing OrElse b Is Nothing Then Return a Is b
-        If a.Length <> b.Length Then Return False
-        For i As Integer = 0 To a.Length - 1
-            If a(i) <> b(i) Then Return False
-        Next
-        Return True
+        Return a.SequenceEqual(b)
     End Function
 
     Public Function Clone() As Object Implements ICloneable.Clone

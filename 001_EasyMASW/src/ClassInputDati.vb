@@ -372,13 +372,7 @@ Public Class ClassInputDati
                     binaryFormatter.Serialize(myStream, Me)
 
                     myStream.Seek(0, SeekOrigin.Begin)
-                    Dim MyRet As Object = binaryFormatter.Deserialize(myStream)
-                    Try
-                        myStream.Close()
-                        System.IO.File.Delete(ContenitoreFile)
-                    Catch exx As Exception
-                    End Try
-                    Return MyRet
+                    Return binaryFormatter.Deserialize(myStream)
                 End Using
             Finally
                 Try

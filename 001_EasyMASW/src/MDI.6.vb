@@ -52,9 +52,6 @@ Partial Class MDI
 
             report.StampaIndice(True)
 
-            Cursor = Cursors.Default
-            UseWaitCursor = False
-
         Catch ex As Exception
             MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
