@@ -296,19 +296,19 @@ namespace C1.Win.Sizer
                         return;
                     }
                     // With no weights, the space is split equally and any integer remainder goes
-                    // unused. Only flexible bands are positioned in this case. Example: 482 over 2
-                    // gives 241 each.
+                    // unused. Fixed bands keep their size but are positioned and stepped over too.
+                    // Example: 482 over 2 gives 241 each.
                     int equalSize = available / flexibleCount;
                     position = offset;
                     foreach (IBand band in bands)
                     {
+                        band.Position = position;
                         if (!IsFixed(band))
                         {
-                            band.Position = position;
                             band.SetSize(equalSize, false);
                             band.ProportionalSize = equalSize;
-                            position += band.Size + splitterWidth;
                         }
+                        position += band.Size + splitterWidth;
                     }
                     return;
                 }

@@ -106,6 +106,18 @@ public class SizerTests
     }
 
     [Fact]
+    public void FirstLayoutOfFreshBandsStepsOverAFixedColumn()
+    {
+        var sizer = new C1Sizer();
+        sizer.Grid.Columns.Count = 3;
+        sizer.Grid.Columns[0].IsFixedSize = true;
+        sizer.Size = new Size(404, 200);
+        Assert.Equal(4, sizer.Grid.Columns[0].Bounds.X);
+        Assert.Equal(new Rectangle(8, 4, 194, 192), sizer.Grid.Columns[1].Bounds);
+        Assert.Equal(400, sizer.Grid.Columns[2].Bounds.Right);
+    }
+
+    [Fact]
     public void SizerLightScalesTheFontsOfTheFormsControlsWhenTheFormGrows()
     {
         using (var form = new Form { ClientSize = new Size(400, 300) })
