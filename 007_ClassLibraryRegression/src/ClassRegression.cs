@@ -261,14 +261,15 @@ namespace ClassLibraryRegression
                 YA[i] = s;
             }
             double[,] AInv = null;
-            // When the decomposition stops early on an all-zero row, AInv stays the identity, and
-            // XA below then equals YA.
-            Inversa(A, ref AInv);
+            // A singular matrix, for example from fewer distinct x values than Degree+1, has no
+            // inverse. Every coefficient is then NaN, as LinearRegress gives NaN when all x are
+            // equal.
+            bool inverted = Inversa(A, ref AInv);
 
             // XA = AInv * YA. XA[i] is the coefficient of x^i, lowest power first.
             for (i = 0; i <= Information.UBound(AInv, 1); i += 1)
             {
-                XA[i] = 0;
+                XA[i] = inverted ? 0 : double.NaN;
                 for (int m = 0, m1 = Information.UBound(AInv, 2), m2 = (m1 - m); m <= m2; m += 1)
                 {
                     XA[i] = XA[i] + (AInv[i, m] * YA[m]);
@@ -330,8 +331,8 @@ namespace ClassLibraryRegression
                 }
             }
 
-            // When the result is false because of a zero pivot, C is still filled, but from a
-            // matrix whose pivot was replaced by a tiny value.
+            // When ludcmp reports an all-zero row or a zero pivot, C is left as the identity and
+            // false is returned.
             if (ludcmp(ref Amatrice, ref indx, ref d))
             {
                 for (col = 0; col <= n; col += 1)    // loop da 0 a n

@@ -20,6 +20,14 @@ public class RegressionTests
         Assert.Equal(ClassRegression.EDegree.pow3, r.PowSel);
     }
 
+    // Three samples at one x cannot fix a parabola: the coefficients are NaN, not the power sums.
+    [Fact]
+    public void PolinomialOnTooFewDistinctXGivesNaN()
+    {
+        double[] got = new ClassRegression().Polinomial(new double[] { 1, 1, 1 }, new double[] { 2, 3, 4 }, ClassRegression.EDegree.pow2);
+        Assert.All(got, v => Assert.True(double.IsNaN(v)));
+    }
+
     [Fact]
     public void LinearAndExponentialFits()
     {
