@@ -365,10 +365,13 @@ namespace C1.Win.Sizer
                 }
 
                 // A docked control is placed by its parent's docking, so only its children are
-                // scaled, with this level's ratios as the fallback.
+                // scaled, with this level's ratios as the fallback. Auto-sizing sizers and
+                // excluded types keep their own children here too.
                 if (control.Dock != DockStyle.None)
                 {
-                    if (control.Controls.Count > 0)
+                    C1Sizer sizer = control as C1Sizer;
+                    if (control.Controls.Count > 0 && (sizer == null || sizer.AutoSizeMode == SizerAutoSizeMode.None)
+                        && !ExcludedTypes.Contains(control.GetType().Name))
                     {
                         ResizeChildren(child, ratioX, ratioY);
                     }

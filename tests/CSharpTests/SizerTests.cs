@@ -131,4 +131,22 @@ public class SizerTests
             Assert.Equal(new Rectangle(40, 15, 200, 30), label.Bounds);
         }
     }
+
+    // A docked property grid lays out its own children; the sizer light does not rescale them.
+    [Fact]
+    public void SizerLightLeavesTheChildrenOfADockedPropertyGridToIt()
+    {
+        using (var form = new Form { ClientSize = new Size(400, 300) })
+        {
+            var grid = new PropertyGrid { Dock = DockStyle.Fill };
+            form.Controls.Add(grid);
+            var light = new C1SizerLight();
+            light.SetAutoResize(form, true);
+            int visited = 0;
+            light.ResizingControl += (s, e) => visited++;
+            form.ClientSize = new Size(800, 450);
+            Assert.NotEmpty(grid.Controls);
+            Assert.Equal(0, visited);
+        }
+    }
 }
