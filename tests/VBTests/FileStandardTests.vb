@@ -42,7 +42,15 @@ Public Class FileStandardTests
             Assert.Equal("0.0005", back.Tracce(t - 1).SAMPLE_INTERVAL)
             Assert.Equal(seg.Tracce(t - 1).Samples, back.Tracce(t - 1).Samples)
         Next
-        Assert.Equal(0.0015, back.Tracce(0).XToArray(FileStandard.Utility.TimeDef.secondi)(3), 9)
+        ' The time axis is the same under a culture with a decimal comma.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            Assert.Equal(0.0015, back.Tracce(0).XToArray(FileStandard.Utility.TimeDef.secondi)(3), 9)
+            Assert.Equal(0.0015, back.Tracce(0).Time()(3), 9)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
     End Sub
 
     <Fact>

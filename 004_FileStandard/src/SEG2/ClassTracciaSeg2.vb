@@ -74,8 +74,8 @@ Public Class ClassTracciaSeg2
         Dim l_sample_int As Double = ValR(SAMPLE_INTERVAL)
         For i As Integer = 0 To Samples.Count - 1
             ' Times start at zero and grow by the interval: with SAMPLE_INTERVAL "0.002", t(3) is
-            ' 0.006. CDbl parses with the current culture.
-            t(i) = i * CDbl(SAMPLE_INTERVAL)
+            ' 0.006.
+            t(i) = i * l_sample_int
         Next
         Time = t
     End Function
@@ -107,7 +107,7 @@ Public Class ClassTracciaSeg2
         Dim t(Samples.Count - 1) As Double
         Dim l_sample_int As Double = ValR(SAMPLE_INTERVAL)
         For i As Integer = 0 To Samples.Count - 1
-            t(i) = i * CDbl(SAMPLE_INTERVAL) * k
+            t(i) = i * l_sample_int * k
         Next
         XToArray = t
     End Function
