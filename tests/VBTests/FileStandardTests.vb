@@ -19,13 +19,14 @@ Public Class FileStandardTests
         Dim seg As New ClassSeg2()
         ' SEG-2 recorders end their strings with a NUL.
         seg.StringTerminator = New Byte() {0, 0}
-        seg.COMPANY = "Dormeto"
+        seg.COMPANY = "Dormeto Geo srl"
         seg.ACQUISITION_DATE = "02/01/2024"
         seg.Tracce = New List(Of ClassTracciaSeg2)
         For t As Integer = 1 To 2
             Dim tr As New ClassTracciaSeg2(seg.SizeOfStringTerminator, seg.StringTerminator, seg.SizeOfLineTerminator, seg.LineTerminator)
             tr.CHANNEL_NUMBER = CStr(t)
             tr.SAMPLE_INTERVAL = "0.0005"
+            tr.RECEIVER_LOCATION = t & " 0 0"
             tr.Samples = {t, -2.5 * t, 1000.25, 0}
             seg.Tracce.Add(tr)
         Next
@@ -34,12 +35,13 @@ Public Class FileStandardTests
 
         Dim back As New ClassSeg2()
         Assert.True(back.Estrai(f))
-        Assert.Equal("Dormeto", back.COMPANY)
+        Assert.Equal("Dormeto Geo srl", back.COMPANY)
         Assert.Equal("02/01/2024", back.ACQUISITION_DATE)
         Assert.Equal(2, back.Tracce.Count)
         For t As Integer = 1 To 2
             Assert.Equal(CStr(t), back.Tracce(t - 1).CHANNEL_NUMBER)
             Assert.Equal("0.0005", back.Tracce(t - 1).SAMPLE_INTERVAL)
+            Assert.Equal(t & " 0 0", back.Tracce(t - 1).RECEIVER_LOCATION)
             Assert.Equal(seg.Tracce(t - 1).Samples, back.Tracce(t - 1).Samples)
         Next
         ' The time axis is the same under a culture with a decimal comma.

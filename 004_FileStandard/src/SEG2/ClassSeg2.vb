@@ -61,19 +61,19 @@ Namespace SEG2
 
                 If UBound(Key_Value.Split(" ")) < 1 Then Exit Sub
                 Select Case Key_Value.Split(" ")(0)
-                    Case "ACQUISITION_DATE" : ACQUISITION_DATE = Key_Value.Split(" ")(1)
-                    Case "ACQUISITION_TIME" : ACQUISITION_TIME = Key_Value.Split(" ")(1)
-                    Case "CLIENT" : CLIENT = Key_Value.Split(" ")(1)
-                    Case "COMPANY" : COMPANY = Key_Value.Split(" ")(1)
-                    Case "GENERAL_CONSTANT" : GENERAL_CONSTANT = Key_Value.Split(" ")(1)
-                    Case "INSTRUMENT" : INSTRUMENT = Key_Value.Split(" ")(1)
-                    Case "JOB_ID" : JOB_ID = Key_Value.Split(" ")(1)
-                    Case "OBSERVER" : OBSERVER = Key_Value.Split(" ")(1)
-                    Case "PROCESSING_DATE" : PROCESSING_DATE = Key_Value.Split(" ")(1)
-                    Case "PROCESSING_TIME" : PROCESSING_TIME = Key_Value.Split(" ")(1)
-                    Case "TRACE_SORT" : TRACE_SORT = Key_Value.Split(" ")(1)
-                    Case "UNITS" : UNITS = Key_Value.Split(" ")(1)
-                    Case "NOTE" : NOTE = Key_Value.Split(" ")(1)
+                    Case "ACQUISITION_DATE" : ACQUISITION_DATE = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "ACQUISITION_TIME" : ACQUISITION_TIME = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "CLIENT" : CLIENT = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "COMPANY" : COMPANY = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "GENERAL_CONSTANT" : GENERAL_CONSTANT = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "INSTRUMENT" : INSTRUMENT = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "JOB_ID" : JOB_ID = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "OBSERVER" : OBSERVER = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "PROCESSING_DATE" : PROCESSING_DATE = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "PROCESSING_TIME" : PROCESSING_TIME = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "TRACE_SORT" : TRACE_SORT = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "UNITS" : UNITS = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "NOTE" : NOTE = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
                 End Select
             Catch ex As Exception
 

@@ -121,9 +121,8 @@ Public Class ClassTracciaSeg2
             'Splitto al primo spazio
             If UBound(key_value.Split(" ")) < 1 Then Exit Sub
             Dim key As String = key_value.Split(" ")(0)
-            ' Only the text between the first and second space is kept: "NOTE hello world" stores
-            ' "hello", and "DELAY  5" with two spaces stores an empty string.
-            Dim value As String = key_value.Split(" ")(1)
+            ' All the text after the first space is kept: "NOTE hello world" stores "hello world".
+            Dim value As String = key_value.Substring(key.Length + 1)
             ' Keys match case-sensitively; unknown keys fall through with no change.
             Select Case key
                 Case "ALIAS_FILTER"
