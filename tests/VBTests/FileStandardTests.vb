@@ -96,6 +96,29 @@ Public Class FileStandardTests
     End Sub
 
     <Fact>
+    Public Sub Segy_with_one_byte_samples_is_read_trace_by_trace_and_written_back()
+        Dim raw(3600 + 2 * (240 + 3) - 1) As Byte
+        raw(3225) = 8                                   'sample format code 8, one-byte integer
+        For t As Integer = 0 To 1
+            Dim p As Integer = 3600 + t * 243
+            raw(p + 3) = CByte(t + 1)                   'trace sequence number
+            raw(p + 115) = 3                            'samples in this trace
+            raw(p + 240) = CByte(t + 5)
+            raw(p + 242) = &HFE
+        Next
+        Dim f As String = TempFile("b.sgy")
+        File.WriteAllBytes(f, raw)
+
+        Dim seg As New ClassSEGY()
+        seg.Estrai(f)
+        Assert.Equal(2, seg.Tracce.Count)
+        Assert.Equal(2, seg.Tracce(1).TraceSequenceNumber)
+        Assert.Equal(New Single() {6, 0, -2}, seg.Tracce(1).Samples)
+        seg.ToFile(f)
+        Assert.Equal(raw, File.ReadAllBytes(f))
+    End Sub
+
+    <Fact>
     Public Sub Su_file_in_native_byte_order_is_read()
         Dim f As String = TempFile("a.su")
         Using w As New BinaryWriter(File.Create(f))

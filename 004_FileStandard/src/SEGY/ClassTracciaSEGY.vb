@@ -234,10 +234,10 @@ Namespace SEGY
             ReDim Me.Samples(Me.NumberOfSamplesInThisTrace - 1)
 
             For i As Integer = 0 To Me.NumberOfSamplesInThisTrace - 1
-                ' Codes 1 and 5 read as Single, 2 and 4 as Int32, and 3 as Int16, all stored as
-                ' Single. An Int32 above 2^24 loses its low digits here: 16777217 is stored as
-                ' 16777216. Any other code reads no bytes, so every sample stays 0 and the reader
-                ' is left at the start of the sample block.
+                ' Codes 1 and 5 read as Single, 2 and 4 as Int32, 3 as Int16 and 8 as a one-byte
+                ' integer, all stored as Single. An Int32 above 2^24 loses its low digits here:
+                ' 16777217 is stored as 16777216. Any other code reads no bytes, so every sample
+                ' stays 0 and the reader is left at the start of the sample block.
                 Select Case Me.DataSampleFormatCode
                     Case 1
                         Me.Samples(i) = U.ReadSingle(reader)
@@ -249,6 +249,8 @@ Namespace SEGY
                         Me.Samples(i) = U.ReadInt32(reader) 'non in segy standard, da laboratorio..
                     Case 5
                         Me.Samples(i) = U.ReadSingle(reader)
+                    Case 8
+                        Me.Samples(i) = reader.ReadSByte
                 End Select
             Next
 
@@ -376,6 +378,8 @@ Namespace SEGY
                         U.WriteInt32(Me.Samples(i), wr)
                     Case 5
                         U.WriteSingle(Me.Samples(i), wr)
+                    Case 8
+                        wr.Write(CSByte(Me.Samples(i)))
                 End Select
 
             Next
