@@ -292,6 +292,7 @@ err_apertura_dati:
                 Catch ex As Exception
                     Console.WriteLine("Loading Mswx file ERROR: " & ex.Message)
                     MessageBox.Show(ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return DialogResult.Abort
                 End Try
                 Return ris
         End Select
@@ -328,6 +329,7 @@ err_apertura_dati:
         Catch exS As SerializationException
             Console.WriteLine("Loading .dd/.easymasw file ERROR: " & exS.Message)
             MessageBox.Show(exS.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return DialogResult.Abort
         Finally
             FileStreamRead.Close()
 
@@ -462,7 +464,23 @@ err_apertura_dati:
             Else
                 typeToDeserialize = Type.GetType(String.Format("{0}, {1}", typeName, assemblyName))
             End If
+            ' Only the program's own types and plain framework data (values, collections, drawing)
+            ' are read; any other type in a file stops the load.
+            If typeToDeserialize Is Nothing OrElse Not TipoAmmesso(typeToDeserialize) Then
+                Throw New SerializationException(typeName)
+            End If
             Return typeToDeserialize
+        End Function
+
+        Private Shared Function TipoAmmesso(t As Type) As Boolean
+            If t.IsArray Then Return TipoAmmesso(t.GetElementType())
+            If t.IsGenericType AndAlso Not Array.TrueForAll(t.GetGenericArguments(), AddressOf TipoAmmesso) Then Return False
+            If GetType([Delegate]).IsAssignableFrom(t) Then Return False
+            If t.IsEnum OrElse t Is GetType(String) OrElse t Is GetType(Object) OrElse (t.IsValueType AndAlso t.Namespace = "System") Then Return True
+            If t.Namespace = "System.Collections" OrElse t.Namespace = "System.Collections.Generic" OrElse t.Namespace = "System.Drawing" Then Return True
+            ' The program's own assemblies are the exe and the DLLs beside it.
+            Dim cartella As String = IO.Path.GetDirectoryName(Assembly.GetExecutingAssembly().Location)
+            Return t.Assembly Is Assembly.GetExecutingAssembly() OrElse IO.File.Exists(IO.Path.Combine(cartella, t.Assembly.GetName().Name & ".dll"))
         End Function
     End Class
 

@@ -180,4 +180,38 @@ Public Class MswxTests
         MswxPackage.Write(f, "{""project"": ", Nothing)
         Assert.ThrowsAny(Of System.Text.Json.JsonException)(Function() ModuleMswx.Open(f))
     End Sub
+
+    ''' <summary>
+    ''' A .dd file is the project table of the older versions, read by BinaryFormatter. It opens; a
+    ''' damaged one, or one holding a type the program never writes, is refused and the open
+    ''' project stays.
+    ''' </summary>
+    <Fact>
+    Public Sub Apri_reads_a_dd_project_and_refuses_a_damaged_or_foreign_one()
+        Dim main As MDI = EasyMASW.My.MyProject.Forms.MDI
+        Dim f As String = TempFile("vecchio.dd")
+        Dim Scrivi = Sub(progetto As Object)
+                         Using fs As New FileStream(f, FileMode.Create)
+                             Dim tabella As New Hashtable From {{ClassConstants.CLS_PROGETTO, progetto}, {ClassConstants.CLS_COLORI, ClassColori.getIstanza().Clone()}, {"_passoX", 5.0F}, {"_passoY", 50.0F}}
+                             Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(fs, tabella)
+                         End Using
+                     End Sub
+        Scrivi(Progetto(f))
+        Assert.Equal(DialogResult.OK, ModuleMain.Apri(f))
+        Assert.Equal("Comune", ModuleMain.Progetto.DatiGenerali.Committente)
+        Assert.Equal("50", main.getTextPassoY.Text)
+
+        Dim aperto As ClassProgetto = ModuleMain.Progetto
+        Dim Chiudi As EventHandler = Sub(s, e) Application.OpenForms.Cast(Of Form)().Where(Function(w) w.Modal).ToList().ForEach(Sub(w) w.Close())
+        AddHandler Application.Idle, Chiudi
+        Try
+            File.WriteAllBytes(f, File.ReadAllBytes(f).Take(100).ToArray())
+            Assert.NotEqual(DialogResult.OK, ModuleMain.Apri(f))
+            Scrivi(New System.Text.StringBuilder("Comune"))
+            Assert.NotEqual(DialogResult.OK, ModuleMain.Apri(f))
+        Finally
+            RemoveHandler Application.Idle, Chiudi
+        End Try
+        Assert.Same(aperto, ModuleMain.Progetto)
+    End Sub
 End Class
