@@ -589,7 +589,9 @@ Partial Public Class ControlDrawSpettri
                 Dim y0 As Double = dataY
                 ' There is no Exit For, so among nodes within 1 Hz and 10 m/s of the click the
                 ' last in list order is chosen. The tolerance is in data units, so its size on
-                ' screen changes with zoom.
+                ' screen changes with zoom. A node kept from an earlier hover or click is dropped
+                ' first, so a click far from every node selects none.
+                Me.NodeSel = Nothing
                 For Each node As ClassSpettri.NodePick In Progetto.Spettri.vectorpeaking
                     Dim dx As Double = Math.Abs(node.x - x0)
                     Dim dy As Double = Math.Abs(node.y - y0)
@@ -609,7 +611,9 @@ Partial Public Class ControlDrawSpettri
                 Dim y0 As Double = dataY
                 ' When several nodes lie within 1 Hz and 10 m/s, the last one found wins. The node
                 ' is removed only after the loop ends, because removing from the ArrayList while
-                ' For Each walks it would throw.
+                ' For Each walks it would throw. A node kept from an earlier hover or click is
+                ' dropped first, so a click far from every node deletes none.
+                Me.NodeSel = Nothing
                 For Each node As ClassSpettri.NodePick In Progetto.Spettri.vectorpeaking
                     Dim dx As Double = Math.Abs(node.x - x0)
                     Dim dy As Double = Math.Abs(node.y - y0)
@@ -1335,7 +1339,8 @@ Partial Public Class ControlDrawSpettri
             'stato eliminazione del punto o spostmaneto del punto
             If e.Button = MouseButtons.None Then
                 ' Hovering without a button drops the selection. The loop then takes the last node
-                ' in list order within 1 Hz and 10 m/s, of any mode.
+                ' in list order within 1 Hz and 10 m/s, of any mode. While a button is held the
+                ' selection is kept, so a drag moves the node it started on.
                 Me.NodeSel = Nothing
             End If
 
@@ -1343,7 +1348,7 @@ Partial Public Class ControlDrawSpettri
             For Each node As ClassSpettri.NodePick In Progetto.Spettri.vectorpeaking
                 Dim dx As Double = Math.Abs(node.x - x)
                 Dim dy As Double = Math.Abs(node.y - y)
-                If dx < 1 And dy < 10 Then
+                If dx < 1 And dy < 10 And e.Button = MouseButtons.None Then
                     Me.NodeSel = node
                 End If
             Next

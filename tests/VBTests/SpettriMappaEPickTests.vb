@@ -134,4 +134,26 @@ Public Class SpettriMappaEPickTests
         pannello.FindForm().Dispose()
     End Sub
 
+    ''' <summary>
+    ''' Picks moved and deleted by mouse: a drag keeps the pick it started on when it passes another
+    ''' within 1 Hz, and a click far from every pick deletes none.
+    ''' </summary>
+    <Fact>
+    Public Sub Punti_TrascinatoRestaLoStessoEClicLontanoNonElimina()
+        ModuleMain.Progetto = New ClassProgetto()
+        Dim a As New ClassSpettri.NodePick(20, 300, 0), b As New ClassSpettri.NodePick(21.5, 300, 0)
+        ModuleMain.Progetto.Spettri.VectorPeaking.AddRange({a, b})
+        Dim vista As New ControlDrawSpettri()
+        Dim Mouse = Sub(nome As String, tasto As MouseButtons, x As Double, y As Double) GetType(ControlDrawSpettri).GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance).
+                        Invoke(vista, New Object() {Nothing, New MouseEventArgs(tasto, 1, 0, 0, 0), x, y})
+        vista.StatoControllo = ControlDrawSpettri.EStatoControllo.SpostaPunti
+        Mouse("C1Chart3D2_MouseMove", MouseButtons.None, 20, 300)
+        Mouse("C1Chart3D2_MouseMove", MouseButtons.Left, 20.8, 300)
+        Assert.Equal({20.8, 21.5}, {a.x, b.x})
+
+        vista.StatoControllo = ControlDrawSpettri.EStatoControllo.EliminaPunti
+        Mouse("C1Chart1_MouseDown", MouseButtons.Left, 40, 700)
+        Assert.Equal(2, ModuleMain.Progetto.Spettri.VectorPeaking.Count)
+    End Sub
+
 End Class
