@@ -543,7 +543,7 @@ Public Class ControlInversione
                 C1FlexGridRis(I + 1, 3) = Strato.PesoUnitaVolume.ToString("#,##0")
             End If
 
-            C1FlexGridRis(I + 1, 4) = Strato.Poisson.ToString("#,##0")
+            C1FlexGridRis(I + 1, 4) = Strato.Poisson.ToString("0.00")
             C1FlexGridRis(I + 1, 5) = Strato.VsCalc.ToString("#,##0")
             C1FlexGridRis(I + 1, 6) = Strato.Vp.ToString("#,##0")
 
@@ -693,6 +693,11 @@ Public Class ControlInversione
                     Dim vsMin As Double = Valr(C1FlexGridStrati_(e.Row, e.Col - 1))
                     Dim vsInit As Double = Valr(C1FlexGridStrati_(e.Row, e.Col))
                     Dim vsMax As Double = Valr(C1FlexGridStrati_(e.Row, e.Col + 1))
+                    ' With Vs fixed the bound cells show a placeholder, so the stored bounds are used.
+                    If ModuleMain.Progetto.Inversione.Strati(C1FlexGridStrati_.Row - 1).Locked Then
+                        vsMin = ModuleMain.Progetto.Inversione.Strati(C1FlexGridStrati_.Row - 1).VsMinCostraint
+                        vsMax = ModuleMain.Progetto.Inversione.Strati(C1FlexGridStrati_.Row - 1).VsMaxCostraint
+                    End If
 
                     If vsInit <= 0 Then
                         vsInit = ModuleMain.Progetto.Inversione.Strati(C1FlexGridStrati_.Row - 1).VsIniziale
@@ -715,6 +720,7 @@ Public Class ControlInversione
                 ' initial Vs sets init to max / 1.5, and min to init / 1.5 if it is still below.
                 ' Example: max 300, init 400, min 250 give init 200 and min about 133.3.
                 Case EColonneGriglia.VsMax
+                    If ModuleMain.Progetto.Inversione.Strati(C1FlexGridStrati_.Row - 1).Locked Then Exit Sub
                     Dim vsMin As Double = Valr(C1FlexGridStrati_(e.Row, e.Col - 2))
                     Dim vsInit As Double = Valr(C1FlexGridStrati_(e.Row, e.Col - 1))
                     Dim vsMax As Double = Valr(C1FlexGridStrati_(e.Row, e.Col))
@@ -1268,7 +1274,9 @@ Public Class ControlInversione
         Dim rw As Integer = C1FlexGridStrati_.Row
         If rw <= 0 Then Exit Sub
         Dim Spessore As Double
-        Spessore = InputBox(ClassTranslate.Translate.Lr(5082, "Spessore dello strato") & " (m)", Application.ProductName, 3)
+        Spessore = Valr(InputBox(ClassTranslate.Translate.Lr(5082, "Spessore dello strato") & " (m)", Application.ProductName, 3))
+        ' A cancelled prompt, or text that is not a thickness, adds no layer.
+        If Spessore <= 0 Then Exit Sub
         ModuleMain.Progetto.Inversione.AddStrato(Spessore, rw - 1)
         ModuleMain.Progetto.Inversione.SetupInversione(ModuleMain.Progetto.Spettri.VectorPeaking)
         TextBoxNumStrati.Text = ModuleMain.Progetto.Inversione.Strati.Count
@@ -1625,6 +1633,11 @@ Public Class ControlInversione
             _dblClick = True
             With C1FlexGridStrati_
                 Dim s As Single = Valr(InputBox("Velocità di propagazione (m/s)", Application.ProductName, ""))
+                ' A cancelled or empty prompt leaves the weight as it is.
+                If s <= 0 Then
+                    _dblClick = False
+                    Exit Sub
+                End If
                 If C1FlexGridStrati_.Col = EColonneGriglia.PesoUnitVolume Then
                     Dim v As Single = (0.51 * s ^ 0.19 * 1000).ToString("f2")
                     ModuleMain.Progetto.Inversione.Strati(.Row - 1).PesoUnitaVolume = v

@@ -83,9 +83,34 @@ Public Class InversioneStratiTests
 
         Modifica(pannello, 1, 15, True)
         Assert.Equal(CStr(ChrW(8734)), CStr(pannello.C1FlexGridStrati_(1, 11)))
+        ' The initial Vs typed while Vs is fixed keeps the bounds that the cells do not show.
+        Modifica(pannello, 1, 12, "200")
+        Assert.Equal({120.0, 200.0, 1500.0}, {s.VsMinCostraint, s.VsIniziale, s.VsMaxCostraint})
         Modifica(pannello, 1, 15, False)
         Assert.False(s.Locked)
         Assert.Equal({120.0.ToString("#,##0"), 1500.0.ToString("#,##0")}, {CStr(pannello.C1FlexGridStrati_(1, 11)), CStr(pannello.C1FlexGridStrati_(1, 13))})
+    End Sub
+
+    ''' <summary>The thickness prompt of a new layer and the velocity prompt of a weight, cancelled.</summary>
+    <Fact>
+    Public Sub GrigliaStrati_PromptAnnullati_LascianoGliStrati()
+        Dim s As ClassInversion.ClassStratoInversione = NuovoStrato(5, 180)
+        NuovoProgetto(s, NuovoStrato(Double.MaxValue, 400))
+        Dim pannello As New ControlInversione()
+        pannello.SetControlDrawInversione(New ControlDrawInversione())
+        pannello.ToGrid()
+        Dim peso As Double = s.PesoUnitaVolume
+        Dim Chiudi As EventHandler = Sub(o, e) Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
+        AddHandler Application.Idle, Chiudi
+        Try
+            pannello.C1FlexGridStrati_.Select(1, 7, 1, 7)
+            Evento(pannello, "C1FlexGridStrati__DoubleClick", EventArgs.Empty)
+            Evento(pannello, "C1CommandAddStrato_Click", Nothing)
+        Finally
+            RemoveHandler Application.Idle, Chiudi
+        End Try
+        Assert.Equal(peso, s.PesoUnitaVolume)
+        Assert.Equal(2, ModuleMain.Progetto.Inversione.Strati.Count)
     End Sub
 
     ''' <summary>Deleting the first of 0-3 m, 3-7 m and the half-space leaves tops at 0 and 4 m.</summary>
@@ -167,6 +192,9 @@ Public Class InversioneStratiTests
         Dim vista As New ControlCategoriaTerrenoEdit()
         pannello.SetControlCategoriaTerrenoEdit(vista)
         pannello.Open()
+        ' The standard shown is the saved one that the panel works on, not the discarded copy's.
+        Assert.True(CType(GetType(ControlCategoriaTerreno).GetProperty("RBNTC2018", BindingFlags.NonPublic Or BindingFlags.Instance).
+            GetValue(pannello), C1.Win.InputPanel.InputRadioButton).Checked)
 
         Dim sabbie As String = ClassCategoriaSuolo.getNameCompGranul(ClassCategoriaSuolo.ECompGranul.Sabbie)
         pannello.C1FlexGrid2(2, 5) = sabbie

@@ -62,6 +62,8 @@ Public Class InversioneViewsTests
         Dim vs1 As Double = strato1.VsCalc, vs2 As Double = strato2.VsCalc
         Assert.InRange(vs1, 180, 220)
         Assert.InRange(vs2, 360, 440)
+        ' The results grid shows each layer's Poisson ratio with its decimals.
+        Assert.Equal(0.2.ToString("0.00"), CStr(CType(Privato(pannello, "C1FlexGridRis"), C1.Win.FlexGrid.C1FlexGrid)(1, 4)))
 
         ' The profile of the chosen solution: the first layer from 0 to 6 m, the half-space to 45 m.
         Dim profilo As PointF() = vista.PuntiProfilo.Last()
