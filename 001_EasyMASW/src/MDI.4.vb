@@ -218,8 +218,8 @@ Partial Public Class MDI
                 e.Cancel = True
                 Exit Sub
             ElseIf ris = DialogResult.Yes Then
-                ' A save cancelled from the dialog also keeps the form open.
-                If Salva(False) = DialogResult.Cancel Then
+                ' A save cancelled from the dialog, or failed, also keeps the form open.
+                If Salva(False) <> DialogResult.OK Then
                     e.Cancel = True
                     Exit Sub
                 End If
@@ -266,7 +266,7 @@ Partial Public Class MDI
             Dim ris As DialogResult = ChiediSalvataggioFileEsteso(Nothing)
 
             If ris = DialogResult.Yes Then
-                If Salva(False) = DialogResult.Cancel Then Exit Sub
+                If Salva(False) <> DialogResult.OK Then Exit Sub
             ElseIf ris = DialogResult.Cancel Then
                 Exit Sub
             End If
@@ -546,7 +546,7 @@ Partial Public Class MDI
             Dim ris As DialogResult = ChiediSalvataggioFileEsteso(Nothing)
 
             If ris = Windows.Forms.DialogResult.Yes Then
-                Salva(False)
+                If Salva(False) <> DialogResult.OK Then Exit Sub
             ElseIf ris = Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
             End If

@@ -27,11 +27,12 @@ Partial Public Class MDI
 
             Dim Result As DialogResult = ChiediSalvataggioFileEsteso(Nothing)
 
-            ' Yes saves and then continues with the new project. Cancel aborts the whole command.
-            ' No discards the current project.
+            ' Yes saves and then continues with the new project; a save that is cancelled or
+            ' fails aborts the command. Cancel aborts the whole command. No discards the current
+            ' project.
             If Result = DialogResult.Yes Then
 
-                ModuleMain.Salva(False)
+                If ModuleMain.Salva(False) <> DialogResult.OK Then Exit Sub
 
             ElseIf Result = DialogResult.Cancel Then
 
