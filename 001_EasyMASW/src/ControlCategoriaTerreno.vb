@@ -41,8 +41,13 @@ Public Class ControlCategoriaTerreno
             TextboxProfPianoPosa.ToolTipText = ""
         End If
 
-        ' The controls are set from the working object's mode before that object is replaced by
-        ' the clone below.
+        ' Creates an empty saved category so the Clone always has a source.
+        If ModuleMain.ProgettoSalvato.CategoriaSuolo Is Nothing Then ModuleMain.ProgettoSalvato.CategoriaSuolo = New ClassCategoriaSuolo()
+        ' Edits go to this clone. ProgettoSalvato changes only when Close copies it back, and
+        ' Close uses Equals between the two to detect changes.
+        ModuleMain.Progetto.CategoriaSuolo = ModuleMain.ProgettoSalvato.CategoriaSuolo.Clone()
+
+        ' The controls and the category table are set from the clone's mode.
         Select Case ModuleMain.Progetto.CategoriaSuolo.ClassificazioneSecondo
             Case 0
                 RbNT2008.Checked = True
@@ -68,12 +73,6 @@ Public Class ControlCategoriaTerreno
                 ChkPossibileTipoE.Enabled = True
                 InputGroupHeader1.Text = "EC 8"
         End Select
-
-        ' Creates an empty saved category so the Clone below always has a source.
-        If ModuleMain.ProgettoSalvato.CategoriaSuolo Is Nothing Then ModuleMain.ProgettoSalvato.CategoriaSuolo = New ClassCategoriaSuolo()
-        ' Edits go to this clone. ProgettoSalvato changes only when Close copies it back, and
-        ' Close uses Equals between the two to detect changes.
-        ModuleMain.Progetto.CategoriaSuolo = ModuleMain.ProgettoSalvato.CategoriaSuolo.Clone()
 
         TextboxProfPianoPosa.Text = ModuleMain.Progetto.CategoriaSuolo.ProfonditaPianoPosa
 
