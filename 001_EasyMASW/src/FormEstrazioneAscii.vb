@@ -63,15 +63,15 @@ Public Class FormEstrazioneAscii
             ' N_Row counts from 1, so lines above the chosen first row are skipped.
             If N_Row >= indicePrimaRiga Then
                 datarow = ch.Split(separator)
-                ' The first data row fixes the number of traces. Later rows must not have more
-                ' fields than that row.
+                ' The first data row fixes the number of traces. Fields beyond that number in
+                ' later rows are ignored.
                 If Tracce Is Nothing Then
                     ReDim Tracce(0 To datarow.Count - 1)
                     For i As Integer = 0 To datarow.Count - 1
                         Tracce(i) = New ArrayList
                     Next
                 End If
-                For i As Integer = 0 To datarow.Count - 1
+                For i As Integer = 0 To Math.Min(datarow.Count, Tracce.Count) - 1
                     Tracce(i).Add(ClassPub.Valr(datarow(i)))
                 Next
             End If

@@ -98,4 +98,19 @@ Public Class ControlTracceTests
             Assert.Contains(Id & "_TR", Etichette)
         Next
     End Sub
+
+    ''' <summary>
+    ''' ASCII columns: the first chosen row fixes the number of traces, and a later row with more
+    ''' fields adds to those traces only.
+    ''' </summary>
+    <Fact>
+    Public Sub Ascii_A_later_row_with_more_fields_than_the_first_is_read()
+        Dim f As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(f, "7" & vbLf & "1" & vbTab & "2" & vbLf)
+        Using frm As New FormEstrazioneAscii(New Object() {f})
+            frm.ComboBoxSep.SelectedIndex = 1
+            GetType(FormEstrazioneAscii).GetMethod("C1Button1_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, New Object() {Nothing, EventArgs.Empty})
+            Assert.Equal({7.0, 1.0}, frm.getTracce().Cast(Of ArrayList).Single().Cast(Of Double))
+        End Using
+    End Sub
 End Class
