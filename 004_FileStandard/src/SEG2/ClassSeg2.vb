@@ -60,20 +60,22 @@ Namespace SEG2
             Try
 
                 If UBound(Key_Value.Split(" ")) < 1 Then Exit Sub
+                ' All the text after the first space is the value.
+                Dim valore As String = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
                 Select Case Key_Value.Split(" ")(0)
-                    Case "ACQUISITION_DATE" : ACQUISITION_DATE = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "ACQUISITION_TIME" : ACQUISITION_TIME = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "CLIENT" : CLIENT = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "COMPANY" : COMPANY = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "GENERAL_CONSTANT" : GENERAL_CONSTANT = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "INSTRUMENT" : INSTRUMENT = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "JOB_ID" : JOB_ID = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "OBSERVER" : OBSERVER = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "PROCESSING_DATE" : PROCESSING_DATE = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "PROCESSING_TIME" : PROCESSING_TIME = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "TRACE_SORT" : TRACE_SORT = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "UNITS" : UNITS = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
-                    Case "NOTE" : NOTE = Key_Value.Substring(Key_Value.IndexOf(" ") + 1)
+                    Case "ACQUISITION_DATE" : ACQUISITION_DATE = valore
+                    Case "ACQUISITION_TIME" : ACQUISITION_TIME = valore
+                    Case "CLIENT" : CLIENT = valore
+                    Case "COMPANY" : COMPANY = valore
+                    Case "GENERAL_CONSTANT" : GENERAL_CONSTANT = valore
+                    Case "INSTRUMENT" : INSTRUMENT = valore
+                    Case "JOB_ID" : JOB_ID = valore
+                    Case "OBSERVER" : OBSERVER = valore
+                    Case "PROCESSING_DATE" : PROCESSING_DATE = valore
+                    Case "PROCESSING_TIME" : PROCESSING_TIME = valore
+                    Case "TRACE_SORT" : TRACE_SORT = valore
+                    Case "UNITS" : UNITS = valore
+                    Case "NOTE" : NOTE = valore
                 End Select
             Catch ex As Exception
 
