@@ -5,10 +5,21 @@ Imports EasyMASW
 Imports FileStandard.SEG2
 
 ''' <summary>
-''' What several test classes build the same way: a SEG-2 file, a layer of the inversion, and
-''' the spectrum panel after its Calcola button.
+''' What several test classes build the same way: a SEG-2 file, a layer of the inversion, the
+''' spectrum panel after its Calcola button, and a run whose dialogs are cancelled.
 ''' </summary>
 Friend Module Comuni
+
+    ''' <summary>Runs azione, closing each modal dialog it shows as soon as it shows, as Cancel does.</summary>
+    Friend Sub ChiudendoIDialoghi(azione As Action)
+        Dim Chiudi As EventHandler = Sub(s, e) Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
+        AddHandler Application.Idle, Chiudi
+        Try
+            azione()
+        Finally
+            RemoveHandler Application.Idle, Chiudi
+        End Try
+    End Sub
 
     ''' <summary>
     ''' A SEG-2 file of n traces 0.5 ms apart; receivers from 10 m every 2 m, the source at 5 m.

@@ -85,13 +85,7 @@ Public Class ControlTracceTests
         Dim P As ControlTracce = Pannello()
         P.ImportaFile({FileSeg2(2)}, ControlTracce.EFormatoTraccia.SEG2, ClassInputDati.EnumInsert.ECoda)
         P.CdrawTracce.AxVDPro1.ActiveDocument.NewDocument(True)
-        Dim Chiudi As EventHandler = Sub(s, e) Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
-        AddHandler Application.Idle, Chiudi
-        Try
-            P.ImportaTracce(ClassInputDati.EnumInsert.ECoda)
-        Finally
-            RemoveHandler Application.Idle, Chiudi
-        End Try
+        ChiudendoIDialoghi(Sub() P.ImportaTracce(ClassInputDati.EnumInsert.ECoda))
 
         Dim Etichette = P.CdrawTracce.AxVDPro1.ActiveDocument.GetObjectList.Select(Function(o) o.Label).ToList()
         For Each Id As Integer In Ordine()

@@ -24,6 +24,14 @@ Public Class InversioneStratiTests
         o.GetType().GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(o, New Object() {Nothing, e})
     End Sub
 
+    ''' <summary>The inversion panel joined to its view, its layer grid filled from the project.</summary>
+    Private Shared Function NuovoPannello() As ControlInversione
+        Dim p As New ControlInversione()
+        p.SetControlDrawInversione(New ControlDrawInversione())
+        p.ToGrid()
+        Return p
+    End Function
+
     ''' <summary>A cell of the layer grid typed in by the user.</summary>
     Private Shared Sub Modifica(pannello As ControlInversione, riga As Integer, col As Integer, valore As Object)
         pannello.C1FlexGridStrati_.Select(riga, col, riga, col)
@@ -35,9 +43,7 @@ Public Class InversioneStratiTests
     Public Sub GrigliaStrati_OgniColonnaRaggiungeLoStrato()
         Dim s As ClassInversion.ClassStratoInversione = NuovoStrato(5, 180)
         NuovoProgetto(s, NuovoStrato(Double.MaxValue, 400))
-        Dim pannello As New ControlInversione()
-        pannello.SetControlDrawInversione(New ControlDrawInversione())
-        pannello.ToGrid()
+        Dim pannello As ControlInversione = NuovoPannello()
 
         Modifica(pannello, 1, 1, "Limo")
         Modifica(pannello, 1, 4, "6")
@@ -77,9 +83,7 @@ Public Class InversioneStratiTests
         s.VsMinCostraint = 120
         s.VsMaxCostraint = 1500
         NuovoProgetto(s, NuovoStrato(Double.MaxValue, 400))
-        Dim pannello As New ControlInversione()
-        pannello.SetControlDrawInversione(New ControlDrawInversione())
-        pannello.ToGrid()
+        Dim pannello As ControlInversione = NuovoPannello()
 
         Modifica(pannello, 1, 15, True)
         Assert.Equal(CStr(ChrW(8734)), CStr(pannello.C1FlexGridStrati_(1, 11)))
@@ -96,19 +100,13 @@ Public Class InversioneStratiTests
     Public Sub GrigliaStrati_PromptAnnullati_LascianoGliStrati()
         Dim s As ClassInversion.ClassStratoInversione = NuovoStrato(5, 180)
         NuovoProgetto(s, NuovoStrato(Double.MaxValue, 400))
-        Dim pannello As New ControlInversione()
-        pannello.SetControlDrawInversione(New ControlDrawInversione())
-        pannello.ToGrid()
+        Dim pannello As ControlInversione = NuovoPannello()
         Dim peso As Double = s.PesoUnitaVolume
-        Dim Chiudi As EventHandler = Sub(o, e) Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList().ForEach(Sub(f) f.Close())
-        AddHandler Application.Idle, Chiudi
-        Try
-            pannello.C1FlexGridStrati_.Select(1, 7, 1, 7)
-            Evento(pannello, "C1FlexGridStrati__DoubleClick", EventArgs.Empty)
-            Evento(pannello, "C1CommandAddStrato_Click", Nothing)
-        Finally
-            RemoveHandler Application.Idle, Chiudi
-        End Try
+        ChiudendoIDialoghi(Sub()
+                               pannello.C1FlexGridStrati_.Select(1, 7, 1, 7)
+                               Evento(pannello, "C1FlexGridStrati__DoubleClick", EventArgs.Empty)
+                               Evento(pannello, "C1CommandAddStrato_Click", Nothing)
+                           End Sub)
         Assert.Equal(peso, s.PesoUnitaVolume)
         Assert.Equal(2, ModuleMain.Progetto.Inversione.Strati.Count)
     End Sub
@@ -120,9 +118,7 @@ Public Class InversioneStratiTests
         strati(1).QuotaIniziale = 3
         strati(2).QuotaIniziale = 7
         NuovoProgetto(strati)
-        Dim pannello As New ControlInversione()
-        pannello.SetControlDrawInversione(New ControlDrawInversione())
-        pannello.ToGrid()
+        Dim pannello As ControlInversione = NuovoPannello()
 
         pannello.C1FlexGridStrati_.Select(1, 1, 1, 1)
         Evento(pannello, "C1FlexGridStrati_KeyDown", New KeyEventArgs(Keys.Delete))

@@ -202,16 +202,10 @@ Public Class MswxTests
         Assert.Equal("50", main.getTextPassoY.Text)
 
         Dim aperto As ClassProgetto = ModuleMain.Progetto
-        Dim Chiudi As EventHandler = Sub(s, e) Application.OpenForms.Cast(Of Form)().Where(Function(w) w.Modal).ToList().ForEach(Sub(w) w.Close())
-        AddHandler Application.Idle, Chiudi
-        Try
-            File.WriteAllBytes(f, File.ReadAllBytes(f).Take(100).ToArray())
-            Assert.NotEqual(DialogResult.OK, ModuleMain.Apri(f))
-            Scrivi(New System.Text.StringBuilder("Comune"))
-            Assert.NotEqual(DialogResult.OK, ModuleMain.Apri(f))
-        Finally
-            RemoveHandler Application.Idle, Chiudi
-        End Try
+        File.WriteAllBytes(f, File.ReadAllBytes(f).Take(100).ToArray())
+        ChiudendoIDialoghi(Sub() Assert.NotEqual(DialogResult.OK, ModuleMain.Apri(f)))
+        Scrivi(New System.Text.StringBuilder("Comune"))
+        ChiudendoIDialoghi(Sub() Assert.NotEqual(DialogResult.OK, ModuleMain.Apri(f)))
         Assert.Same(aperto, ModuleMain.Progetto)
     End Sub
 End Class
