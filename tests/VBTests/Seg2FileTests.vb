@@ -32,17 +32,20 @@ Public Class Seg2FileTests
     End Sub
 
     ' ClassInputDati.Clone (as a saved project) takes the ClassSeg2 and its traces through
-    ' serialization; the traces keep New's LF terminators, as the header does.
+    ' serialization; the traces keep New's LF terminators, as the header does, and their
+    ' reserved bytes.
     <Fact>
     Public Sub A_ClassSeg2_copied_through_serialization_writes_a_file_that_Estrai_reads()
         Dim seg As New ClassSeg2()
         Dim f As String = Written(seg)
+        seg.Tracce(0).Reserved(0) = 7
         Dim dati As New EasyMASW.ClassInputDati()
         dati.Seg2Info = seg
         Assert.True(CType(dati.Clone(), EasyMASW.ClassInputDati).Seg2Info.ToFile(f))
         Dim back As New ClassSeg2()
         Assert.True(back.Estrai(f))
         Assert.Equal(New Double() {1, -2.5, 1000.25, 0}, back.Tracce(0).Samples)
+        Assert.Equal(CByte(7), back.Tracce(0).Reserved(0))
     End Sub
 
     <Fact>

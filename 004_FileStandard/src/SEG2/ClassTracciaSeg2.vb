@@ -638,6 +638,13 @@ Public Class ClassTracciaSeg2
             StringTerminator = info.GetValue("StringTerminator", GetType(Object))
             SizeOfLineTerminator = info.GetByte("SizeOfLineTerminator")
             LineTerminator = info.GetValue("LineTerminator", GetType(Object))
+            byte0 = info.GetByte("byte0")
+            byte1 = info.GetByte("byte1")
+            SizeOfBlock = info.GetInt16("SizeOfBlock")
+            SizeOfDataBlock = info.GetInt32("SizeOfDataBlock")
+            DataFormatCode = info.GetByte("DataFormatCode")
+            Reserved = info.GetValue("Reserved", GetType(Object))
+            NumberOfSamples = info.GetInt32("NumberOfSamples")
         Catch ex As Exception
         End Try
     End Sub
